@@ -1,0 +1,219 @@
+Imports System.Collections.ObjectModel
+Imports System.Web.Script.Serialization
+Imports Common
+
+Partial Public Class ViewModelChartBoard
+    Inherits BaseViewModel
+
+#Region "private variables"
+    Private _chartEdit As DelegateCommand
+    Private DATASETS_TAG As String = "{@@DATASETS@@}"
+    Private YAXES_TAG As String = "{@@YAXES@@}"
+    Private SERIES_NAME_TAG As String = "{@@SERIE@@}"
+    Private MEASURES_ARRAY As String = "{@@MEASURESARRAY@@}"
+    Private TIME_KEYWORD As String = "time"
+    Private Const SERIE_LABEL As String = "{position: 'left'," & vbTab & "tickFormatter: function(val, axis) { return val < axis.max ? Math.round(val*100)/100 : '{@@SERIE@@}';}}"
+#End Region
+
+
+#Region "propietà"
+    Public ReadOnly Property ChartEdit As DelegateCommand
+        Get
+            Return _chartEdit
+        End Get
+    End Property
+#End Region
+
+    ''' <summary>
+    ''' IsBusy is reset in Finally, so the busy state ends even when buildChart throws.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New("ViewModelChartBoard", Application.InteractionLayer.getResource("1062"))
+        Try
+            HtmlString = String.Empty
+            IsBusy = True
+            buildChart()
+            _chartEdit = New DelegateCommand(Sub() ChartEdit_Execute(), Function() ChartEdit_CanExecute())
+        Catch ex As Exception
+
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        Finally
+            IsBusy = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Returns the first entry with the given IdMisura, or Nothing when none matches.
+    ''' </summary>
+    Private Function getChartMeasure(chartMeasures As ObservableCollection(Of ChartMeasure), idMeasure As Long) As ChartMeasure
+        Dim result As ChartMeasure = Nothing
+        Try
+            For Each item As ChartMeasure In chartMeasures
+                If item.IdMisura = idMeasure Then
+                    result = item
+                    Exit For
+
+                End If
+            Next
+        Catch ex As Exception
+            result = Nothing
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Maps value onto 0..100 of [min, max], e.g. 75 with min 50, max 150 gives 25. Parsing uses
+    ''' the current culture. A comma is swapped for a dot so the text reads as a JavaScript number.
+    ''' When max equals min, the double division yields Infinity or NaN instead of throwing.
+    ''' Unparsable input returns an empty string.
+    ''' </summary>
+    Private Function getNormalizedValue(value As String, min As Long, max As Long) As String
+        Dim result As String = String.Empty
+        Try
+            Dim dblValue As Double = Double.Parse(value)
+            dblValue = (dblValue - min) * 100 / (max - min)
+            result = dblValue.ToString.Replace(",", ".")
+        Catch ex As Exception
+
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Accepts "#RRGGBB", or a longer form whose two characters after '#' are dropped. For example,
+    ''' "#FFF15A22" becomes "#F15A22", which gives "rgb(241,90,34)". Any failure, including Nothing,
+    ''' yields rgb(0, 0, 0).
+    ''' </summary>
+    Private Function getColor(color As String) As String
+        Dim result As String = "rgb(0, 0, 0)"
+        Try
+            If color.Length > 7 Then
+                color = $"#{color.Substring(3, 6)}"
+            End If
+
+            result = $"rgb({Convert.ToInt32(color.Substring(1, 2), 16).ToString},{Convert.ToInt32(color.Substring(3, 2), 16).ToString},{Convert.ToInt32(color.Substring(5, 2), 16).ToString})"
+        Catch ex As Exception
+
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' The flag is set when an equal (Min, Max, UM) scale already exists. The result therefore
+    ''' holds each distinct combination once, in first-seen order. Returns Nothing on error.
+    ''' </summary>
+    Private Function getChartScales(chartMeasures() As ChartMeasure) As List(Of ChartScale)
+        Dim result As List(Of ChartScale) = Nothing
+        Try
+            Dim chartScales As New List(Of ChartScale)
+            For Each item As ChartMeasure In chartMeasures
+                Dim isNewScale As Boolean = False
+                For Each scaleItem As ChartScale In chartScales
+                    If scaleItem.Min = item.Min And scaleItem.Max = item.Max And scaleItem.UM = item.UM Then
+                        isNewScale = True
+                        Exit For
+                    End If
+                Next
+                If Not isNewScale Then
+                    chartScales.Add(New ChartScale(item.Min, item.Max, item.UM))
+                End If
+            Next
+            result = chartScales
+        Catch ex As Exception
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            result = Nothing
+        End Try
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Returns the 1-based position of the matching scale. Falls back to 1 when nothing matches or
+    ''' on error.
+    ''' </summary>
+    Private Function getChartScaleIndex(chartScales As List(Of ChartScale), chartMeasure As ChartMeasure) As Integer
+        Dim result As Integer = 1
+        Try
+            For index As Integer = 0 To chartScales.Count - 1
+                If chartScales.Item(index).Min = chartMeasure.Min And chartScales.Item(index).Max = chartMeasure.Max And chartScales.Item(index).UM = chartMeasure.UM Then
+                    result = index + 1
+                    Exit For
+                End If
+            Next
+        Catch ex As Exception
+            result = 1
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Returns the zero-based column position. Falls back to 1 when no column has that name.
+    ''' </summary>
+    Private Function getColIndexItemFromDataLog(colName As String) As Integer
+        Dim result As Integer = 1
+        Try
+            For index As Integer = 0 To DataLog.Table.Columns.Count - 1
+                If DataLog.Table.Columns.Item(index).ColumnName = colName Then
+                    result = index
+                    Exit For
+                End If
+            Next
+        Catch ex As Exception
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+        Return result
+    End Function
+
+    Public Function ChartEdit_CanExecute() As Boolean
+        Return True
+    End Function
+    ''' <summary>
+    ''' Reloads the chart of the current device and opens the editor only for a stored one. It is
+    ''' placed in InteractionLayer.Chart because the editor's loadChart reads it from there.
+    ''' </summary>
+    Public Sub ChartEdit_Execute()
+        _chart = Model.selectGraficoByIdDispositivo(_device.IdDispositivo)
+        If _chart IsNot Nothing AndAlso _chart.IdGrafico > 0 Then
+            Application.InteractionLayer.Chart = _chart
+            Application.InteractionLayer.openWindow(GetType(ViewChart))
+        End If
+    End Sub
+
+
+    Public Function GetJson(dt As System.Data.DataTable) As String
+        Dim jsSerializer = New JavaScriptSerializer()
+        Dim lstDictionary As List(Of Dictionary(Of String, Object)) = New List(Of Dictionary(Of String, Object))()
+
+        Dim rowDictionary As Dictionary(Of String, Object) = Nothing
+        Dim lstMeasuresOffline As List(Of MeasureOffline) = Nothing
+        Dim offlineMeasure As MeasureOffline = Nothing
+
+        ' Only columns named after an offline measure that has a mask, or whose UM is "time", are
+        ' serialised. Every other column is left out of each row.
+        lstMeasuresOffline = MeasuresOffline.Where(Function(m) Not String.IsNullOrEmpty(m.Mask) Or m.UM.ToLower = TIME_KEYWORD).ToList
+        For Each row As System.Data.DataRow In dt.Rows
+            rowDictionary = New Dictionary(Of String, Object)()
+            For Each col As System.Data.DataColumn In dt.Columns
+                offlineMeasure = lstMeasuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                If offlineMeasure IsNot Nothing Then
+                    'handle time
+                    If offlineMeasure.UM.ToLower.Equals(TIME_KEYWORD) Then
+                        ' The time column is always written under the key "time" as milliseconds
+                        ' since 1970, in text form. Add throws if two columns produce the same
+                        ' key.
+                        rowDictionary.Add(TIME_KEYWORD, ModbusProtocol.Utility.getMsFrom1970(CType(row(col), Date)).ToString)
+                    Else
+                        rowDictionary.Add(col.ColumnName.Trim(), row(col))  'handle empty column name
+                    End If
+                End If
+            Next
+            ' A row with no matching column is still added, as an empty object.
+            lstDictionary.Add(rowDictionary)
+        Next
+        Return (jsSerializer.Serialize(lstDictionary))
+    End Function
+
+End Class
