@@ -15,9 +15,7 @@ Partial Public Class ChannelClass
 
 #Region "PROPERTIES"
 
-    Private Property _requestQueue As ObservableQueue
 
-    Public Property Channel As Channel
 #End Region
 
 #Region "PUBLIC METHODS"

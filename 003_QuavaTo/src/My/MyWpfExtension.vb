@@ -65,7 +65,6 @@ Namespace My
         ''' that the window properties below call. EditorBrowsable Never keeps the class out of
         ''' IntelliSense.
         ''' </summary>
-        <Global.Microsoft.VisualBasic.MyGroupCollection("System.Windows.Window", "Create__Instance__", "Dispose__Instance__", "My.MyWpfExtenstionModule.Windows")> _
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)> _
         Friend NotInheritable Class MyWindows
 
