@@ -132,7 +132,7 @@ Public Class MessageModbusASCII
                     _message += Convert.ToString(data, 16).PadLeft(4, "0").ToUpper
             End Select
 
-            _crc = buildCRC(node, modbusFunction, address, CInt(data))
+            _crc = buildCRC(node, modbusFunction, address, CInt((data >> 8 And 255) + (data And 255)))
             _message = START_CHAR + _message + Right(Convert.ToString(_crc, 16), 2).PadLeft(2, "0").ToUpper + END_CHARS
             ReDim _buffer(_message.Length - 1)
             charMessage = _message.ToCharArray
@@ -177,9 +177,8 @@ Public Class MessageModbusASCII
                     _message += asciiData
             End Select
 
-            ' asciiData stays empty for the single-register case, so only the header fields feed
-            ' this sum.
-            _crc = buildCRC(node, modbusFunction, address, length, length * 2, asciiData)
+            ' A single-register frame has no quantity or byte count: address and data feed the sum.
+            _crc = If(modbusFunction = Constants.MODBUS_FUNCTION.PRESET_SINGLE_REGISTER, buildCRC(node, modbusFunction, address, 0, 0, Utility.getAsciiString(_dataType, data)), buildCRC(node, modbusFunction, address, length, length * 2, asciiData))
             _message = START_CHAR + _message + Right(Convert.ToString(_crc, 16), 2).PadLeft(2, "0").ToUpper + END_CHARS
             ReDim _buffer(_message.Length - 1)
             charMessage = _message.ToCharArray
@@ -238,7 +237,7 @@ Public Class MessageModbusASCII
                             Dim v As String = Convert.ToString(_data, 2).PadLeft(16, "0")
                             _data = Convert.ToInt16(v, 2)
                         ElseIf _dataType = "STR" Or _dataType = "STROFF" Then
-                            _strData = Utility.convertAsciiToString(3, message, numRegister).Trim()
+                            _strData = Utility.convertAsciiToString(7, message, numRegister).Trim()
                         Else
                             _data = Utility.convertAsciiToLong(7, message, numRegister * 2)
                         End If
@@ -247,17 +246,17 @@ Public Class MessageModbusASCII
                         length = 0
 
                         If _dataType = "SL" Then
-                            _data = Utility.convertAsciiToLong(2, message, numRegister * 2)
+                            _data = Utility.convertAsciiToLong(9, message, numRegister * 2)
                             Dim v As String = Convert.ToString(_data, 2).PadLeft(32, "0")
                             _data = Convert.ToInt32(v, 2)
                         ElseIf _dataType = "SI" Then
-                            _data = Utility.convertAsciiToLong(2, message, numRegister * 2)
+                            _data = Utility.convertAsciiToLong(9, message, numRegister * 2)
                             Dim v As String = Convert.ToString(_data, 2).PadLeft(16, "0")
                             _data = Convert.ToInt16(v, 2)
                         ElseIf _dataType = "STR" Or _dataType = "STROFF" Then
-                            _strData = Utility.convertAsciiToString(3, message, numRegister).Trim()
+                            _strData = Utility.convertAsciiToString(9, message, numRegister).Trim()
                         Else
-                            _data = Utility.convertAsciiToLong(2, message, numRegister * 2)
+                            _data = Utility.convertAsciiToLong(9, message, numRegister * 2)
                         End If
                 End Select
 
@@ -322,12 +321,12 @@ Public Class MessageModbusASCII
         Dim CrcAddress As Integer = address - 1
         Dim stringAddress As String = Right("0000" & Hex(CrcAddress), 4)
 
-        Return Not (CInt(CInt(crc + node + modbusFunction + Val("&H" & Left(stringAddress, 2))) + Val("&H" & Right(stringAddress, 2))) + length) + 1
+        Return (Not (CInt(CInt(crc + node + modbusFunction + Val("&H" & Left(stringAddress, 2))) + Val("&H" & Right(stringAddress, 2))) + length)) + 1
     End Function
 
     Public Function buildCRC(node As Integer, modbusFunction As Constants.MODBUS_FUNCTION) As Integer
         Dim crc As Integer = 0
-        Return Not (crc + node + modbusFunction) + 1
+        Return (Not (crc + node + modbusFunction)) + 1
     End Function
 
     ''' <summary>

@@ -237,17 +237,17 @@ Public Class MessageModbusRTU
                     Case Constants.MODBUS_FUNCTION.PRESET_SINGLE_REGISTER
                         Dim lenData As Integer = 2
                         If _dataType = "SL" Then
-                            _data = convertToLong(3, message, lenData)
+                            _data = convertToLong(4, message, lenData)
                             Dim bin As String = Convert.ToString(_data, 2).PadLeft(32, "0")
                             _data = Convert.ToInt32(bin, 2)
                         ElseIf _dataType = "SI" Then
-                            _data = convertToLong(3, message, lenData)
+                            _data = convertToLong(4, message, lenData)
                             Dim bin As String = Convert.ToString(_data, 2).PadLeft(16, "0")
                             _data = Convert.ToInt16(bin, 2)
                         ElseIf _dataType = "STR" Or _dataType = "STROFF" Then
-                            _strData = convertToString(3, message, lenData).Trim()
+                            _strData = convertToString(4, message, lenData).Trim()
                         Else
-                            _data = convertToLong(3, message, lenData)
+                            _data = convertToLong(4, message, lenData)
                         End If
 
                 End Select

@@ -84,9 +84,10 @@ Public Class MessageModbusTCP
 
                         _message = MsbLsb(_transactionIdentifier)
                         _message += MsbLsb(0)
-                        _message += MsbLsb(4 + (_length * 2))
+                        _message += MsbLsb(7 + (_length * 2))
                         _message += getChr(Integer.Parse(_node)) + getChr(Integer.Parse(_modbusFunction))
                         _message += MsbLsb(_address - 1)
+                        _message += MsbLsb(_length) + getChr(_length * 2)
 
                         Dim strData As String = _strData
                         Dim hexValue As String
@@ -103,7 +104,7 @@ Public Class MessageModbusTCP
 
                         _message = MsbLsb(_transactionIdentifier)
                         _message += MsbLsb(0)
-                        _message += MsbLsb(4)
+                        _message += MsbLsb(2)
                         _message += getChr(Integer.Parse(_node)) + getChr(Integer.Parse(_modbusFunction))
                 End Select
 
@@ -206,7 +207,7 @@ Public Class MessageModbusTCP
                             Dim b As String = Convert.ToString(_data, 2).PadLeft(16, "0")
                             _data = Convert.ToInt16(b, 2)
                         ElseIf _dataType = "STR" Or _dataType = "STROFF" Then
-                            _strData = convertToString(3, message, byteCount).Trim()
+                            _strData = convertToString(9, message, byteCount).Trim()
                         Else
                             _data = convertToLong(9, message, byteCount)
                         End If
@@ -215,17 +216,17 @@ Public Class MessageModbusTCP
                         ' decoded.
                         Dim byteCount As Integer = 2
                         If _dataType = "SL" Then
-                            _data = convertToLong(9, message, byteCount)
+                            _data = convertToLong(10, message, byteCount)
                             Dim b As String = Convert.ToString(_data, 2).PadLeft(32, "0")
                             _data = Convert.ToInt32(b, 2)
                         ElseIf _dataType = "SI" Then
-                            _data = convertToLong(9, message, byteCount)
+                            _data = convertToLong(10, message, byteCount)
                             Dim b As String = Convert.ToString(_data, 2).PadLeft(16, "0")
                             _data = Convert.ToInt16(b, 2)
                         ElseIf _dataType = "STR" Or _dataType = "STROFF" Then
-                            _strData = convertToString(3, message, byteCount).Trim()
+                            _strData = convertToString(10, message, byteCount).Trim()
                         Else
-                            _data = convertToLong(9, message, byteCount)
+                            _data = convertToLong(10, message, byteCount)
                         End If
                 End Select
             End If

@@ -190,7 +190,7 @@ Public Class ProtocolModbus
                     Case Constants.MODBUS_PROTOCOL.RTU
                         If _buffer(4) = 2 Then rit = True
                     Case Constants.MODBUS_PROTOCOL.TCP
-                        If _buffer(8) = 2 Then rit = True
+                        If _buffer(10) = 2 Then rit = True
                 End Select
             Catch ex As Exception
                 rit = False
@@ -276,17 +276,17 @@ Public Class ProtocolModbus
                             ' This reply has no byte-count field, so a fixed two bytes are read.
                             Dim length As Integer = 2
                             If Me._format = "SL" Then
-                                Me._data = Utility.convertToLong(3, message, length)
+                                Me._data = Utility.convertToLong(4, message, length)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(32, "0")
                                 Me._data = Convert.ToInt32(buffer, 2)
                             ElseIf Me._format = "SI" Then
-                                Me._data = Utility.convertToLong(3, message, length)
+                                Me._data = Utility.convertToLong(4, message, length)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(16, "0")
                                 Me._data = Convert.ToInt16(buffer, 2)
                             ElseIf Me._format = "STR" Or Me._format = "STROFF" Then
-                                Me._strData = Utility.convertToString(3, message, length).Trim
+                                Me._strData = Utility.convertToString(4, message, length).Trim
                             Else
-                                Me._data = Utility.convertToLong(3, message, length)
+                                Me._data = Utility.convertToLong(4, message, length)
                             End If
                         Case Constants.MODBUS_FUNCTION.READ_OR_WRITE_REGISTER
                             Dim length As Integer = message(2)
@@ -332,17 +332,17 @@ Public Class ProtocolModbus
                         Case Constants.MODBUS_FUNCTION.PRESET_SINGLE_REGISTER
                             Dim length As Integer = 2
                             If Me._format = "SL" Then
-                                Me._data = Utility.convertAsciiToLong(7, message, length * 2)
+                                Me._data = Utility.convertAsciiToLong(9, message, length * 2)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(32, "0")
                                 Me._data = Convert.ToInt32(buffer, 2)
                             ElseIf Me._format = "SI" Then
-                                Me._data = Utility.convertAsciiToLong(7, message, length * 2)
+                                Me._data = Utility.convertAsciiToLong(9, message, length * 2)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(16, "0")
                                 Me._data = Convert.ToInt16(buffer, 2)
                             ElseIf Me._format = "STR" Or Me._format = "STROFF" Then
-                                Me._strData = Utility.convertAsciiToString(7, message, length).Trim
+                                Me._strData = Utility.convertAsciiToString(9, message, length).Trim
                             Else
-                                Me._data = Utility.convertAsciiToLong(7, message, length * 2)
+                                Me._data = Utility.convertAsciiToLong(9, message, length * 2)
                             End If
                         Case Constants.MODBUS_FUNCTION.READ_OR_WRITE_REGISTER
                             Dim length As Integer = Integer.Parse((Utility.getChr(message(5)) + Utility.getChr(message(6))), Globalization.NumberStyles.HexNumber)
@@ -390,17 +390,17 @@ Public Class ProtocolModbus
                         Case Constants.MODBUS_FUNCTION.PRESET_SINGLE_REGISTER
                             Dim length As Integer = 2
                             If Me._format = "SL" Then
-                                Me._data = Utility.convertToLong(9, message, length)
+                                Me._data = Utility.convertToLong(10, message, length)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(32, "0")
                                 Me._data = Convert.ToInt32(buffer, 2)
                             ElseIf Me._format = "SI" Then
-                                Me._data = Utility.convertToLong(9, message, length)
+                                Me._data = Utility.convertToLong(10, message, length)
                                 Dim buffer As String = Convert.ToString(Me._data, 2).PadLeft(16, "0")
                                 Me._data = Convert.ToInt16(buffer, 2)
                             ElseIf Me._format = "STR" Or Me._format = "STROFF" Then
-                                Me._strData = Utility.convertToString(9, message, length).Trim
+                                Me._strData = Utility.convertToString(10, message, length).Trim
                             Else
-                                Me._data = Utility.convertToLong(9, message, length)
+                                Me._data = Utility.convertToLong(10, message, length)
                             End If
                         Case Constants.MODBUS_FUNCTION.READ_OR_WRITE_REGISTER
                             Dim length As Integer = message(8)
@@ -578,7 +578,7 @@ Public Class ProtocolModbus
         If Me._modbusProtocol = Constants.MODBUS_PROTOCOL.RTU Then
             Me._expectedLen = 8
         ElseIf Me._modbusProtocol = Constants.MODBUS_PROTOCOL.TCP Then
-            Me._expectedLen = 8 - 2
+            Me._expectedLen = 8 + 4
         End If
     End Sub
 
@@ -613,7 +613,7 @@ Public Class ProtocolModbus
         If Me._modbusProtocol = Constants.MODBUS_PROTOCOL.RTU Then
             Me._expectedLen = 8
         ElseIf Me._modbusProtocol = Constants.MODBUS_PROTOCOL.TCP Then
-            Me._expectedLen = 8 - 2
+            Me._expectedLen = 8 + 4
         End If
     End Sub
 
@@ -651,7 +651,7 @@ Public Class ProtocolModbus
         If Me._modbusProtocol = Constants.MODBUS_PROTOCOL.RTU Then
             Me._expectedLen = 8
         ElseIf Me._modbusProtocol = Constants.MODBUS_PROTOCOL.TCP Then
-            Me._expectedLen = 8 - 2
+            Me._expectedLen = 8 + 4
         End If
     End Sub
 
@@ -671,9 +671,9 @@ Public Class ProtocolModbus
         'Indirizzo del primo registro da scrivere
         Me._message += Me.MsbLsb(Me._address - 1, 1)
         'Indirizzo dell'ultimo registro da scrivere
-        Me._message += Me.MsbLsb(32, 1)
+        Me._message += Me.MsbLsb(Me._registerNumber, 1)
         'Lunghezza dei dati da scrivere
-        Me._message += Utility.getChr(Val("&H" + Right(Convert.ToString(64, 16), 2)))
+        Me._message += Utility.getChr(Val("&H" + Right(Convert.ToString(Me._registerNumber * 2, 16), 2)))
         'Dati da scrivere
 
         For j = 0 To Me._registerNumber - 1
@@ -684,7 +684,7 @@ Public Class ProtocolModbus
         If Me._modbusProtocol = Constants.MODBUS_PROTOCOL.RTU Then
             Me._expectedLen = 8
         ElseIf Me._modbusProtocol = Constants.MODBUS_PROTOCOL.TCP Then
-            Me._expectedLen = 8 - 2
+            Me._expectedLen = 8 + 4
         End If
     End Sub
 
@@ -903,10 +903,9 @@ Public Class ProtocolModbus
     End Function
 
     ''' <summary>
-    ''' The return type is Byte, so only expected lengths from 0 to 255 fit. Larger values, such as
-    ''' 309 from create23 with 75 measures, overflow on conversion.
+    ''' Integer, so lengths above 255 such as 309 from create23 with 75 measures fit.
     ''' </summary>
-    Public Function getExpectedLen() As Byte
+    Public Function getExpectedLen() As Integer
         Return Me._expectedLen
     End Function
 
