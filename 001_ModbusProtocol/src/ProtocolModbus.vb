@@ -176,7 +176,7 @@ Public Class ProtocolModbus
     End Property
 
     ''' <summary>
-    ''' The offsets point at the first byte after the function code in each framing; 48 and 50 are
+    ''' The offsets point at the low byte of the first data register in each framing; 48 and 50 are
     ''' the ASCII codes of '0' and '2'. Any out-of-range index returns False.
     ''' </summary>
     Public ReadOnly Property Is21F7_02() As Boolean
