@@ -10,7 +10,11 @@ Imports QuavaTo.ChannelClass
 Partial Public Class ChannelClass
 
 #Region "FIELDS"
-    Private _channelInfo As Channel
+    Private ReadOnly Property _channelInfo As Channel
+        Get
+            Return _channel
+        End Get
+    End Property
 #End Region
 
 #Region "PROPERTIES"
@@ -150,6 +154,12 @@ Partial Public Class ChannelClass
                             loadLogOfflineBuiltInMemoryReadMeasures(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.PAR_AUTH_READ
                             loadParAuthRead(_requestQueueItem)
+                        Case QueueItem.ITEM_TYPE.PARAMETER_SETUP_TO_DEFAULT
+                            loadCommand(_requestQueueItem)
+                        Case QueueItem.ITEM_TYPE.CANCEL
+                            ' Ends the running request: the batch above is empty, so nothing is
+                            ' sent, and with interval 0 run drops it, so no polling goes on.
+                            _interval = 0
                         Case Else
 
                     End Select

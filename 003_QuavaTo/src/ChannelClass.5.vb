@@ -17,7 +17,7 @@ Partial Public Class ChannelClass
         Dim currentMoment As Long
 
         Dim lenByteRead As Integer = 0
-        Dim expectedLen As Byte
+        Dim expectedLen As Integer
         Dim i As Integer
         Dim ansP As ModbusProtocol.ProtocolModbus = Nothing
         ' bytesRead doubles as the outcome read at the end. It holds the size of the last chunk
