@@ -3,6 +3,11 @@ Option Explicit On
 
 Partial Public Class DataSetDriver
 
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class DRVEXPR_ModelloDataTable
 
         Private columnIdModello As Global.System.Data.DataColumn
@@ -681,6 +686,11 @@ Partial Public Class DataSetDriver
         End Function
     End Class
 
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class DRVEXPR_MisuraDataTable
 
         Private columnIdModelloMisura As Global.System.Data.DataColumn
@@ -1357,6 +1367,11 @@ Partial Public Class DataSetDriver
         End Function
     End Class
 
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
     Partial Public Class DRVEXPR_ParametroDataTable
 
         Public Sub New()
