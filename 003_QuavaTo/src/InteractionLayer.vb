@@ -143,9 +143,11 @@ Public Class InteractionLayer
     ''' <summary>The descriptions of the bits set in value, joined by ", "; Nothing without a list.</summary>
     Public Function getMenuParameterCkbDescriptions(idMenuParametroCkb As Long?, value As Long) As String
         If ParameterCkbEnumerator Is Nothing OrElse Not idMenuParametroCkb.HasValue Then Return Nothing
-        Return String.Join(", ", From e In ParameterCkbEnumerator.Values
-                                 Where e.IdMisuraEnumeratore = idMenuParametroCkb.Value AndAlso e.Valore < 64 AndAlso ((value >> CInt(e.Valore)) And 1L) = 1L
-                                 Select e.Descrizione)
+        Dim texts As New List(Of String)
+        For Each bit As MeasureEnumerator In ParameterCkbEnumerator.Values
+            If bit.IdMisuraEnumeratore = idMenuParametroCkb.Value AndAlso bit.Valore < 64 AndAlso ((value >> CInt(bit.Valore)) And 1L) = 1L Then texts.Add(bit.Descrizione)
+        Next
+        Return String.Join(", ", texts)
     End Function
 
     ''' <summary>Lists are keyed "id_value" (Model.selectMisuraEnumeratore); Nothing when absent.</summary>
