@@ -164,11 +164,12 @@ Public Class InteractionLayer
     End Function
 
     ''' <summary>
-    ''' Writes the setting (its Impostazioni row must exist) and, once written, keeps it in Settings.
+    ''' Writes the setting (its Impostazioni row must exist) and, once written, keeps it in Settings
+    ''' as Model.selectImpostazioni would read it back (no text: String.Empty).
     ''' </summary>
     Public Function saveSetting(id As Integer, valoreInt As Long?, valoreString As String) As Boolean
         Dim old As Setting = getSetting(id)
-        Dim setting As New Setting(id, If(old Is Nothing, String.Empty, old.Descrizione), valoreInt, valoreString)
+        Dim setting As New Setting(id, If(old Is Nothing, String.Empty, old.Descrizione), valoreInt, If(valoreString, String.Empty))
         If Model.saveImpostazione(setting) <= 0 Then Return False
         If Settings Is Nothing Then Settings = New Dictionary(Of Integer, Setting)
         Settings(id) = setting
@@ -177,7 +178,7 @@ Public Class InteractionLayer
 #End Region
 
 #Region "Start-up and exit"
-    ''' <summary>The name the program runs under (SWX or Xpress) and its version.</summary>
+    ''' <summary>The name the program runs under and its version, the caption of its message boxes.</summary>
     Public Sub setApplicationTitle()
         _applicationTitle = String.Format("{0} {1}", Process.GetCurrentProcess().ProcessName, Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString(3))
     End Sub
