@@ -5,8 +5,8 @@
 ''' </summary>
 Public Class InteractionLayerTests
 
-    Private Shared Function enumerator(ParamArray rows() As Object) As Dictionary(Of String, QuavaTo.MeasureEnumerator)
-        Dim list As New Dictionary(Of String, QuavaTo.MeasureEnumerator)
+    Private Shared Function enumerator(ParamArray rows() As Object) As System.Collections.Generic.Dictionary(Of String, QuavaTo.MeasureEnumerator)
+        Dim list As New System.Collections.Generic.Dictionary(Of String, QuavaTo.MeasureEnumerator)
         For i As Integer = 0 To rows.Length - 1 Step 3
             list.Add(String.Format("{0}_{1}", rows(i), rows(i + 1)), New QuavaTo.MeasureEnumerator(CLng(rows(i)), CLng(rows(i + 1)), CStr(rows(i + 2))))
         Next
@@ -15,7 +15,7 @@ Public Class InteractionLayerTests
 
     <Fact>
     Public Sub GetResource_GivesTheTextOfAPresentCodeAndTheCodeOfAMissingOne()
-        Dim layer As New QuavaTo.InteractionLayer With {.Resources = New Dictionary(Of String, String) From {{"954", "Pages"}}}
+        Dim layer As New QuavaTo.InteractionLayer With {.Resources = New System.Collections.Generic.Dictionary(Of String, String) From {{"954", "Pages"}}}
 
         Assert.Equal("Pages", layer.getResource("954"))
         Assert.Equal("955", layer.getResource("955"))
