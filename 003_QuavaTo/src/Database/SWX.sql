@@ -93,8 +93,11 @@ CREATE TABLE Utente (
 -- The application user; its culture picks the text column.
 INSERT INTO Utente (Username, Password, Email, Cultura) VALUES ('admin', 'admin', 'support@vendor.example', 'en');
 
--- Setting 5: date of the driver package last imported (dd/MM/yyyy), written by the driver import.
-INSERT INTO Impostazioni (IdImpostazione, Descrizione, ValoreInt, ValoreString) VALUES (5, 'Driver package date', NULL, NULL);
+-- Settings, only updated by the program: 1 = id of the last device used (ValoreInt), 5 = date of the driver
+-- package last imported (ValoreString, dd/MM/yyyy).
+INSERT INTO Impostazioni (IdImpostazione, Descrizione, ValoreInt, ValoreString) VALUES
+(1, 'Last device', NULL, NULL),
+(5, 'Driver package date', NULL, NULL);
 
 -- Drop-down lists. The ids are the values stored in Canale: baud rate, data bits, System.IO.Ports Parity
 -- and StopBits, ModbusProtocol.Constants.MODBUS_PROTOCOL (1 RTU, 2 ASCII, 3 TCP). Cultura lists the cultures.

@@ -52,7 +52,7 @@ CREATE TABLE DRVEXPR_PaginaIndicatore (
   MostraDescrizione INTEGER, MostraHiLow INTEGER, CustomDescrizione TEXT, CustomMax INTEGER,
   CustomMin INTEGER, Comando TEXT, Parametro TEXT, CustomUM TEXT, ColoreBackground TEXT, UrlImmagine TEXT,
   Larghezza INTEGER, Altezza INTEGER, ColoreForeground TEXT, DimensioneFont INTEGER, SpessoreBordo INTEGER,
-  CustomValoreNominale INTEGER, _Z_order INTEGER, IdLog INTEGER, IdCampoCalcolato INTEGER, IdGrafico INTEGER,
+  CustomValoreNominale INTEGER, [Z-order] INTEGER, IdLog INTEGER, IdCampoCalcolato INTEGER, IdGrafico INTEGER,
   GraficoIntervallo INTEGER, TipoArmoniche TEXT, Dimensione INTEGER, Trasparenza REAL, Url TEXT,
   Latitudine REAL, Longitudine REAL, Zoom INTEGER, IsDelta INTEGER, IdFont INTEGER, GraficoUM INTEGER,
   Passo REAL);
