@@ -450,4 +450,5 @@ INSERT INTO Dizionario2 (IdDizionario, Classe, en) VALUES
 ('20105', 'Risorsa', 'Keep the parameters already loaded?'),
 ('20106', 'Risorsa', 'Parameters changed and not sent will be lost. Continue?'),
 ('20107', 'Risorsa', 'Display'),
-('20108', 'Risorsa', 'Display');
+('20108', 'Risorsa', 'Display'),
+('20109', 'Risorsa', 'More than one CX01 adapter found: the first one is used.');
