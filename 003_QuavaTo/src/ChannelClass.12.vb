@@ -10,9 +10,10 @@ Partial Public Class ChannelClass
     ''' <summary>
     ''' Sends the batch in list order over the open link and reads each answer into its Message.
     ''' A message gets up to attempts tries; the model check that loadKeepAliveToCheckModel puts at
-    ''' the head also gets the tries IsRetryAttemptsToCheckModelNeeded allows. A SYNC read counts
-    ''' as answered only once 0x21F7 reads 2. Returns False when a send fails or a message stays
-    ''' unanswered. A close requested while sending sets _toExit and ends the batch.
+    ''' the head also gets the tries IsRetryAttemptsToCheckModelNeeded allows. A read of the log
+    ''' index (LOG_OFFLINE_READ_INDEX, 0x21F7) counts as answered only once it reads 2. Returns
+    ''' False when a send fails or a message stays unanswered. A close requested while sending sets
+    ''' _toExit and ends the batch.
     ''' </summary>
     Private Function sendMessages(ByVal attempts As Integer) As Boolean
         Dim messages As List(Of Message) = _messages
@@ -33,7 +34,7 @@ Partial Public Class ChannelClass
             End If
             ' The marker after a reboot write: the device is restarting, so the link is closed here
             ' with the reason the loader recorded.
-            If msg.SpecialType = Message.SPECIAL_TYPE.CLOSE_CONNECTION OrElse msg.SpecialType = Message.SPECIAL_TYPE.REBOOT_COMPLETED Then
+            If msg.SpecialType = Message.SPECIAL_TYPE.CLOSE_CONNECTION Then
                 closeConnection(False)
                 Exit For
             End If
@@ -50,7 +51,7 @@ Partial Public Class ChannelClass
                     Case Else
                         If Not msg.WaitAnswer Then
                             answered = True
-                        ElseIf receiveMessage(msg) AndAlso (msg.SpecialType <> Message.SPECIAL_TYPE.SYNC OrElse msg.AnswerP.Is21F7_02) Then
+                        ElseIf receiveMessage(msg) AndAlso (msg.SpecialType <> Message.SPECIAL_TYPE.LOG_OFFLINE_READ_INDEX OrElse msg.AnswerP.Is21F7_02) Then
                             answered = True
                         Else
                             _errorOnReceivingMessages = True
@@ -176,19 +177,19 @@ Partial Public Class ChannelClass
     Private Sub loadParametersWrite(ByVal parameters As ObservableCollection(Of Parameter))
         Dim msg As Message
         Dim protocol As ProtocolModbus
-        Dim isFirstAnalisys As Boolean = True
+        Dim isFirstModem As Boolean = True
 
         For Each param As Parameter In parameters
             If Not param.IsChanged OrElse param.IndirizzoModbus Is Nothing Then Continue For
 
             Dim address As Integer = Convert.ToInt32(param.IndirizzoModbus, 16)
             Dim length As Integer = param.Lunghezza
-            Dim algorithmP As Constants.PARAMETER_ALGORITHM = Constants.PARAMETER_ALGORITHM.Numeric
+            Dim algorithmP As ModbusProtocol.Constants.PARAMETER_ALGORITHM = ModbusProtocol.Constants.PARAMETER_ALGORITHM.DIRECT
 
             If param.Gruppo = 1 Then
-                algorithmP = Constants.PARAMETER_ALGORITHM.Analisys
-                If isFirstAnalisys Then
-                    isFirstAnalisys = False
+                algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM
+                If isFirstModem Then
+                    isFirstModem = False
                     For Each area As KeyValuePair(Of String, Long?) In {New KeyValuePair(Of String, Long?)(param.IndirizzoAbilitazioneAreaMemoriaModem, param.ValoreAbilitazioneAreaMemoriaModem),
                                                                         New KeyValuePair(Of String, Long?)(param.IndirizzoSelezioneAreaMemoriaModem, param.ValoreSelezioneAreaMemoriaModem)}
                         msg = New Message
@@ -201,7 +202,7 @@ Partial Public Class ChannelClass
                     Next
                 End If
             ElseIf Not String.IsNullOrEmpty(param.IndirizzoModbusParametro) Then
-                algorithmP = Constants.PARAMETER_ALGORITHM.Menu
+                algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.WITH_MODBUS_ADDRESS
                 address = Convert.ToInt32(param.IndirizzoModbusParametro, 16)
                 msg = New Message
                 msg.ParameterAlgo = algorithmP

@@ -115,7 +115,7 @@ Partial Public Class ChannelClass
                         ' The modem branch opens the port itself from the channel settings when
                         ' none is open, because the hang-up needs a working port.
                         If _serialPort Is Nothing Then
-                            _serialPort = New Ports.SerialPort(_channel.Seriale, _channel.Velocita, _channel.Parita, _channel.Formato, _channel.StopBit)
+                            _serialPort = New IO.Ports.SerialPort(_channel.Seriale, _channel.Velocita, _channel.Parita, _channel.Formato, _channel.StopBit)
                             _serialPort.ReadTimeout = 60000
                             _serialPort.WriteTimeout = 60000
 

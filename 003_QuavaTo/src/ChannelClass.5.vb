@@ -685,7 +685,7 @@ Partial Public Class ChannelClass
                     If currentMessage.Precision IsNot Nothing Then
                         ' Math.Round with a digit count rounds midpoints to even: 0.125 at
                         ' Precision 2 gives 0.12.
-                        currentMessage.Value = Math.Round(currentMessage.Value, Integer.Parse(CInt(currentMessage.Precision)))
+                        currentMessage.Value = Math.Round(CDbl(currentMessage.Value), Integer.Parse(CInt(currentMessage.Precision)))
                     End If
                     currentMessage.AnswerP = ansP
                 End If
