@@ -313,6 +313,7 @@ Partial Public Class ChannelClass
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
                                 Case QueueItem.ITEM_TYPE.PARAMETER_SETUP_TO_DEFAULT
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
+                                    _answerQueueItem.Command = _requestQueueItem.Command
                                 Case QueueItem.ITEM_TYPE.STORAGE_WRITE
                                 Case QueueItem.ITEM_TYPE.FILE_TO_EEPROM_WRITE
                                 Case QueueItem.ITEM_TYPE.MODEL_WRITE
@@ -356,7 +357,8 @@ Partial Public Class ChannelClass
                                 Case QueueItem.ITEM_TYPE.WAVEFORM_READ_MULTI_ELEM
                                     _answerQueueItem.NumWaveFormToRead = _requestQueueItem.NumWaveFormToRead
                                     _answerQueueItem.ComplexMeasure = _requestQueueItem.ComplexMeasure
-                                Case QueueItem.ITEM_TYPE.WAVEFORM_READ_RMS
+                                Case QueueItem.ITEM_TYPE.WAVEFORM_READ_RMS, QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_BASE_ADDRESS_WAVEFORM,
+                                     QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_HEADER_DATE_WAVEFORM, QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_WAVEFORM
                                     _answerQueueItem.NumWaveFormToRead = _requestQueueItem.NumWaveFormToRead
                                     _answerQueueItem.BaseWaveFormAddress = _requestQueueItem.BaseWaveFormAddress
                                     _answerQueueItem.ComplexMeasure = _requestQueueItem.ComplexMeasure
@@ -365,7 +367,8 @@ Partial Public Class ChannelClass
                                 Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_WRITE
                                     _answerQueueItem.MeasuresOffline = _requestQueueItem.MeasuresOffline
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
-                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ
+                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ, QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS,
+                                     QueueItem.ITEM_TYPE.PARAMETER_WRITE_CHECK_PASSWORDS, QueueItem.ITEM_TYPE.PARAMETER_WRITE_ALL_CHECK_PASSWORDS
                                     _answerQueueItem.Measure = _requestQueueItem.Measure
                                     _answerQueueItem.Parameters = _requestQueueItem.Parameters
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
