@@ -208,7 +208,7 @@ Partial Public Class ViewModelTrend
                         serie.MarkerType = MarkerType.None
                         serie.CanTrackerInterpolatePoints = False
                         serie.Title = measName
-                        serie.Smooth = False
+                        serie.InterpolationAlgorithm = Nothing
                         serie.IsVisible = True
                         PlotModel.Series.Add(serie)
 

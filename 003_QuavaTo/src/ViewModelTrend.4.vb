@@ -302,8 +302,8 @@ Partial Public Class ViewModelTrend
                                     .AxislineColor = OxyColor.FromRgb(lineSerieColor.R, lineSerieColor.G, lineSerieColor.B),
                                     .IsAxisVisible = visibilityAxe,
                                     .MajorGridlineColor = .AxislineColor,
-                                    .MajorGridlineStyle = LineStyle.Hidden,
-                                    .MinorGridlineStyle = LineStyle.Hidden,
+                                    .MajorGridlineStyle = LineStyle.None,
+                                    .MinorGridlineStyle = LineStyle.None,
                                     .Title = elem.Key,
                                     .AxisTitleDistance = 1
                                 }
@@ -352,7 +352,7 @@ Partial Public Class ViewModelTrend
                         .MarkerType = MarkerType.None,
                         .CanTrackerInterpolatePoints = False,
                         .Title = m.DescrizioneBreve,
-                        .Smooth = False,
+                        .InterpolationAlgorithm = Nothing,
                         .IsVisible = DirectCast(m.Tag, TrendGraphSettings).IsLineVisible
                     }
                     PlotModel.Series.Add(lineSerie)

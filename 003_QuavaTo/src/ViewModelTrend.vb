@@ -17,6 +17,10 @@ Imports System.Collections.Concurrent
 Partial Public Class ViewModelTrend
     Inherits BaseViewModel
     Private Const NO_UM As String = "No UM"
+    ' Keys of the plot axes; X is the key given to the date axis.
+    Private NotInheritable Class OXY_PLOT_AXES_NAME
+        Public Const X As String = "xAxis"
+    End Class
 
     Private _plotModel As PlotModel
 

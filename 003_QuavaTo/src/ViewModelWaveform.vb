@@ -287,7 +287,7 @@ Public Class ViewModelWaveform
                                                                                             .MarkerSize = 3, _
                                                                                             .MinimumSegmentLength = 2, _
                                                                                             .MarkerStroke = OxyPlot.OxyColor.FromAColor(0, OxyPlot.OxyColors.Black), _
-                                                                                            .Smooth = False}
+                                                                                            .InterpolationAlgorithm = Nothing}
 
             series.Points.AddRange(points)
 
