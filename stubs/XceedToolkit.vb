@@ -190,6 +190,7 @@ Namespace Xceed.Wpf.Toolkit
 
         ''' <summary>Whether text fits the mask so far (complete = all of it).</summary>
         Private Function Fits(ByVal text As String, ByVal complete As Boolean) As Boolean
+            If String.IsNullOrEmpty(Mask) Then Return True
             If text.Length > Mask.Length OrElse (complete AndAlso text.Length <> Mask.Length) Then Return False
             For i = 0 To text.Length - 1
                 If If(Mask(i) = "0"c, Not Char.IsDigit(text(i)), text(i) <> Mask(i)) Then Return False
@@ -198,18 +199,15 @@ Namespace Xceed.Wpf.Toolkit
         End Function
 
         Protected Overrides Sub OnPreviewTextInput(ByVal e As TextCompositionEventArgs)
-            Dim proposed = Text.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, e.Text)
-            ' A typed digit where the mask has a literal next gets the literal put before it.
-            If e.Text.Length = 1 AndAlso SelectionStart < Mask.Length AndAlso Mask(SelectionStart) <> "0"c AndAlso SelectionStart = Text.Length Then
-                proposed = Text & Mask(SelectionStart) & e.Text
-                If Fits(proposed, False) Then
-                    Text = proposed
-                    CaretIndex = Text.Length
-                    e.Handled = True
-                    Return
-                End If
+            ' Typed at the end where the mask has a literal next, a character that does not fit there
+            ' gets the literal put before it.
+            If SelectionStart = Text.Length AndAlso Text.Length < Mask.Length AndAlso Mask(Text.Length) <> "0"c AndAlso Not Fits(Text & e.Text, False) AndAlso Fits(Text & Mask(Text.Length) & e.Text, False) Then
+                Text = Text & Mask(Text.Length) & e.Text
+                CaretIndex = Text.Length
+                e.Handled = True
+                Return
             End If
-            If Not Fits(proposed, False) Then e.Handled = True
+            If Not Fits(Text.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, e.Text), False) Then e.Handled = True
             MyBase.OnPreviewTextInput(e)
         End Sub
 
