@@ -1,6 +1,5 @@
 ' Stand-in for the Xceed.Wpf.Toolkit package (Extended WPF Toolkit, not served): the controls and
 ' members the views and view models use, as small controls built on plain WPF ones.
-Imports System.Windows.Controls.Primitives
 Imports System.Windows.Markup
 
 Namespace Xceed.Wpf.Toolkit
