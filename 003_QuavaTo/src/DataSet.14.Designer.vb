@@ -601,7 +601,7 @@ Partial Public Class DataSet
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub AddParametroEnumeratoreRow(ByVal row As ParametroEnumeratoreRow)
+        Public Overloads Sub AddParametroEnumeratoreRow(ByVal row As ParametroEnumeratoreRow)
             Me.Rows.Add(row)
         End Sub
         

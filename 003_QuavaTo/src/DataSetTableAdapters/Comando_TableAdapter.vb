@@ -832,7 +832,7 @@ Namespace DataSetTableAdapters
             ' The connection string comes from the application settings. The connection is created
             ' here but not opened; each command opens it only when it needs it.
             Me._connection = New Global.System.Data.SQLite.SQLiteConnection()
-            Me._connection.ConnectionString = My.MySettings.Default.QuavaToConnectionString
+            Me._connection.ConnectionString = Global.QuavaTo.MySettings.Default.QuavaToConnectionString
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
