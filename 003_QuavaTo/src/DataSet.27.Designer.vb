@@ -15,7 +15,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.ComandoRebootColumn) = value
             End Set
         End Property
-
         Public Property ValoreReboot() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.ValoreRebootColumn),Long)
@@ -26,7 +25,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.ValoreRebootColumn) = value
             End Set
         End Property
-
         Public Property EventiLength() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.EventiLengthColumn),String)
@@ -37,7 +35,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.EventiLengthColumn) = value
             End Set
         End Property
-
         Public Property EventiMax() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.EventiMaxColumn),String)
@@ -48,7 +45,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.EventiMaxColumn) = value
             End Set
         End Property
-
         Public Property IdComandoResetEventi() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.IdComandoResetEventiColumn),Long)
@@ -59,7 +55,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.IdComandoResetEventiColumn) = value
             End Set
         End Property
-
         Public Property Codice() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.CodiceColumn),String)
@@ -70,7 +65,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.CodiceColumn) = value
             End Set
         End Property
-
         Public Property CodiceModello() As String
             Get
                 Return CType(Me(Me.tableDispositivo_CRUD.CodiceModelloColumn),String)
@@ -79,7 +73,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.CodiceModelloColumn) = value
             End Set
         End Property
-
         Public Property FwUpdateParametri() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.FwUpdateParametriColumn),String)
@@ -90,7 +83,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.FwUpdateParametriColumn) = value
             End Set
         End Property
-
         Public Property IndirizzoMemoriaConfigurazione() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.IndirizzoMemoriaConfigurazioneColumn),String)
@@ -101,7 +93,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.IndirizzoMemoriaConfigurazioneColumn) = value
             End Set
         End Property
-
         Public Property PswEn() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.PswEnColumn),String)
@@ -112,7 +103,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.PswEnColumn) = value
             End Set
         End Property
-
         Public Property PswUser() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.PswUserColumn),String)
@@ -123,7 +113,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.PswUserColumn) = value
             End Set
         End Property
-
         Public Property PswAdv() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.PswAdvColumn),String)
@@ -134,7 +123,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.PswAdvColumn) = value
             End Set
         End Property
-
         Public Property CCPosPayload() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.CCPosPayloadColumn),Long)
@@ -145,7 +133,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.CCPosPayloadColumn) = value
             End Set
         End Property
-
         Public Property FCPosPayload() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.FCPosPayloadColumn),Long)
@@ -156,7 +143,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.FCPosPayloadColumn) = value
             End Set
         End Property
-
         Public Property CustomerCode() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.CustomerCodeColumn),Long)
@@ -167,7 +153,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.CustomerCodeColumn) = value
             End Set
         End Property
-
         Public Property CodiceFamiglia() As Long
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.CodiceFamigliaColumn),Long)
@@ -178,7 +163,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.CodiceFamigliaColumn) = value
             End Set
         End Property
-
         Public Property IdModelloMisuraParAuth() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivo_CRUD.IdModelloMisuraParAuthColumn),String)
@@ -189,143 +173,108 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivo_CRUD.IdModelloMisuraParAuthColumn) = value
             End Set
         End Property
-
         Public Function IsV_MaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.V_MaxColumn)
         End Function
-
         Public Function IsV_NVNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.V_NVColumn)
         End Function
-
         Public Function IsA_MaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.A_MaxColumn)
         End Function
-
         Public Function IsA_NVNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.A_NVColumn)
         End Function
-
         Public Function IsW_MaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.W_MaxColumn)
         End Function
-
         Public Function IsW_NVNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.W_NVColumn)
         End Function
-
         Public Function IsKVA_MaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.KVA_MaxColumn)
         End Function
-
         Public Function IsKVA_NVNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.KVA_NVColumn)
         End Function
-
         Public Function IsKVAR_MaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.KVAR_MaxColumn)
         End Function
-
         Public Function IsKVAR_NVNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.KVAR_NVColumn)
         End Function
-
         Public Function IsIdModelloRealeNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.IdModelloRealeColumn)
         End Function
-
         Public Function IsContatoriEventiNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.ContatoriEventiColumn)
         End Function
-
         Public Function IsAllarmeNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.AllarmeColumn)
         End Function
-
         Public Function IsNumeroEventiNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.NumeroEventiColumn)
         End Function
-
         Public Function IsNumeroEventiDaScaricareNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.NumeroEventiDaScaricareColumn)
         End Function
-
         Public Function IsFunzioneLetturaNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.FunzioneLetturaColumn)
         End Function
-
         Public Function IsPuntatoreEventiNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.PuntatoreEventiColumn)
         End Function
-
         Public Function IsModelloContatoriEventiNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.ModelloContatoriEventiColumn)
         End Function
-
         Public Function IsComandoRebootNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.ComandoRebootColumn)
         End Function
-
         Public Function IsValoreRebootNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.ValoreRebootColumn)
         End Function
-
         Public Function IsEventiLengthNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.EventiLengthColumn)
         End Function
-
         Public Function IsEventiMaxNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.EventiMaxColumn)
         End Function
-
         Public Function IsIdComandoResetEventiNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.IdComandoResetEventiColumn)
         End Function
-
         Public Function IsCodiceNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.CodiceColumn)
         End Function
-
         Public Function IsFwUpdateParametriNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.FwUpdateParametriColumn)
         End Function
-
         Public Function IsIndirizzoMemoriaConfigurazioneNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.IndirizzoMemoriaConfigurazioneColumn)
         End Function
-
         Public Function IsPswEnNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.PswEnColumn)
         End Function
-
         Public Function IsPswUserNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.PswUserColumn)
         End Function
-
         Public Function IsPswAdvNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.PswAdvColumn)
         End Function
-
         Public Function IsCCPosPayloadNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.CCPosPayloadColumn)
         End Function
-
         Public Function IsFCPosPayloadNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.FCPosPayloadColumn)
         End Function
-
         Public Function IsCustomerCodeNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.CustomerCodeColumn)
         End Function
-
         Public Function IsCodiceFamigliaNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.CodiceFamigliaColumn)
         End Function
-
         Public Function IsIdModelloMisuraParAuthNull() As Boolean
             Return Me.IsNull(Me.tableDispositivo_CRUD.IdModelloMisuraParAuthColumn)
         End Function
-
     End Class
 
     Partial Public Class Grafico_CRUDRow
@@ -346,7 +295,6 @@ Partial Public Class DataSet
                 Me(Me.tableGrafico_CRUD.IdGraficoColumn) = value
             End Set
         End Property
-
         Public Property IdDispositivo() As Long
             Get
                 Return CType(Me(Me.tableGrafico_CRUD.IdDispositivoColumn),Long)
@@ -355,7 +303,6 @@ Partial Public Class DataSet
                 Me(Me.tableGrafico_CRUD.IdDispositivoColumn) = value
             End Set
         End Property
-
         Public Property Descrizione() As String
             Get
                 Return CType(Me(Me.tableGrafico_CRUD.DescrizioneColumn),String)
@@ -364,7 +311,6 @@ Partial Public Class DataSet
                 Me(Me.tableGrafico_CRUD.DescrizioneColumn) = value
             End Set
         End Property
-
         Public Property DescrizioneDispositivo() As String
             Get
                 Return CType(Me(Me.tableGrafico_CRUD.DescrizioneDispositivoColumn),String)
@@ -373,7 +319,6 @@ Partial Public Class DataSet
                 Me(Me.tableGrafico_CRUD.DescrizioneDispositivoColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class GraficoMisura_CRUDRow
@@ -394,7 +339,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.IdGraficoColumn) = value
             End Set
         End Property
-
         Public Property IdMisura() As Long
             Get
                 Return CType(Me(Me.tableGraficoMisura_CRUD.IdMisuraColumn),Long)
@@ -403,7 +347,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.IdMisuraColumn) = value
             End Set
         End Property
-
         Public Property Min() As Long
             Get
                 Try : Return CType(Me(Me.tableGraficoMisura_CRUD.MinColumn),Long)
@@ -414,7 +357,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.MinColumn) = value
             End Set
         End Property
-
         Public Property Max() As Long
             Get
                 Try : Return CType(Me(Me.tableGraficoMisura_CRUD.MaxColumn),Long)
@@ -425,7 +367,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.MaxColumn) = value
             End Set
         End Property
-
         Public Property Colore() As String
             Get
                 Try : Return CType(Me(Me.tableGraficoMisura_CRUD.ColoreColumn),String)
@@ -436,7 +377,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.ColoreColumn) = value
             End Set
         End Property
-
         Public Property Zorder() As Long
             Get
                 Try : Return CType(Me(Me.tableGraficoMisura_CRUD.ZorderColumn),Long)
@@ -447,7 +387,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.ZorderColumn) = value
             End Set
         End Property
-
         Public Property MisuraDescrizione() As String
             Get
                 Return CType(Me(Me.tableGraficoMisura_CRUD.MisuraDescrizioneColumn),String)
@@ -456,7 +395,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.MisuraDescrizioneColumn) = value
             End Set
         End Property
-
         Public Property UM() As String
             Get
                 Return CType(Me(Me.tableGraficoMisura_CRUD.UMColumn),String)
@@ -465,7 +403,6 @@ Partial Public Class DataSet
                 Me(Me.tableGraficoMisura_CRUD.UMColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class MenuParametroRow
@@ -485,7 +422,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.IdFamigliaColumn) = value
             End Set
         End Property
-
         Public Property CodiceModello() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.CodiceModelloColumn),String)
@@ -496,7 +432,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.CodiceModelloColumn) = value
             End Set
         End Property
-
         Public Property IdModello() As Long
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.IdModelloColumn),Long)
@@ -507,7 +442,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.IdModelloColumn) = value
             End Set
         End Property
-
         Public Property Codice() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.CodiceColumn),String)
@@ -518,7 +452,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.CodiceColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.itColumn),String)
@@ -529,7 +462,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.enColumn),String)
@@ -540,7 +472,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.frColumn),String)
@@ -551,7 +482,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.plColumn),String)
@@ -562,7 +492,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.esColumn),String)
@@ -573,7 +502,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.ruColumn),String)
@@ -584,7 +512,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.ruColumn) = value
             End Set
         End Property
-
         Public Property vi() As String
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.viColumn),String)
@@ -595,7 +522,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.viColumn) = value
             End Set
         End Property
-
         Public Property Gruppo() As Long
             Get
                 Try : Return CType(Me(Me.tableMenuParametro.GruppoColumn),Long)
@@ -606,7 +532,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.GruppoColumn) = value
             End Set
         End Property
-
         Public Property Id() As String
             Get
                 Return CType(Me(Me.tableMenuParametro.IdColumn),String)
@@ -615,11 +540,9 @@ Partial Public Class DataSet
                 Me(Me.tableMenuParametro.IdColumn) = value
             End Set
         End Property
-
         Public Function IsIdFamigliaNull() As Boolean
             Return Me.IsNull(Me.tableMenuParametro.IdFamigliaColumn)
         End Function
-
     End Class
 
     Partial Public Class ModelloRow
@@ -634,7 +557,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.PswUserColumn) = value
             End Set
         End Property
-
         Public Property PswAdv() As String
             Get
                 Try : Return CType(Me(Me.tableModello.PswAdvColumn),String)
@@ -645,7 +567,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.PswAdvColumn) = value
             End Set
         End Property
-
         Public Property CCPosPayload() As Long
             Get
                 Try : Return CType(Me(Me.tableModello.CCPosPayloadColumn),Long)
@@ -656,7 +577,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.CCPosPayloadColumn) = value
             End Set
         End Property
-
         Public Property FCPosPayload() As Long
             Get
                 Try : Return CType(Me(Me.tableModello.FCPosPayloadColumn),Long)
@@ -667,7 +587,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.FCPosPayloadColumn) = value
             End Set
         End Property
-
         Public Property CustomerCode() As Long
             Get
                 Try : Return CType(Me(Me.tableModello.CustomerCodeColumn),Long)
@@ -678,7 +597,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.CustomerCodeColumn) = value
             End Set
         End Property
-
         Public Property CodiceFamiglia() As Long
             Get
                 Try : Return CType(Me(Me.tableModello.CodiceFamigliaColumn),Long)
@@ -689,7 +607,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.CodiceFamigliaColumn) = value
             End Set
         End Property
-
         Public Property NomeFamiglia() As String
             Get
                 Return CType(Me(Me.tableModello.NomeFamigliaColumn),String)
@@ -698,7 +615,6 @@ Partial Public Class DataSet
                 Me(Me.tableModello.NomeFamigliaColumn) = value
             End Set
         End Property
-
         Public Property IdModelloMisuraParAuth() As String
             Get
                 Try : Return CType(Me(Me.tableModello.IdModelloMisuraParAuthColumn),String)
@@ -709,107 +625,81 @@ Partial Public Class DataSet
                 Me(Me.tableModello.IdModelloMisuraParAuthColumn) = value
             End Set
         End Property
-
         Public Function IsPuntatoreEventiNull() As Boolean
             Return Me.IsNull(Me.tableModello.PuntatoreEventiColumn)
         End Function
-
         Public Function IsContatoriEventiNull() As Boolean
             Return Me.IsNull(Me.tableModello.ContatoriEventiColumn)
         End Function
-
         Public Function IsComandoRebootNull() As Boolean
             Return Me.IsNull(Me.tableModello.ComandoRebootColumn)
         End Function
-
         Public Function IsValoreRebootNull() As Boolean
             Return Me.IsNull(Me.tableModello.ValoreRebootColumn)
         End Function
-
         Public Function IsCodiceNull() As Boolean
             Return Me.IsNull(Me.tableModello.CodiceColumn)
         End Function
-
         Public Function IsFunzioneLetturaNull() As Boolean
             Return Me.IsNull(Me.tableModello.FunzioneLetturaColumn)
         End Function
-
         Public Function IsEventiMaxNull() As Boolean
             Return Me.IsNull(Me.tableModello.EventiMaxColumn)
         End Function
-
         Public Function IsEventiLengthNull() As Boolean
             Return Me.IsNull(Me.tableModello.EventiLengthColumn)
         End Function
-
         Public Function IsIdComandoResetEventiNull() As Boolean
             Return Me.IsNull(Me.tableModello.IdComandoResetEventiColumn)
         End Function
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tableModello.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tableModello.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tableModello.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tableModello.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tableModello.viColumn)
         End Function
-
         Public Function IsFwUpdateParametriNull() As Boolean
             Return Me.IsNull(Me.tableModello.FwUpdateParametriColumn)
         End Function
-
         Public Function IsIdTabellaConfigurazioneNull() As Boolean
             Return Me.IsNull(Me.tableModello.IdTabellaConfigurazioneColumn)
         End Function
-
         Public Function IsIndirizzoMemoriaConfigurazioneNull() As Boolean
             Return Me.IsNull(Me.tableModello.IndirizzoMemoriaConfigurazioneColumn)
         End Function
-
         Public Function IsPswEnNull() As Boolean
             Return Me.IsNull(Me.tableModello.PswEnColumn)
         End Function
-
         Public Function IsPswUserNull() As Boolean
             Return Me.IsNull(Me.tableModello.PswUserColumn)
         End Function
-
         Public Function IsPswAdvNull() As Boolean
             Return Me.IsNull(Me.tableModello.PswAdvColumn)
         End Function
-
         Public Function IsCCPosPayloadNull() As Boolean
             Return Me.IsNull(Me.tableModello.CCPosPayloadColumn)
         End Function
-
         Public Function IsFCPosPayloadNull() As Boolean
             Return Me.IsNull(Me.tableModello.FCPosPayloadColumn)
         End Function
-
         Public Function IsCustomerCodeNull() As Boolean
             Return Me.IsNull(Me.tableModello.CustomerCodeColumn)
         End Function
-
         Public Function IsCodiceFamigliaNull() As Boolean
             Return Me.IsNull(Me.tableModello.CodiceFamigliaColumn)
         End Function
-
         Public Function IsIdModelloMisuraParAuthNull() As Boolean
             Return Me.IsNull(Me.tableModello.IdModelloMisuraParAuthColumn)
         End Function
-
     End Class
 
     Partial Public Class TabellaConfigurazioneRow
@@ -830,7 +720,6 @@ Partial Public Class DataSet
                 Me(Me.tableTabellaConfigurazione.IdTabellaConfigurazioneColumn) = value
             End Set
         End Property
-
         Public Property IdConfigurazione() As String
             Get
                 Return CType(Me(Me.tableTabellaConfigurazione.IdConfigurazioneColumn),String)
@@ -839,7 +728,6 @@ Partial Public Class DataSet
                 Me(Me.tableTabellaConfigurazione.IdConfigurazioneColumn) = value
             End Set
         End Property
-
         Public Property Len() As Long
             Get
                 Try : Return CType(Me(Me.tableTabellaConfigurazione.LenColumn),Long)
@@ -850,7 +738,6 @@ Partial Public Class DataSet
                 Me(Me.tableTabellaConfigurazione.LenColumn) = value
             End Set
         End Property
-
         Public Property IndirizzoModbus() As String
             Get
                 Try : Return CType(Me(Me.tableTabellaConfigurazione.IndirizzoModbusColumn),String)
@@ -861,7 +748,6 @@ Partial Public Class DataSet
                 Me(Me.tableTabellaConfigurazione.IndirizzoModbusColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class ComandoRow
@@ -882,7 +768,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdModelloComandoColumn) = value
             End Set
         End Property
-
         Public Property IdFamiglia() As Long
             Get
                 Try : Return CType(Me(Me.tableComando.IdFamigliaColumn),Long)
@@ -893,7 +778,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdFamigliaColumn) = value
             End Set
         End Property
-
         Public Property CodiceModello() As String
             Get
                 Try : Return CType(Me(Me.tableComando.CodiceModelloColumn),String)
@@ -904,7 +788,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.CodiceModelloColumn) = value
             End Set
         End Property
-
         Public Property IdModello() As Long
             Get
                 Try : Return CType(Me(Me.tableComando.IdModelloColumn),Long)
@@ -915,7 +798,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdModelloColumn) = value
             End Set
         End Property
-
         Public Property IdComando() As Long
             Get
                 Return CType(Me(Me.tableComando.IdComandoColumn),Long)
@@ -924,7 +806,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdComandoColumn) = value
             End Set
         End Property
-
         Public Property IdIndirizzoComando() As Long
             Get
                 Return CType(Me(Me.tableComando.IdIndirizzoComandoColumn),Long)
@@ -933,7 +814,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdIndirizzoComandoColumn) = value
             End Set
         End Property
-
         Public Property IndirizzoModbus() As String
             Get
                 Return CType(Me(Me.tableComando.IndirizzoModbusColumn),String)
@@ -942,7 +822,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IndirizzoModbusColumn) = value
             End Set
         End Property
-
         Public Property Valore() As Long
             Get
                 Return CType(Me(Me.tableComando.ValoreColumn),Long)
@@ -951,7 +830,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.ValoreColumn) = value
             End Set
         End Property
-
         Public Property IdDizionario() As String
             Get
                 Return CType(Me(Me.tableComando.IdDizionarioColumn),String)
@@ -960,7 +838,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.IdDizionarioColumn) = value
             End Set
         End Property
-
         Public Property Classe() As String
             Get
                 Return CType(Me(Me.tableComando.ClasseColumn),String)
@@ -969,7 +846,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.ClasseColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableComando.itColumn),String)
@@ -978,7 +854,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableComando.enColumn),String)
@@ -987,7 +862,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Try : Return CType(Me(Me.tableComando.frColumn),String)
@@ -998,7 +872,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Try : Return CType(Me(Me.tableComando.plColumn),String)
@@ -1009,7 +882,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Try : Return CType(Me(Me.tableComando.esColumn),String)
@@ -1020,7 +892,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Try : Return CType(Me(Me.tableComando.ruColumn),String)
@@ -1031,7 +902,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.ruColumn) = value
             End Set
         End Property
-
         Public Property vi() As String
             Get
                 Try : Return CType(Me(Me.tableComando.viColumn),String)
@@ -1042,7 +912,6 @@ Partial Public Class DataSet
                 Me(Me.tableComando.viColumn) = value
             End Set
         End Property
-
         Public Property Psw() As Long
             Get
                 Try : Return CType(Me(Me.tableComando.PswColumn),Long)
@@ -1053,43 +922,33 @@ Partial Public Class DataSet
                 Me(Me.tableComando.PswColumn) = value
             End Set
         End Property
-
         Public Function IsIdFamigliaNull() As Boolean
             Return Me.IsNull(Me.tableComando.IdFamigliaColumn)
         End Function
-
         Public Function IsCodiceModelloNull() As Boolean
             Return Me.IsNull(Me.tableComando.CodiceModelloColumn)
         End Function
-
         Public Function IsIdModelloNull() As Boolean
             Return Me.IsNull(Me.tableComando.IdModelloColumn)
         End Function
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tableComando.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tableComando.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tableComando.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tableComando.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tableComando.viColumn)
         End Function
-
         Public Function IsPswNull() As Boolean
             Return Me.IsNull(Me.tableComando.PswColumn)
         End Function
-
     End Class
 
     Partial Public Class Dizionario2Row
@@ -1110,7 +969,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.IdDizionarioColumn) = value
             End Set
         End Property
-
         Public Property Classe() As String
             Get
                 Return CType(Me(Me.tableDizionario2.ClasseColumn),String)
@@ -1119,7 +977,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.ClasseColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableDizionario2.itColumn),String)
@@ -1128,7 +985,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableDizionario2.enColumn),String)
@@ -1137,7 +993,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Return CType(Me(Me.tableDizionario2.frColumn),String)
@@ -1146,7 +1001,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Return CType(Me(Me.tableDizionario2.plColumn),String)
@@ -1155,7 +1009,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Return CType(Me(Me.tableDizionario2.esColumn),String)
@@ -1164,7 +1017,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Return CType(Me(Me.tableDizionario2.ruColumn),String)
@@ -1173,7 +1025,6 @@ Partial Public Class DataSet
                 Me(Me.tableDizionario2.ruColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class ElencoRow
@@ -1194,7 +1045,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.IdElencoColumn) = value
             End Set
         End Property
-
         Public Property Classe() As String
             Get
                 Return CType(Me(Me.tableElenco.ClasseColumn),String)
@@ -1203,7 +1053,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.ClasseColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableElenco.itColumn),String)
@@ -1212,7 +1061,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableElenco.enColumn),String)
@@ -1221,7 +1069,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Return CType(Me(Me.tableElenco.frColumn),String)
@@ -1230,7 +1077,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Return CType(Me(Me.tableElenco.plColumn),String)
@@ -1239,7 +1085,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Return CType(Me(Me.tableElenco.esColumn),String)
@@ -1248,7 +1093,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Return CType(Me(Me.tableElenco.ruColumn),String)
@@ -1257,7 +1101,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.ruColumn) = value
             End Set
         End Property
-
         Public Property Posizione() As Integer
             Get
                 Return CType(Me(Me.tableElenco.PosizioneColumn),Integer)
@@ -1266,7 +1109,6 @@ Partial Public Class DataSet
                 Me(Me.tableElenco.PosizioneColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class MenuMisuraRow
@@ -1284,7 +1126,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.IdMenuMisuraColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableMenuMisura.itColumn),String)
@@ -1293,7 +1134,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableMenuMisura.enColumn),String)
@@ -1302,7 +1142,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Try : Return CType(Me(Me.tableMenuMisura.frColumn),String)
@@ -1313,7 +1152,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Try : Return CType(Me(Me.tableMenuMisura.plColumn),String)
@@ -1324,7 +1162,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Try : Return CType(Me(Me.tableMenuMisura.esColumn),String)
@@ -1335,7 +1172,6 @@ Partial Public Class DataSet
                 Me(Me.tableMenuMisura.esColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class MisuraRow
@@ -1348,7 +1184,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.enBreveColumn) = value
             End Set
         End Property
-
         Public Property frBreve() As String
             Get
                 Try : Return CType(Me(Me.tableMisura.frBreveColumn),String)
@@ -1359,7 +1194,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.frBreveColumn) = value
             End Set
         End Property
-
         Public Property plBreve() As String
             Get
                 Try : Return CType(Me(Me.tableMisura.plBreveColumn),String)
@@ -1370,7 +1204,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.plBreveColumn) = value
             End Set
         End Property
-
         Public Property esBreve() As String
             Get
                 Try : Return CType(Me(Me.tableMisura.esBreveColumn),String)
@@ -1381,7 +1214,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.esBreveColumn) = value
             End Set
         End Property
-
         Public Property ruBreve() As String
             Get
                 Try : Return CType(Me(Me.tableMisura.ruBreveColumn),String)
@@ -1392,7 +1224,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.ruBreveColumn) = value
             End Set
         End Property
-
         Public Property viBreve() As String
             Get
                 Try : Return CType(Me(Me.tableMisura.viBreveColumn),String)
@@ -1403,75 +1234,57 @@ Partial Public Class DataSet
                 Me(Me.tableMisura.viBreveColumn) = value
             End Set
         End Property
-
         Public Function IsIdFamigliaNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdFamigliaColumn)
         End Function
-
         Public Function IsCodiceModelloNull() As Boolean
             Return Me.IsNull(Me.tableMisura.CodiceModelloColumn)
         End Function
-
         Public Function IsIdModelloNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdModelloColumn)
         End Function
-
         Public Function IsFSIndicatoreNull() As Boolean
             Return Me.IsNull(Me.tableMisura.FSIndicatoreColumn)
         End Function
-
         Public Function IsTipoArmonicaNull() As Boolean
             Return Me.IsNull(Me.tableMisura.TipoArmonicaColumn)
         End Function
-
         Public Function IsFaseArmonicaNull() As Boolean
             Return Me.IsNull(Me.tableMisura.FaseArmonicaColumn)
         End Function
-
         Public Function IsIdMisuraMinNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdMisuraMinColumn)
         End Function
-
         Public Function IsIdMisuraMaxNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdMisuraMaxColumn)
         End Function
-
         Public Function IsIdMisuraAvgNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdMisuraAvgColumn)
         End Function
-
         Public Function IsFormatoNull() As Boolean
             Return Me.IsNull(Me.tableMisura.FormatoColumn)
         End Function
-
         Public Function IsIdMisuraEnumeratoreNull() As Boolean
             Return Me.IsNull(Me.tableMisura.IdMisuraEnumeratoreColumn)
         End Function
-
         Public Function IsPrecisioneNull() As Boolean
             Return Me.IsNull(Me.tableMisura.PrecisioneColumn)
         End Function
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tableMisura.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tableMisura.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tableMisura.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tableMisura.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tableMisura.viColumn)
         End Function
-
     End Class
 
     Partial Public Class MisuraEnumeratoreRow
@@ -1489,7 +1302,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.IdMisuraEnumeratoreColumn) = value
             End Set
         End Property
-
         Public Property Valore() As Long
             Get
                 Return CType(Me(Me.tableMisuraEnumeratore.ValoreColumn),Long)
@@ -1498,7 +1310,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.ValoreColumn) = value
             End Set
         End Property
-
         Public Property IdDizionario() As String
             Get
                 Return CType(Me(Me.tableMisuraEnumeratore.IdDizionarioColumn),String)
@@ -1507,7 +1318,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.IdDizionarioColumn) = value
             End Set
         End Property
-
         Public Property Classe() As String
             Get
                 Return CType(Me(Me.tableMisuraEnumeratore.ClasseColumn),String)
@@ -1516,7 +1326,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.ClasseColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableMisuraEnumeratore.itColumn),String)
@@ -1525,7 +1334,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableMisuraEnumeratore.enColumn),String)
@@ -1534,7 +1342,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Try : Return CType(Me(Me.tableMisuraEnumeratore.frColumn),String)
@@ -1545,7 +1352,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Try : Return CType(Me(Me.tableMisuraEnumeratore.plColumn),String)
@@ -1556,7 +1362,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Try : Return CType(Me(Me.tableMisuraEnumeratore.esColumn),String)
@@ -1567,7 +1372,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Try : Return CType(Me(Me.tableMisuraEnumeratore.ruColumn),String)
@@ -1578,7 +1382,6 @@ Partial Public Class DataSet
                 Me(Me.tableMisuraEnumeratore.ruColumn) = value
             End Set
         End Property
-
     End Class
 
     Partial Public Class ParametroRow
@@ -1586,43 +1389,33 @@ Partial Public Class DataSet
         Public Function IsIdParametroEnumeratoreNull() As Boolean
             Return Me.IsNull(Me.tableParametro.IdParametroEnumeratoreColumn)
         End Function
-
         Public Function IsScalaNull() As Boolean
             Return Me.IsNull(Me.tableParametro.ScalaColumn)
         End Function
-
         Public Function IsValoreMaxNull() As Boolean
             Return Me.IsNull(Me.tableParametro.ValoreMaxColumn)
         End Function
-
         Public Function IsIndirizzoNull() As Boolean
             Return Me.IsNull(Me.tableParametro.IndirizzoColumn)
         End Function
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tableParametro.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tableParametro.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tableParametro.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tableParametro.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tableParametro.viColumn)
         End Function
-
         Public Function IsPswNull() As Boolean
             Return Me.IsNull(Me.tableParametro.PswColumn)
         End Function
-
     End Class
 
     Partial Public Class ParametroEnumeratoreRow
@@ -1643,7 +1436,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.IdParametroEnumeratoreColumn) = value
             End Set
         End Property
-
         Public Property Valore() As Long
             Get
                 Return CType(Me(Me.tableParametroEnumeratore.ValoreColumn),Long)
@@ -1652,7 +1444,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.ValoreColumn) = value
             End Set
         End Property
-
         Public Property IdDizionario() As String
             Get
                 Return CType(Me(Me.tableParametroEnumeratore.IdDizionarioColumn),String)
@@ -1661,7 +1452,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.IdDizionarioColumn) = value
             End Set
         End Property
-
         Public Property Classe() As String
             Get
                 Return CType(Me(Me.tableParametroEnumeratore.ClasseColumn),String)
@@ -1670,7 +1460,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.ClasseColumn) = value
             End Set
         End Property
-
         Public Property it() As String
             Get
                 Return CType(Me(Me.tableParametroEnumeratore.itColumn),String)
@@ -1679,7 +1468,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.itColumn) = value
             End Set
         End Property
-
         Public Property en() As String
             Get
                 Return CType(Me(Me.tableParametroEnumeratore.enColumn),String)
@@ -1688,7 +1476,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.enColumn) = value
             End Set
         End Property
-
         Public Property fr() As String
             Get
                 Try : Return CType(Me(Me.tableParametroEnumeratore.frColumn),String)
@@ -1699,7 +1486,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.frColumn) = value
             End Set
         End Property
-
         Public Property pl() As String
             Get
                 Try : Return CType(Me(Me.tableParametroEnumeratore.plColumn),String)
@@ -1710,7 +1496,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.plColumn) = value
             End Set
         End Property
-
         Public Property es() As String
             Get
                 Try : Return CType(Me(Me.tableParametroEnumeratore.esColumn),String)
@@ -1721,7 +1506,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.esColumn) = value
             End Set
         End Property
-
         Public Property ru() As String
             Get
                 Try : Return CType(Me(Me.tableParametroEnumeratore.ruColumn),String)
@@ -1732,7 +1516,6 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.ruColumn) = value
             End Set
         End Property
-
         Public Property vi() As String
             Get
                 Try : Return CType(Me(Me.tableParametroEnumeratore.viColumn),String)
@@ -1743,27 +1526,21 @@ Partial Public Class DataSet
                 Me(Me.tableParametroEnumeratore.viColumn) = value
             End Set
         End Property
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tableParametroEnumeratore.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tableParametroEnumeratore.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tableParametroEnumeratore.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tableParametroEnumeratore.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tableParametroEnumeratore.viColumn)
         End Function
-
     End Class
 
     Partial Public Class ImpostazioniRow
@@ -1784,7 +1561,6 @@ Partial Public Class DataSet
                 Me(Me.tableImpostazioni.IdImpostazioneColumn) = value
             End Set
         End Property
-
         Public Property Descrizione() As String
             Get
                 Return CType(Me(Me.tableImpostazioni.DescrizioneColumn),String)
@@ -1793,7 +1569,6 @@ Partial Public Class DataSet
                 Me(Me.tableImpostazioni.DescrizioneColumn) = value
             End Set
         End Property
-
         Public Property ValoreInt() As Long
             Get
                 Try : Return CType(Me(Me.tableImpostazioni.ValoreIntColumn),Long)
@@ -1804,7 +1579,6 @@ Partial Public Class DataSet
                 Me(Me.tableImpostazioni.ValoreIntColumn) = value
             End Set
         End Property
-
         Public Property ValoreString() As String
             Get
                 Try : Return CType(Me(Me.tableImpostazioni.ValoreStringColumn),String)
@@ -1815,15 +1589,12 @@ Partial Public Class DataSet
                 Me(Me.tableImpostazioni.ValoreStringColumn) = value
             End Set
         End Property
-
         Public Function IsValoreIntNull() As Boolean
             Return Me.IsNull(Me.tableImpostazioni.ValoreIntColumn)
         End Function
-
         Public Function IsValoreStringNull() As Boolean
             Return Me.IsNull(Me.tableImpostazioni.ValoreStringColumn)
         End Function
-
     End Class
 
     Partial Public Class DispositivoFileProgettiRow
@@ -1844,7 +1615,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivoFileProgetti.IdDispositivoColumn) = value
             End Set
         End Property
-
         Public Property IdItemProgetto() As Long
             Get
                 Return CType(Me(Me.tableDispositivoFileProgetti.IdItemProgettoColumn),Long)
@@ -1853,7 +1623,6 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivoFileProgetti.IdItemProgettoColumn) = value
             End Set
         End Property
-
         Public Property NomeFile() As String
             Get
                 Try : Return CType(Me(Me.tableDispositivoFileProgetti.NomeFileColumn),String)
@@ -1864,11 +1633,9 @@ Partial Public Class DataSet
                 Me(Me.tableDispositivoFileProgetti.NomeFileColumn) = value
             End Set
         End Property
-
         Public Function IsNomeFileNull() As Boolean
             Return Me.IsNull(Me.tableDispositivoFileProgetti.NomeFileColumn)
         End Function
-
     End Class
 
     Partial Public Class PaginaIndicatoreRow
@@ -1886,7 +1653,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.IdColumn) = value
             End Set
         End Property
-
         Public Property IdScenario() As Long
             Get
                 Return CType(Me(Me.tablePaginaIndicatore.IdScenarioColumn),Long)
@@ -1895,7 +1661,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.IdScenarioColumn) = value
             End Set
         End Property
-
         Public Property NomeFamiglia() As String
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.NomeFamigliaColumn),String)
@@ -1906,7 +1671,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.NomeFamigliaColumn) = value
             End Set
         End Property
-
         Public Property CodiceModello() As String
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.CodiceModelloColumn),String)
@@ -1917,7 +1681,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.CodiceModelloColumn) = value
             End Set
         End Property
-
         Public Property IdModello() As Long
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.IdModelloColumn),Long)
@@ -1928,7 +1691,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.IdModelloColumn) = value
             End Set
         End Property
-
         Public Property Trasparenza() As Double
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.TrasparenzaColumn),Double)
@@ -1939,7 +1701,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.TrasparenzaColumn) = value
             End Set
         End Property
-
         Public Property Url() As String
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.UrlColumn),String)
@@ -1950,7 +1711,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.UrlColumn) = value
             End Set
         End Property
-
         Public Property Latitudine() As Double
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.LatitudineColumn),Double)
@@ -1961,7 +1721,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.LatitudineColumn) = value
             End Set
         End Property
-
         Public Property Longitudine() As Double
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.LongitudineColumn),Double)
@@ -1972,7 +1731,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.LongitudineColumn) = value
             End Set
         End Property
-
         Public Property Zoom() As Long
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.ZoomColumn),Long)
@@ -1983,7 +1741,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.ZoomColumn) = value
             End Set
         End Property
-
         Public Property IsDelta() As Long
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.IsDeltaColumn),Long)
@@ -1994,7 +1751,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.IsDeltaColumn) = value
             End Set
         End Property
-
         Public Property IdFont() As Long
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.IdFontColumn),Long)
@@ -2005,7 +1761,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.IdFontColumn) = value
             End Set
         End Property
-
         Public Property GraficoUM() As Long
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.GraficoUMColumn),Long)
@@ -2016,7 +1771,6 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.GraficoUMColumn) = value
             End Set
         End Property
-
         Public Property Passo() As Double
             Get
                 Try : Return CType(Me(Me.tablePaginaIndicatore.PassoColumn),Double)
@@ -2027,171 +1781,129 @@ Partial Public Class DataSet
                 Me(Me.tablePaginaIndicatore.PassoColumn) = value
             End Set
         End Property
-
         Public Function IsNomeFamigliaNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.NomeFamigliaColumn)
         End Function
-
         Public Function IsCodiceModelloNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CodiceModelloColumn)
         End Function
-
         Public Function IsIdModelloNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdModelloColumn)
         End Function
-
         Public Function IsfrNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.frColumn)
         End Function
-
         Public Function IsplNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.plColumn)
         End Function
-
         Public Function IsesNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.esColumn)
         End Function
-
         Public Function IsruNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ruColumn)
         End Function
-
         Public Function IsviNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.viColumn)
         End Function
-
         Public Function IsIdMisuraNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdMisuraColumn)
         End Function
-
         Public Function IsIdDispositivoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdDispositivoColumn)
         End Function
-
         Public Function IsXNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.XColumn)
         End Function
-
         Public Function IsYNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.YColumn)
         End Function
-
         Public Function IsMostraUDMNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.MostraUDMColumn)
         End Function
-
         Public Function IsMostraDescrizioneNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.MostraDescrizioneColumn)
         End Function
-
         Public Function IsMostraHiLowNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.MostraHiLowColumn)
         End Function
-
         Public Function IsCustomDescrizioneNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CustomDescrizioneColumn)
         End Function
-
         Public Function IsCustomMaxNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CustomMaxColumn)
         End Function
-
         Public Function IsCustomMinNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CustomMinColumn)
         End Function
-
         Public Function IsComandoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ComandoColumn)
         End Function
-
         Public Function IsParametroNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ParametroColumn)
         End Function
-
         Public Function IsCustomUMNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CustomUMColumn)
         End Function
-
         Public Function IsColoreBackgroundNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ColoreBackgroundColumn)
         End Function
-
         Public Function IsUrlImmagineNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.UrlImmagineColumn)
         End Function
-
         Public Function IsLarghezzaNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.LarghezzaColumn)
         End Function
-
         Public Function IsAltezzaNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.AltezzaColumn)
         End Function
-
         Public Function IsColoreForegroundNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ColoreForegroundColumn)
         End Function
-
         Public Function IsDimensioneFontNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.DimensioneFontColumn)
         End Function
-
         Public Function IsSpessoreBordoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.SpessoreBordoColumn)
         End Function
-
         Public Function IsCustomValoreNominaleNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.CustomValoreNominaleColumn)
         End Function
-
         Public Function IsIdLogNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdLogColumn)
         End Function
-
         Public Function IsIdCampoCalcolatoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdCampoCalcolatoColumn)
         End Function
-
         Public Function IsIdGraficoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdGraficoColumn)
         End Function
-
         Public Function IsGraficoIntervalloNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.GraficoIntervalloColumn)
         End Function
-
         Public Function IsTipoArmonicheNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.TipoArmonicheColumn)
         End Function
-
         Public Function IsUrlNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.UrlColumn)
         End Function
-
         Public Function IsLatitudineNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.LatitudineColumn)
         End Function
-
         Public Function IsLongitudineNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.LongitudineColumn)
         End Function
-
         Public Function IsZoomNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.ZoomColumn)
         End Function
-
         Public Function IsIdFontNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.IdFontColumn)
         End Function
-
         Public Function IsGraficoUMNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.GraficoUMColumn)
         End Function
-
         Public Function IsPassoNull() As Boolean
             Return Me.IsNull(Me.tablePaginaIndicatore.PassoColumn)
         End Function
-
     End Class
 
     Partial Public Class EnumeratoreImmagineRow
@@ -2212,7 +1924,6 @@ Partial Public Class DataSet
                 Me(Me.tableEnumeratoreImmagine.IdIndicatoreColumn) = value
             End Set
         End Property
-
         Public Property Value() As Long
             Get
                 Return CType(Me(Me.tableEnumeratoreImmagine.ValueColumn),Long)
@@ -2221,7 +1932,6 @@ Partial Public Class DataSet
                 Me(Me.tableEnumeratoreImmagine.ValueColumn) = value
             End Set
         End Property
-
         Public Property ImageUrl() As String
             Get
                 Return CType(Me(Me.tableEnumeratoreImmagine.ImageUrlColumn),String)
@@ -2230,7 +1940,6 @@ Partial Public Class DataSet
                 Me(Me.tableEnumeratoreImmagine.ImageUrlColumn) = value
             End Set
         End Property
-
         Public Property DescrizioneCustom() As String
             Get
                 Try : Return CType(Me(Me.tableEnumeratoreImmagine.DescrizioneCustomColumn),String)
@@ -2241,11 +1950,9 @@ Partial Public Class DataSet
                 Me(Me.tableEnumeratoreImmagine.DescrizioneCustomColumn) = value
             End Set
         End Property
-
         Public Function IsDescrizioneCustomNull() As Boolean
             Return Me.IsNull(Me.tableEnumeratoreImmagine.DescrizioneCustomColumn)
         End Function
-
     End Class
 
 End Class
