@@ -563,18 +563,15 @@ Partial Public Class BaseViewModel
     End Sub
 
     ''' <summary>
-    ''' The link is closed: nothing is awaited any more and the view forgets the port, socket and
-    ''' HID device. A close the user did not ask for is told in the message bar.
+    ''' The link is closed: nothing is awaited any more, the view forgets the port, socket and HID
+    ''' device, and the views bound to the device read its state again.
     ''' </summary>
     Private Sub manageDisconnect(reason As ChannelClass.CONNECTION_CLOSED_REASON)
+        _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {reason}")
         IsBusy = False
         _serialPort = Nothing
         _socket = Nothing
         _hidDevice = Nothing
-        If reason = ChannelClass.CONNECTION_CLOSED_REASON.CLOSED_BY_USER_OR_ON_ERROR AndAlso Not _isOperationCancelledByUser AndAlso
-           _channelClass IsNot Nothing AndAlso Not _channelClass.IsCloseConnectionRequestedOrOccurred Then
-            Message = $"[{DateTime.Now}] {Application.InteractionLayer.getResource("980")}"
-        End If
         RaisePropertyChanged("Device")
     End Sub
 
@@ -582,7 +579,7 @@ Partial Public Class BaseViewModel
     ''' More than one CX01 adapter is plugged in: the first one found is used, and the user is told.
     ''' </summary>
     Private Sub manageUsbMultiAdapterFound()
-        MessageBoxTop(Application.InteractionLayer.getResource("20092"), MessageBoxButton.OK, MessageBoxImage.Information)
+        MessageBoxTop(Application.InteractionLayer.getResource("20109"), MessageBoxButton.OK, MessageBoxImage.Information)
     End Sub
 
     ''' <summary>
