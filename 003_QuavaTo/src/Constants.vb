@@ -23,6 +23,18 @@ Public Class Constants
         LARGE
     End Enum
 
+    ''' <summary>
+    ''' Whether the password window changes the user's password (ON) or only asks for it (OFF).
+    ''' </summary>
+    Public Enum USER_CHANGE_PASSWORD As Byte
+        OFF
+        [ON]
+    End Enum
+
+    ' Receive buffer size: the largest Modbus frame, a TCP reply of 125 registers (7-byte header,
+    ' function, byte count, 250 data bytes = 259), within the 260-byte Modbus TCP frame limit.
+    Public Const MaxBufferLen As Integer = 260
+
     Public Const DATA_TABLE_LOG_NAME As String = "DataLogTable"
 
     Public Const FIRST_MENU_MODEM As Integer = 95

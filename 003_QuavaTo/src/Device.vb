@@ -1075,6 +1075,10 @@ Public Class Device
         End Set
     End Property
 
+    ' Hex Modbus addresses of the trend archive's index (4 registers) and record count (2 registers).
+    Public Property ArchiveTrendIndexAddress As String
+    Public Property ArchiveTrendCountAddress As String
+
     ''' <summary>
     ''' Ottiene la descrizione senza spazi
     ''' </summary>

@@ -6,6 +6,14 @@ Imports log4net
 
 Partial Public Class Model
 
+    ''' <summary>ModelloMisuraOffline.Tipo: the value a logged measure records.</summary>
+    Public Enum EnumTypeOfMeasure As Short
+        Istantaneo = 0
+        MedioPLC = 1
+        MassimoPLC = 2
+        MinimoPLC = 3
+    End Enum
+
     ''' <summary>
     ''' Looks up one offline measurement of the device's model by its index and type, with names in
     ''' the column named by culture. It returns Nothing when no row matches or when anything fails,

@@ -1,12 +1,12 @@
 ''' <summary>
-''' Runs each item in array order and stops at the first failure, whose message becomes
+''' Runs each item in list order and stops at the first failure, whose message becomes
 ''' errorMessage.
 ''' </summary>
 Public Class ValidationHandler
 
     Friend _log As log4net.ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
 
-    Public Property validationItems As IValidationItem()
+    Public Property validationItems As List(Of IValidationItem)
     Public ReadOnly Property validationResult As Boolean
         Get
             ' The result is computed once on first read; later reads return the cached value until
@@ -22,7 +22,7 @@ Public Class ValidationHandler
     Private _validationResult As Boolean?
 
     Sub New(validationItems As IValidationItem())
-        Me.validationItems = validationItems
+        Me.validationItems = If(validationItems Is Nothing, Nothing, New List(Of IValidationItem)(validationItems))
     End Sub
 
     Public Function revalidate() As Boolean

@@ -17,6 +17,10 @@ Public Class ValidationItemSingleValue
         IS_INTEGER
         NOT_ZERO
         VALID_EMAIL_ADDRESS
+        STRING_MIN_MAX_LENGTH
+        NUMERIC_RANGE
+        INTERVAL_LENGTH
+        MIN_MAX_ALLOW_EMPTY
     End Enum
 
     Public Enum eExtraParam
@@ -98,6 +102,14 @@ Public Class ValidationItemSingleValue
                 Return validate_notZero()
             Case eValidationType.VALID_EMAIL_ADDRESS
                 Return validate_emailAddress()
+            Case eValidationType.STRING_MIN_MAX_LENGTH, eValidationType.INTERVAL_LENGTH
+                ' Text length within MIN_VALUE..MAX_VALUE, as STRING_LENGTH.
+                Return validate_stringLength()
+            Case eValidationType.NUMERIC_RANGE
+                Return validate_integerRange()
+            Case eValidationType.MIN_MAX_ALLOW_EMPTY
+                ' Empty text passes; any other text must have a length within the bounds.
+                Return String.IsNullOrEmpty(Me.valueToValidate) OrElse validate_stringLength()
             Case Else
                 _log.Error(String.Format("{0} {1}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), "Unhandled validation type: " & validationType))
                 Return False

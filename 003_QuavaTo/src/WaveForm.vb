@@ -47,6 +47,13 @@ Public Class WaveForm
     ''' Nothing is raised when IndexOnda or DateOnda change, so bound views must refresh this
     ''' themselves.
     ''' </summary>
+    ''' <summary>The waveform's number on the device: the index it was created with.</summary>
+    Public ReadOnly Property NumWaveform As Integer
+        Get
+            Return _indexOnda
+        End Get
+    End Property
+
     Public ReadOnly Property DescrizioneOnda As String
         Get
             Return $"{_indexOnda.ToString()} - {_dateOnda.ToString("G")}"
