@@ -60,7 +60,7 @@ Partial Public Class ChannelClass
                     Select Case _requestQueueItem.Type
                         Case QueueItem.ITEM_TYPE.KEEP_ALIVE
                             loadKeepAlive(False)
-                        Case QueueItem.ITEM_TYPE.PAGE_MENU
+                        Case QueueItem.ITEM_TYPE.PAGE_LOAD_MENU
                             loadPageMenu(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.COMMAND,
                              QueueItem.ITEM_TYPE.COMMAND_EXTENDED
@@ -76,7 +76,7 @@ Partial Public Class ChannelClass
                             loadEventsClear(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.ALARMS_READ
                             loadAlarmsRead(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_CONFIGURATION_READ
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_CONFIGURATION
                             loadLogOfflineReadConfiguration()
                         Case QueueItem.ITEM_TYPE.LOG_OFFLINE_SETTING_READING
                             loadLogOfflineSettingReading(_requestQueueItem)
@@ -120,17 +120,17 @@ Partial Public Class ChannelClass
                             loadThermProtWrite(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.INFO_TEXT_WRITE
                             loadInfoTextWrite(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORD
+                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS
                             loadReadDevicePassword()
                         Case QueueItem.ITEM_TYPE.PARAMETER_WRITE_CHECK_PASSWORDS
                             loadParameterWriteCheckPasswords(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.PARAMETER_WRITE_ALL_CHECK_PASSWORDS
                             loadParameterWriteAllCheckPasswords(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORD_PROJECT
+                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS_PROJECT
                             loadReadDevicePasswordProject()
-                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORD_FLASHLOADER
+                        Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS_FLASHLOADER
                             loadReadDevicePasswordFlashloader()
-                        Case QueueItem.ITEM_TYPE.TREND_MEASURES
+                        Case QueueItem.ITEM_TYPE.TREND_LOAD_MEASURES
                             loadTrendMeasures(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.COMMAND_HEARTBEAT
                         Case QueueItem.ITEM_TYPE.COMMAND_STATUS
@@ -138,19 +138,19 @@ Partial Public Class ChannelClass
                             loadSetClockDevice(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.READ_CLOCK_DEVICE
                             loadReadClockDevice(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.WAVEFORM_READ_BASE_ADDRESS
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_BASE_ADDRESS_WAVEFORM
                             loadWaveFormReadBaseAddress(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.WAVEFORM_READ_HEADER_DATE
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_HEADER_DATE_WAVEFORM
                             loadWaveFormReadHeaderDate(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.WAVEFORM_READ
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_READ_WAVEFORM
                             loadWaveFormRead(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_DAYLIGHT_SAVING_TIME
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_DAYLIGHT_SAVINGTIME
                             loadLogOfflineSetDaylightSavingTime(_requestQueueItem)
                         Case QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_SYNC_WITH_CLOCK
                             loadLogOfflineSetSyncWithClock(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_BUILT_IN_MEMORY_READ_MEASURES
+                        Case QueueItem.ITEM_TYPE.LOG_OFFLINE_BUILTIN_MEM_READING
                             loadLogOfflineBuiltInMemoryReadMeasures(_requestQueueItem)
-                        Case QueueItem.ITEM_TYPE.PAR_AUTH_READ
+                        Case QueueItem.ITEM_TYPE.READ_PAR_AUTH
                             loadParAuthRead(_requestQueueItem)
                         Case Else
 

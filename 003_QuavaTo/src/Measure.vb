@@ -29,6 +29,9 @@ Public Class Measure
     Public Property Precisione As Short?
     Public Property IdMenuMisura As Short?
     Public Property IndicatoreDefault As String
+    Public Property IndicatoreOrdine As Integer
+    Public Property IndicatoreTipo As String
+    Public Property IndicatoreNuovaRiga As Boolean
     Public Property FsIndicatore As Long?
     Public Property Descrizione As String
     Public Property DescrizioneBreve As String

@@ -160,7 +160,7 @@ Public Class ViewModelChart
         Try
             If _chartMeasureSelected IsNot Nothing Then
                 _chartMeasures.Remove(_chartMeasureSelected)
-                RaisePropertyChanged("ChartMeasure")
+                RaisePropertyChanged("ChartMeasures")
             End If
         Catch ex As Exception
             _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")

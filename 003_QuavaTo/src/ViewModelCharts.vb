@@ -86,6 +86,7 @@ Public Class ViewModelCharts
     Public Sub ChartEdit_Execute()
         ' The editor is opened only for a chart that has already been stored (IdGrafico > 0).
         If _chart IsNot Nothing AndAlso _chart.IdGrafico > 0 Then
+            Application.InteractionLayer.Chart = _chart
             Application.InteractionLayer.openWindow(GetType(ViewChart))
         End If
     End Sub
