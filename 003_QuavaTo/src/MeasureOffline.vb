@@ -19,8 +19,6 @@ Public Class MeasureOffline
     Public Property Scala As Long?
     Public Property IdMisuraEnumeratore As Long?
     Public Property Visibile As Boolean = True
-    Public Property SyncWithClock As Boolean
-    Public Property DayLightSavingTime As Boolean
 
     Public Sub New(ByVal idDispositivo As Long, ByVal idMisura As Long?, ByVal descrizione As String, ByVal indiceMisura As Long?, ByVal tipo As Long?)
         Me.IdDispositivo = idDispositivo
