@@ -5,7 +5,11 @@
 ''' </summary>
 Public Class Measure
 
-    ''' <summary>IdMisura values of measures the program looks for by name.</summary>
+    ''' <summary>
+    ''' IdMisura values of measures the program looks for by name. The serial-number measure's id
+    ''' belongs to the driver catalogue and no file gives it; 0 matches no Misura row, so until it
+    ''' is set the model read asks for no serial number.
+    ''' </summary>
     Public Enum INDICATORS_ENUM As Long
         NUMERO_SERIALE = 0
     End Enum
@@ -39,9 +43,6 @@ Public Class Measure
     Public Property IdMisuraEnumeratore As Long?
     Public Property Tipo As Short?
     Public Property Tag As Object
-
-    Public Sub New()
-    End Sub
 
     Public Sub New(ByVal idDispositivo As Long?, ByVal idMisura As Long?, ByVal descrizione As String)
         Me.IdDispositivo = idDispositivo
