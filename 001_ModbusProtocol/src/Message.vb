@@ -349,6 +349,12 @@ Public Class Message
     End Property
 
     ''' <summary>
+    ''' Mark the two reads of an archive request: TrendFrom the first index, TrendTo the count.
+    ''' </summary>
+    Public Property TrendFrom As Boolean = False
+    Public Property TrendTo As Boolean = False
+
+    ''' <summary>
     ''' True only when both messages and both buffers exist, each buffer holds at least two bytes,
     ''' and those first two bytes match. Bytes from index 2 on are never compared.
     ''' </summary>

@@ -238,11 +238,11 @@ Partial Public Class BaseViewModel
             If _device IsNot Nothing Then
                 ' Undetermined and timed-out states share one label; any status not listed leaves
                 ' ConnectLabel unchanged.
-                If Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.NOT_DETERMINED Or Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.TIMEOUT_EXPIRED Then
+                If Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.UNDETERMINED Or Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.COMMUNICATION_TIMEOUT Then
                     ConnectLabel = InteractionLayer.getResource("979")
                 ElseIf Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.COMMUNICATION_ERROR Then
                     ConnectLabel = InteractionLayer.getResource("1094")
-                ElseIf Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.COMPLETED_SUCCESSFUL Then
+                ElseIf Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED Then
                     ConnectLabel = InteractionLayer.getResource("980")
                 End If
             End If

@@ -312,7 +312,7 @@ Partial Public Class BaseViewModel
 
             ' A device whose last read was not OK is refused silently. Only the empty
             ' offline-measure case shows a message.
-            If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+            If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
                 Return False
             ElseIf _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
                 MessageBox.Show(Application.InteractionLayer.getResource("970"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)

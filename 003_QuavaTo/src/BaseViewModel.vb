@@ -207,7 +207,7 @@ Partial Public Class BaseViewModel
         If Not _user.IsAuthenticated Then
             'chiedere la password se non è già stata chiesta prima
             '--------------
-            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.LIVELLO_1
+            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.APPLICATION
 
             ' The password view opens in place of ViewUser. The level and the view name are stored
             ' before it opens.
@@ -226,7 +226,7 @@ Partial Public Class BaseViewModel
         If Not _user.IsAuthenticated Then
             'chiedere la password se non è già stata chiesta prima
             '--------------
-            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.LIVELLO_1
+            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.APPLICATION
 
             ' The password view opens in place of ViewDriver, with the same level and view name
             ' stored first.
@@ -245,7 +245,7 @@ Partial Public Class BaseViewModel
         If Not _user.IsAuthenticated Then
             'chiedere la password se non è già stata chiesta prima
             '--------------
-            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.LIVELLO_1
+            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.APPLICATION
 
             ' The password view opens in place of ViewCulture, with the same level and view name
             ' stored first.
@@ -291,7 +291,7 @@ Partial Public Class BaseViewModel
 
 
             ' The level is set on every call, even when the device has no passwords.
-            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.VERIFICA_PASSWORD_CANCELLA
+            Application.InteractionLayer.LastPasswordLevel = PASSWORD_LEVEL.UNKNOW
 
             ' A Nothing _device throws here; the exception is only logged and no window opens.
             If _device.IsPswAvailable Then
@@ -519,8 +519,8 @@ Partial Public Class BaseViewModel
 
     ''' <summary>
     ''' Builds the menu filtered by password state. A device without passwords shows every item, and
-    ''' level STANDARD is always shown. When PswEnValue is 1, level 2 needs IsPswUserAuthenticated
-    ''' and ADMIN needs isPswAdvAuthenticated; application login alone is not enough for either.
+    ''' level NO_PASSWORD is always shown. When PswEnValue is 1, DEVICE_USER needs IsPswUserAuthenticated
+    ''' and DEVICE_ADVANCED needs isPswAdvAuthenticated; application login alone is not enough for either.
     ''' </summary>
     Protected Function GetMenuMeasuresAllowedByCurrentPwdLevel() As ObservableCollection(Of MenuMeasure)
         Dim oc As ObservableCollection(Of MenuMeasure) = Nothing
@@ -540,14 +540,14 @@ Partial Public Class BaseViewModel
             For Each mm As MenuMeasure In oc
                 If Not _device.IsPswAvailable Then
                     ocFiltered.Add(mm)
-                ElseIf _device.IsPswAvailable AndAlso Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.STANDARD Then
+                ElseIf _device.IsPswAvailable AndAlso Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.NO_PASSWORD Then
                     'Alway add elements with psw level "0"
                     '------------------------------
                     ocFiltered.Add(mm)
 
                 ElseIf _device.IsPswAvailable AndAlso
                     _device.PswEnValue = 1 AndAlso
-                    Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.LIVELLO_1 Then
+                    Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.APPLICATION Then
 
                     'Add elements with psw level "1" only if the user is authenticate
                     '------------------------------
@@ -564,14 +564,14 @@ Partial Public Class BaseViewModel
 
                 ElseIf _device.IsPswAvailable AndAlso
                      _device.PswEnValue = 1 AndAlso
-                     Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.LIVELLO_2 Then
+                     Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.DEVICE_USER Then
                     'Add elements with psw level "2" only if the user is authenticate
                     '------------------------------
                     If _device.IsPswUserAuthenticated Then ocFiltered.Add(mm)
 
                 ElseIf _device.IsPswAvailable AndAlso
                          _device.PswEnValue = 1 AndAlso
-                         Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.ADMIN Then
+                         Common.Utility.getMenuPasswordLevel(mm.Psw) = PASSWORD_LEVEL.DEVICE_ADVANCED Then
                     'Add elements with psw level "3" only if the user is authenticate
                     '------------------------------
                     If _device.isPswAdvAuthenticated Then ocFiltered.Add(mm)

@@ -226,10 +226,10 @@ Public Class Device
                 Dim canale As Channel = Model.selectCanaleByIdCanale(_idCanale)
                 If (canale IsNot Nothing) Then
                     Select Case canale.Type
-                        Case Common.Constants.CHANNEL_TYPE.USB
+                        Case Channel.CHANNEL_TYPE.CX01
                             Nodo = Constants.CX01Node
                             NodoVisibility = Windows.Visibility.Collapsed
-                        Case Common.Constants.CHANNEL_TYPE.USB_DUAL_HID
+                        Case Channel.CHANNEL_TYPE.CX02
                             Nodo = Constants.CX02Node
                             NodoVisibility = Windows.Visibility.Collapsed
                         Case Else
@@ -1003,8 +1003,8 @@ Public Class Device
 
     Public ReadOnly Property IsConnected As Boolean
         Get
-            ' Only SUCCESS counts. The initial UNDETERMINED status and any failure give False.
-            If (EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.SUCCESS) Then Return True
+            ' Only CONNECTED counts. The initial UNDETERMINED status and any failure give False.
+            If (EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED) Then Return True
             Return False
         End Get
     End Property

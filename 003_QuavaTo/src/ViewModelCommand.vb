@@ -81,10 +81,10 @@ Public Class ViewModelCommand
 
     Public Sub DeviceSelect_Execute()
         Try
-            ' A last read that ended OK or with a CRC error counts as an open connection, so the
+            ' A last read that ended CONNECTED or with a CRC error counts as an open connection, so the
             ' button disconnects; any other status starts a new connection.
             If (Me.Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.ERROR_COMMUNICATION_CRC) Or
-                (Me.Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.OK_RESULT) Then
+                (Me.Device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED) Then
                 ' se la comunicazione è attiva o è andata in errore 
                 ' disconnetto
                 Me.disconnect(False)
@@ -136,7 +136,7 @@ Public Class ViewModelCommand
                                 Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Warning)
                 Exit Sub
 
-            ElseIf (Me._device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.OK_RESULT) Then
+            ElseIf (Me._device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CONNECTED) Then
                 ' l'ultima comunicazione con il dispositivo non è andata a buon fine 
                 MessageBox.Show(Application.InteractionLayer.getResource("20035"),
                                 Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Warning)
@@ -144,14 +144,14 @@ Public Class ViewModelCommand
 
             ElseIf (Me._device.IsPswAvailable) AndAlso
                    (Me._device.PswEnValue = 1) AndAlso
-                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.ADMIN) Then
+                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.DEVICE_USER_AND_ADVANCED) Then
                 ' se la password è supportata e abilitata 
                 ' allora devo controllare se il comando richiede l'autenticazione
                 ' se devo mostrare la view della password 
                 If (Not Me._device.IsPswUserAuthenticated And Not Me._device.isPswAdvAuthenticated) Then
                     ' visualizzo la view di autenticazione
-                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.ADMIN
-                    ' ADMIN level: either user or advanced authentication is enough. The flags are
+                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER_AND_ADVANCED
+                    ' DEVICE_USER_AND_ADVANCED level: either user or advanced authentication is enough. The flags are
                     ' read again after openWindow; if both are still false, nothing is queued.
                     Application.InteractionLayer.openWindow(GetType(ViewUserPassword))
                     If (Not Me._device.IsPswUserAuthenticated And Not Me._device.isPswAdvAuthenticated) Then
@@ -160,12 +160,12 @@ Public Class ViewModelCommand
                 End If
             ElseIf (Me._device.IsPswAvailable) AndAlso
                    (Me._device.PswEnValue = 1) AndAlso
-                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.ADVANCED) Then
+                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.DEVICE_USER) Then
                 ' se la password è supportata e abilitata 
                 If (Not Me._device.IsPswUserAuthenticated) Then
                     ' visualizzo la view di autenticazione
-                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.ADVANCED
-                    ' ADVANCED level accepts user authentication only.
+                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER
+                    ' DEVICE_USER level accepts user authentication only.
                     Application.InteractionLayer.openWindow(GetType(ViewUserPassword))
                     If (Not Me._device.IsPswUserAuthenticated) Then
                         Exit Sub
@@ -174,12 +174,12 @@ Public Class ViewModelCommand
 
             ElseIf (Me._device.IsPswAvailable) AndAlso
                    (Me._device.PswEnValue = 1) AndAlso
-                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.ADVANCED_ADMIN) Then
+                   (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED) Then
                 ' se la password è supportata e abilitata 
                 If (Not Me._device.isPswAdvAuthenticated) Then
                     ' visualizzo la view di autenticazione
-                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.ADVANCED_ADMIN
-                    ' ADVANCED_ADMIN level accepts advanced authentication only.
+                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
+                    ' DEVICE_ADVANCED level accepts advanced authentication only.
                     Application.InteractionLayer.openWindow(GetType(ViewUserPassword))
                     If (Not Me._device.isPswAdvAuthenticated) Then
                         Exit Sub
@@ -188,12 +188,12 @@ Public Class ViewModelCommand
 
             ElseIf (Me._device.IsPswAvailable) AndAlso
                 (Me._device.PswEnValue = 1) AndAlso
-                (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.USER) Then
+                (Common.Utility.getPasswordLevel(Me._commandSelected.Psw) = Common.Constants.PASSWORD_LEVEL.APPLICATION) Then
                 ' se la password è supportata e abilitata 
                 If (Not Me._device.IsPswUserAuthenticated And Not Me._device.isPswAdvAuthenticated And Not Me._user.IsAuthenticated) Then
                     ' visualizzo la view di autenticazione
-                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.USER
-                    ' USER level: any device authentication or the application login skips the
+                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
+                    ' APPLICATION level: any device authentication or the application login skips the
                     ' prompt, but after the prompt only the application login lets the command go
                     ' on.
                     Application.InteractionLayer.LastRequestedView = String.Empty
@@ -207,7 +207,7 @@ Public Class ViewModelCommand
                 ' required.
                 If (Not Me._user.IsAuthenticated) Then
                     ' visualizzo la view di autenticazione
-                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.USER
+                    Application.InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
                     Application.InteractionLayer.openWindow(GetType(ViewUserPassword))
                     If (Not Me._user.IsAuthenticated) Then
                         Exit Sub

@@ -191,13 +191,13 @@ Public Class ViewModelDevices
             ' asked only when PswUser is non-empty. Otherwise the application user must be logged
             ' in.
             If _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso Not _device.isPswAdvAuthenticated Then
-                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01_PASSWORD_ADV_FLASHLOADER
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 ' Checked again once the password window returns; if still not authenticated, the
                 ' project is not opened.
                 If Not _device.isPswAdvAuthenticated Then Exit Sub
             ElseIf _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso Not _device.PswUser Is Nothing AndAlso _device.PswUser <> String.Empty AndAlso Not _device.IsPswUserAuthenticated Then
-                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01_PASSWORD_USER
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 If Not _device.IsPswUserAuthenticated Then Exit Sub
             ElseIf Not _user.IsAuthenticated Then
@@ -250,11 +250,11 @@ Public Class ViewModelDevices
             End If
 
             If _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso Not _device.isPswAdvAuthenticated Then
-                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01_PASSWORD_ADV_FLASHLOADER
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 If Not _device.isPswAdvAuthenticated Then Exit Sub
             ElseIf _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso Not _device.PswUser Is Nothing AndAlso _device.PswUser <> String.Empty AndAlso Not _device.IsPswUserAuthenticated Then
-                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01_PASSWORD_USER
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 If Not _device.IsPswUserAuthenticated Then Exit Sub
             ElseIf Not _device.isPswAdvAuthenticated AndAlso Not _user.IsAuthenticated Then

@@ -219,9 +219,9 @@ Public Class ViewModelLog : Inherits BaseViewModel
       Me.Message = Nothing
 
       If _device IsNot Nothing Then
-        ' The last communication outcome acts as the connection toggle: OK or a timeout counts as
+        ' The last communication outcome acts as the connection toggle: CONNECTED or a timeout counts as
         ' connected and disconnects. Any other outcome connects and queues a keep-alive.
-        If (Me.Device.EsitoUltimaLettura = COMMUNICATION_STATUS.COMMUNICATION_TIMEOUT Or Me.Device.EsitoUltimaLettura = COMMUNICATION_STATUS.OK) Then
+        If (Me.Device.EsitoUltimaLettura = COMMUNICATION_STATUS.COMMUNICATION_TIMEOUT Or Me.Device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED) Then
           disconnect(False)
         Else
           connect(ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)
@@ -251,7 +251,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device Is Nothing Or _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+      If _device Is Nothing Or _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
         MessageBox.Show(Application.InteractionLayer.getResource("998"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         Exit Sub
       Else
@@ -280,7 +280,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device Is Nothing OrElse _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+      If _device Is Nothing OrElse _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
         MessageBox.Show(Application.InteractionLayer.getResource("998"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
       Else
         Me.IsBusy = True
@@ -311,7 +311,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If (_device IsNot Nothing AndAlso _device.IdDispositivo > 0) OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+      If (_device IsNot Nothing AndAlso _device.IdDispositivo > 0) OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
         If Me.MeasuresOffline Is Nothing Then
           Me.MeasuresOffline = New ObservableCollection(Of MeasureOffline)
         End If
@@ -461,7 +461,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.OK Then
+      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED Then
         If _dataLog Is Nothing Then
           MessageBox.Show(Application.InteractionLayer.getResource("990"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
           Exit Sub
@@ -560,7 +560,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.OK Then
+      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED Then
         ' Clock, stop mode and start mode all require the measure list to be loaded first.
         If _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
           MessageBox.Show(Application.InteractionLayer.getResource("970"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
@@ -585,7 +585,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.OK Then
+      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED Then
         If _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
           MessageBox.Show(Application.InteractionLayer.getResource("970"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
           Exit Sub
@@ -623,7 +623,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
 
-      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.OK Then
+      If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED Then
 
         If _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
           MessageBox.Show(Application.InteractionLayer.getResource("970"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
@@ -666,7 +666,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Try
       Me.Message = Nothing
       ' Waveform loading also requires an open channel, which the other commands do not check.
-      If _device Is Nothing OrElse _device.IsChannelOpen = False OrElse _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+      If _device Is Nothing OrElse _device.IsChannelOpen = False OrElse _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
         MessageBox.Show(Application.InteractionLayer.getResource("20077"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
       Else
         Application.InteractionLayer.openWindow(GetType(ViewWaveform))
@@ -691,7 +691,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
       _sendDSTWithConfig = False
       Me.Message = Nothing
 
-      If Not (_device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK) Then
+      If Not (_device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED) Then
 
         If MessageBox.Show(Application.InteractionLayer.getResource("20082"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.YesNo, MessageBoxImage.Question) = MessageBoxResult.Yes Then
           Dim item As New QueueItem(QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_DAYLIGHT_SAVINGTIME)
@@ -719,7 +719,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
       _sendSWCWithConfig = False
       Me.Message = Nothing
 
-      If Not (_device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK) Then
+      If Not (_device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED) Then
         If MessageBox.Show(Application.InteractionLayer.getResource("20082"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.YesNo, MessageBoxImage.Question) = MessageBoxResult.Yes Then
           Dim item As New QueueItem(QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_SYNC_WITH_CLOCK)
           item.SyncWithClock = LogSyncWithClockEnabled
@@ -776,7 +776,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
 
       Me.Message = Nothing
 
-      If _device Is Nothing Or _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+      If _device Is Nothing Or _channelClass Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
         MessageBox.Show(Application.InteractionLayer.getResource("20094"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
         Exit Sub
       ElseIf _device.DatalogIntegrato = 1 AndAlso _device.Log = 0 Then
@@ -855,7 +855,7 @@ Public Class ViewModelLog : Inherits BaseViewModel
 
     ' A missing or disconnected device returns False with no message. An empty measure list shows
     ' a warning.
-    If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+    If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
       Return False
     ElseIf _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
       MessageBox.Show(Application.InteractionLayer.getResource("999"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)

@@ -245,7 +245,7 @@ Public Class ViewModelLogConfiguration
         Try
             ' Clears any earlier message before a new request can be queued.
             Message = Nothing
-            If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.ENABLED Then
+            If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED Then
                 If MessageBox.Show(Application.InteractionLayer.getResource("20082"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.YesNo, MessageBoxImage.Question) = MessageBoxResult.Yes Then
                     Dim item As QueueItem = New QueueItem(QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_DAYLIGHT_SAVINGTIME)
                     ' The flag's value at confirmation time is what gets sent.
@@ -263,7 +263,7 @@ Public Class ViewModelLogConfiguration
             Message = Nothing
             ' The same connection check and confirmation as the daylight saving request apply
             ' here.
-            If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.ENABLED Then
+            If _device IsNot Nothing AndAlso _device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED Then
                 If MessageBox.Show(Application.InteractionLayer.getResource("20082"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.YesNo, MessageBoxImage.Question) = MessageBoxResult.Yes Then
                     Dim item As QueueItem = New QueueItem(QueueItem.ITEM_TYPE.LOG_OFFLINE_SET_SYNC_WITH_CLOCK)
                     item.SyncWithClock = LogSyncWithClockEnabled

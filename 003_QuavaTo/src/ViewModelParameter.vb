@@ -558,7 +558,7 @@ Public Class ViewModelParameter
                     ' The advanced password is asked before the user password. The test right
                     ' after openWindow relies on the password window having closed by the time
                     ' openWindow returns.
-                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.Advanced
+                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
 
                     InteractionLayer.openWindow(GetType(ViewUserPassword))
 
@@ -568,18 +568,18 @@ Public Class ViewModelParameter
 
                 ElseIf _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso _device.PswUser IsNot Nothing AndAlso _device.PswUser <> String.Empty AndAlso Not _device.IsPswUserAuthenticated Then
 
-                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.User
+                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER
                     InteractionLayer.openWindow(GetType(ViewUserPassword))
 
                     If Not _device.IsPswUserAuthenticated Then
                         Return
                     End If
                 Else
-                    ' The application login (CX01 level) is asked for only when neither device
+                    ' The application login (APPLICATION level) is asked for only when neither device
                     ' password applies.
                     If Not _user.IsAuthenticated Then
 
-                        InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01
+                        InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
                         InteractionLayer.openWindow(GetType(ViewUserPassword))
 
                         If Not _user.IsAuthenticated Then
@@ -803,7 +803,7 @@ Public Class ViewModelParameter
                 'check password
                 If _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso _device.PswAdv IsNot Nothing AndAlso _device.PswAdv <> String.Empty AndAlso Not _device.isPswAdvAuthenticated Then
 
-                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.Advanced
+                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
                     InteractionLayer.openWindow(GetType(ViewUserPassword))
 
                     If Not _device.isPswAdvAuthenticated Then
@@ -812,7 +812,7 @@ Public Class ViewModelParameter
 
                 ElseIf _device.IsPswAvailable AndAlso _device.PswEnValue = 1 AndAlso _device.PswUser IsNot Nothing AndAlso _device.PswUser <> String.Empty AndAlso Not _device.IsPswUserAuthenticated Then
 
-                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.User
+                    InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.DEVICE_USER
                     InteractionLayer.openWindow(GetType(ViewUserPassword))
 
                     If Not _device.IsPswUserAuthenticated Then
@@ -822,7 +822,7 @@ Public Class ViewModelParameter
 
                     If Not _user.IsAuthenticated Then
 
-                        InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.CX01
+                        InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
                         InteractionLayer.openWindow(GetType(ViewUserPassword))
 
                         If Not _user.IsAuthenticated Then
@@ -1501,7 +1501,7 @@ Public Class ViewModelParameter
                 'So you can check if device is recognized or not
 
                 'If the operation is not cancelled by user start comparing the device Parameter with file parameters
-                If Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.DEVICE_NOT_RECOGNIZED Then
+                If Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.ERROR_ON_DEVICE_RECOGNITION Then
 
                     'This part is managing also the case when the parameters data are not readable by the device
                     'and then ParametersAll is returning Nothing

@@ -2534,7 +2534,7 @@ Public Class ViewModelProject
             If e.PropertyName = "IsBusy" Then
                 ' Chart rebuilding follows only a finished operation: IsBusy went False, the user
                 ' did not cancel, and the last read was not CANCELLED.
-                If _device IsNot Nothing AndAlso Not IsBusy AndAlso Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CANCELLED Then
+                If _device IsNot Nothing AndAlso Not IsBusy AndAlso Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CANCELLED_BY_USER Then
                     Dim guiDispatcher As Dispatcher = System.Windows.Application.Current.Dispatcher
                     If (guiDispatcher.CheckAccess()) Then
                         'Call here the updates to the UI

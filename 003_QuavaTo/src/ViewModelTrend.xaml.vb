@@ -309,7 +309,7 @@ Partial Public Class ViewModelTrend
                 End If
 
 
-            ElseIf e.PropertyName = "Device" AndAlso Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.OK Then
+            ElseIf e.PropertyName = "Device" AndAlso Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.CONNECTED Then
 
                 ' The combo selections are reloaded only when the connected device differs from
                 ' the one recorded. Start is enabled after any successful read.
@@ -346,7 +346,7 @@ Partial Public Class ViewModelTrend
 
                 ' Acts as a toggle. A device that is answering, or whose settings are not loaded,
                 ' is stopped and disconnected; any other state triggers a reconnect.
-                If Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.CX01_SETTINGS_NOT_LOADED Or Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.OK Then
+                If Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.CX01_SETTINGS_NOT_LOADED Or Me.Device.EsitoUltimaLettura = Constants.COMMUNICATION_STATUS.CONNECTED Then
 
                     'Porta lo stato del grafico a 'FERMO' e interrompe la lettura dei dati.
                     'Mostra i tasti per abilitare 'Start' e 'Salva'.

@@ -55,7 +55,7 @@ Public Class ViewModelUserPassword
 	
 	Public ReadOnly Property Username As String
 		Get
-			If Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.USER Then
+			If Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.APPLICATION Then
 				Return User.Username
 			End If
 			Return String.Empty
@@ -154,7 +154,7 @@ Public Class ViewModelUserPassword
 			Else
 				'Check if the newly inserted password is the same of the device
 				Select Case Application.InteractionLayer.LastPasswordLevel
-					Case Constants.PASSWORD_LEVEL.USER
+					Case Constants.PASSWORD_LEVEL.APPLICATION
 						If _filledIndPassword = _user.Password Then
 							Me.User.IsAuthenticated = True
 							RaisePropertyChanged("User")
@@ -176,7 +176,7 @@ Public Class ViewModelUserPassword
 							MessageBox.Show(Application.InteractionLayer.getResource("992"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
 						End If
 						
-					Case Constants.PASSWORD_LEVEL.DEVICE
+					Case Constants.PASSWORD_LEVEL.DEVICE_USER
 						If _filledIndPassword = _device.PswUserValue Then
 							Me.Device.IsPswUserAuthenticated = True
 							Application.InteractionLayer.closeWindows(GetType(ViewUserPassword))
@@ -184,7 +184,7 @@ Public Class ViewModelUserPassword
 							MessageBox.Show(Application.InteractionLayer.getResource("992"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
 						End If
 						
-					Case Constants.PASSWORD_LEVEL.ADVANCED
+					Case Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
 						If _filledIndPassword = _device.PswAdvValue Then
 							Me.Device.IsPswUserAuthenticated = True
 							Me.Device.isPswAdvAuthenticated = True
@@ -193,7 +193,7 @@ Public Class ViewModelUserPassword
 							MessageBox.Show(Application.InteractionLayer.getResource("992"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
 						End If
 						
-					Case Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
+					Case Constants.PASSWORD_LEVEL.DEVICE_USER_AND_ADVANCED
 						If _filledIndPassword = _device.PswAdvValue Then
 							Me.Device.IsPswUserAuthenticated = True
 							Me.Device.isPswAdvAuthenticated = True
@@ -213,11 +213,11 @@ Public Class ViewModelUserPassword
 							Application.InteractionLayer.closeWindows(GetType(ViewUserPassword))
 						ElseIf _filledIndPassword = _device.PswUserValue Then
 							Me.Device.IsPswUserAuthenticated = True
-							Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.DEVICE
+							Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.DEVICE_USER
 							Application.InteractionLayer.closeWindows(GetType(ViewUserPassword))
 						ElseIf _filledIndPassword = _user.Password Then
 							Me.User.IsAuthenticated = True
-							Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.USER
+							Application.InteractionLayer.LastPasswordLevel = Constants.PASSWORD_LEVEL.APPLICATION
 							Application.InteractionLayer.closeWindows(GetType(ViewUserPassword))
 						Else
 							MessageBox.Show(Application.InteractionLayer.getResource("992"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)

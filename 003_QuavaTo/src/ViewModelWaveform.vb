@@ -125,7 +125,7 @@ Public Class ViewModelWaveform
         Try
             ' Every condition must hold for a read: device present, channel open, channel object
             ' set, and the last read OK.
-            If Me._device Is Nothing OrElse Not Me._device.IsChannelOpen OrElse (Me._channelClass Is Nothing) OrElse (Me._device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.OK) Then
+            If Me._device Is Nothing OrElse Not Me._device.IsChannelOpen OrElse (Me._channelClass Is Nothing) OrElse (Me._device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CONNECTED) Then
                 MessageBox.Show(Application.InteractionLayer.getResource("20077"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
                 Application.InteractionLayer.openWindow(GetType(ViewLog))
             Else

@@ -20,22 +20,22 @@ Public Class ViewUserPassword
             If _viewModel.EditUserPwdMode Then
                 Me.LabelTitle.Content = Application.InteractionLayer.getResource("935") + " " + Application.InteractionLayer.getResource("731")
             Else
-                ' Only the admin level labels the user name; the other listed levels clear it, and
+                ' Only the application level labels the user name; the other listed levels clear it, and
                 ' a level not listed leaves both title and user name label unchanged.
                 Select Case Application.InteractionLayer.LastPasswordLevel
-                    Case Common.Constants.PASSWORD_LEVEL.ADMIN_SUPERVISOR
+                    Case Common.Constants.PASSWORD_LEVEL.APPLICATION
                         Me.LabelTitle.Content = Application.InteractionLayer.getResource("1076")
                         Me.LabelUserName.Content = Application.InteractionLayer.getResource("151")
-                    Case Common.Constants.PASSWORD_LEVEL.TECHNICIAN_SUPERVISOR
+                    Case Common.Constants.PASSWORD_LEVEL.DEVICE_USER
                         Me.LabelTitle.Content = Application.InteractionLayer.getResource("1366")
                         Me.LabelUserName.Content = String.Empty
-                    Case Common.Constants.PASSWORD_LEVEL.DOCTOR_SUPERVISOR
+                    Case Common.Constants.PASSWORD_LEVEL.DEVICE_ADVANCED
                         Me.LabelTitle.Content = Application.InteractionLayer.getResource("1367")
                         Me.LabelUserName.Content = String.Empty
-                    Case Common.Constants.PASSWORD_LEVEL.FINANCE_SUPERVISOR
+                    Case Common.Constants.PASSWORD_LEVEL.DEVICE_USER_AND_ADVANCED
                         Me.LabelTitle.Content = Application.InteractionLayer.getResource("1368")
                         Me.LabelUserName.Content = String.Empty
-                    Case Common.Constants.PASSWORD_LEVEL.ENGINEER_SUPERVISOR
+                    Case Common.Constants.PASSWORD_LEVEL.UNKNOW
                         Me.LabelTitle.Content = Application.InteractionLayer.getResource("152")
                         Me.LabelUserName.Content = String.Empty
                 End Select
