@@ -95,7 +95,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 For Each m As Message In queueItem.Messages
                     ' Only input-register answers are joined, in message order; other messages are
                     ' skipped.
-                    If Not m.AnswerP Is Nothing AndAlso m.AnswerP.ModbusFunction = Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER Then
+                    If Not m.AnswerP Is Nothing AndAlso m.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
                         'Il primo frammento di risposta letto dalla periferica
                         If readBytes Is Nothing Then
                             offset = 0

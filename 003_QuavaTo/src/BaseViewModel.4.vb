@@ -74,7 +74,7 @@ Partial Public Class BaseViewModel
                 For Each message As Message In queueItem.Messages
                     ' Only read-input-register answers carry table data. Answers of other
                     ' functions are ignored, and messages without an answer add nothing.
-                    If message.AnswerP IsNot Nothing AndAlso message.AnswerP.ModbusFunction = MODBUS_FUNCTION.READ_INPUT_REGISTERS Then
+                    If message.AnswerP IsNot Nothing AndAlso message.AnswerP.ModbusFunction = MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
                         'use read message buffer+ message block buffer 
                         'we copy here the buffers in a bitTransfer
                         If message.Tag Is Nothing Then

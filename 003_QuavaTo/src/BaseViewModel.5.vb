@@ -36,7 +36,7 @@ Partial Public Class BaseViewModel
             If currentItem IsNot Nothing AndAlso currentItem.Messages IsNot Nothing AndAlso currentItem.Messages.Count > 0 Then
                 ' Either register function is accepted; the date is read from the first 12 bytes
                 ' of the buffer.
-                If currentItem.Messages(0).AnswerP IsNot Nothing AndAlso (currentItem.Messages(0).AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_HOLDING_REGISTER OrElse currentItem.Messages(0).AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER) Then
+                If currentItem.Messages(0).AnswerP IsNot Nothing AndAlso (currentItem.Messages(0).AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_03 OrElse currentItem.Messages(0).AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04) Then
                     deviceDate = CDate(ModbusProtocol.Utility.convertToDate(0, currentItem.Messages(0).AnswerP.Buffer, 12).ToString())
                 End If
             End If
@@ -102,7 +102,7 @@ Partial Public Class BaseViewModel
             If currentItem IsNot Nothing Then
                 If currentItem.Messages IsNot Nothing AndAlso currentItem.Messages.Count > 0 Then
                     For Each msg As Message In currentItem.Messages
-                        If msg.AnswerP IsNot Nothing AndAlso msg.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER Then
+                        If msg.AnswerP IsNot Nothing AndAlso msg.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
 
                             ' Buffers are appended in message order; iPos is the write position
                             ' for the next one.

@@ -153,9 +153,9 @@ Partial Public Class BaseViewModel
                 ' Each message has its own handler, so one bad answer is logged and skipped
                 ' without losing the rest.
                 Try
-                    ' Only answers to RW_MULTIPLE_REGISTERS or READ_INPUT_REGISTERS produce a
+                    ' Only answers to function 03 or 04 (the parameter reads) produce a
                     ' parameter; every other message is dropped.
-                    If curMex.AnswerP IsNot Nothing AndAlso (CType(curMex.AnswerP.ModbusFunction, ModbusProtocol.Constants.MODBUS_FUNCTION) = ModbusProtocol.Constants.MODBUS_FUNCTION.RW_MULTIPLE_REGISTERS Or CType(curMex.AnswerP.ModbusFunction, ModbusProtocol.Constants.MODBUS_FUNCTION) = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTERS) Then
+                    If curMex.AnswerP IsNot Nothing AndAlso (CType(curMex.AnswerP.ModbusFunction, ModbusProtocol.Constants.MODBUS_FUNCTION) = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_03 Or CType(curMex.AnswerP.ModbusFunction, ModbusProtocol.Constants.MODBUS_FUNCTION) = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04) Then
                         ' Reset per message so a value decoded for the previous message never
                         ' carries over.
                         actualValue = Nothing
@@ -163,11 +163,11 @@ Partial Public Class BaseViewModel
                         tempStr = Nothing
                         isLong = 1
                         If curMex.AnswerP.Format = "STR" Or curMex.AnswerP.Format = "STROFF" Then
-                            If curMex.ParameterAlgo = ModbusProtocol.Constants.PARAMETER_ALGORITHM.ALGORITHM_TLS Then
+                            If curMex.ParameterAlgo = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM Then
                                 Select Case curMex.AnswerP.ModbusProtocol
-                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.MODEM
+                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
                                         ' The data start and length byte depend on the framing:
-                                        ' modem data at 3 with length at byte 2, RTU at 9 with
+                                        ' RTU data at 3 with length at byte 2, TCP at 9 with
                                         ' length at byte 8, ASCII at 7 with length read from
                                         ' characters 5-6.
                                         tempStr = Utility.convertToStringModem(3, curMex.AnswerP.Buffer, curMex.AnswerP.Buffer(2))
@@ -177,7 +177,7 @@ Partial Public Class BaseViewModel
                                     Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
                                         tempStr = Utility.convertAsciiToStringModem(7, curMex.AnswerP.Buffer, Utility.convertAsciiToInteger(5, curMex.AnswerP.Buffer, 2))
                                         actualValueStr = If(tempStr IsNot Nothing, Encoding.GetEncoding(InteractionLayer.LangCodePage).GetString(Encoding.GetEncoding(CInt("1252")).GetBytes(tempStr)), Nothing)
-                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
+                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
                                         tempStr = Utility.convertToStringModem(9, curMex.AnswerP.Buffer, curMex.AnswerP.Buffer(8))
                                         actualValueStr = If(tempStr IsNot Nothing, Encoding.GetEncoding(InteractionLayer.LangCodePage).GetString(Encoding.GetEncoding(CInt("1252")).GetBytes(tempStr)), Nothing)
                                 End Select
@@ -187,13 +187,13 @@ Partial Public Class BaseViewModel
                             End If
                         Else
                             'parser
-                            If curMex.ParameterAlgo = ModbusProtocol.Constants.PARAMETER_ALGORITHM.ALGORITHM_TLS Then
+                            If curMex.ParameterAlgo = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM Then
                                 Select Case curMex.AnswerP.ModbusProtocol
-                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.MODEM
+                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
                                         actualValue = CDbl(Utility.convertToLongModem(3, curMex.AnswerP.Buffer, curMex.AnswerP.Buffer(2)))
                                     Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
                                         actualValue = CDbl(Utility.convertAsciiToLongModem(7, curMex.AnswerP.Buffer, Utility.convertAsciiToInteger(5, curMex.AnswerP.Buffer, 2)))
-                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
+                                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
                                         actualValue = CDbl(Utility.convertToLongModem(9, curMex.AnswerP.Buffer, curMex.AnswerP.Buffer(8)))
                                 End Select
                             Else

@@ -70,14 +70,14 @@ Partial Public Class BaseViewModel
 
                 Select Case messages(0).AnswerP.ModbusProtocol
 
-                    Case MODBUS_PROTOCOL.IEC_U
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
 
                         ' A single byte is written as two hex digits, for example 10 gives
                         ' "0x0A", which is the form passed to the model query.
                         codiceModel = String.Format("0x{0}", Hex(message.AnswerP.Buffer(0)).ToString().PadLeft(2, "0"c))
                         revisione = message.AnswerP.Buffer(1)
 
-                    Case MODBUS_PROTOCOL.IEC_HASCII
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
 
                         Try
                             codiceModel = String.Format("0x{0}{1}", Chr(message.AnswerP.Buffer(7)), Chr(message.AnswerP.Buffer(8)))
@@ -90,9 +90,9 @@ Partial Public Class BaseViewModel
                             _log.Error(String.Format("{0} Error while trying to read code and version from ASCII protocol: {1}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message))
                         End Try
 
-                    Case MODBUS_PROTOCOL.IEC_B
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
 
-                        ' IEC_B carries code and revision at offsets 9 and 10.
+                        ' TCP carries code and revision at offsets 9 and 10.
                         codiceModel = String.Format("0x{0}", Hex(message.AnswerP.Buffer(9)).ToString().PadLeft(2, "0"c))
                         revisione = message.AnswerP.Buffer(10)
 
@@ -130,14 +130,14 @@ Partial Public Class BaseViewModel
 
                                     Select Case messages(0).AnswerP.ModbusProtocol
 
-                                        Case MODBUS_PROTOCOL.IEC_U
-                                            ' In IEC_U the payload starts at offset 0, so a
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
+                                            ' In RTU the payload starts at offset 0, so a
                                             ' 1-based position p is Buffer(p - 1).
                                             fc = message.AnswerP.Buffer(tempDeviceModel.FCPosPayload - 1)
                                             cc = message.AnswerP.Buffer(tempDeviceModel.CCPosPayload - 1)
 
-                                        Case MODBUS_PROTOCOL.IEC_HASCII
-                                            ' HASCII sends each payload byte as two ASCII
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
+                                            ' ASCII sends each payload byte as two ASCII
                                             ' characters starting at offset 7, so a 1-based
                                             ' position p is read from offsets 7+(p-1)*2 and the
                                             ' one after it. For example, FCPosPayload 3 reads
@@ -145,8 +145,8 @@ Partial Public Class BaseViewModel
                                             ' unlike the hex revision.
                                             fc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2) + 1)))
                                             cc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2) + 1)))
-                                        Case MODBUS_PROTOCOL.IEC_B
-                                            ' In IEC_B the payload starts at offset 9, so
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
+                                            ' In TCP the payload starts at offset 9, so
                                             ' position 1 is Buffer(9).
                                             fc = message.AnswerP.Buffer(9 + tempDeviceModel.FCPosPayload - 1)
                                             cc = message.AnswerP.Buffer(9 + tempDeviceModel.CCPosPayload - 1)
@@ -269,10 +269,10 @@ Partial Public Class BaseViewModel
             'in caso di errore lettura codice modello da device mostra errore e imposta un messaggio di errore
             If (messages Is Nothing OrElse
                 (messages.Count = 1 AndAlso
-                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_MODEL_PARAMETERS AndAlso
+                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.REPORT_SLAVE_ID AndAlso
                  abortSearch = False) OrElse
                 (messages.Count = 1 AndAlso
-                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_MODEL_PARAMETERS AndAlso
+                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.REPORT_SLAVE_ID AndAlso
                  abortSearch = True AndAlso
                  If(TypeOf messages(0).Tag Is String, messages(0).Tag, "") <> "RECURSIVE")) Then ' aggiunto per attivvare da gestire errore anche in caso di richiesta dei soli posizionamenti FC/CC 
 

@@ -398,7 +398,7 @@ Partial Public Class ChannelClass
         Dim message2 As Message = Nothing
         Dim requestP As ProtocolModbus = Nothing
         Dim requestP2 As ProtocolModbus = Nothing
-        Dim algorithmP As Constants.PARAMETER_ALGORITHM = Nothing
+        Dim algorithmP As ModbusProtocol.Constants.PARAMETER_ALGORITHM = Nothing
         Dim currentMenu As String = String.Empty
         Dim followingParameters As String = String.Empty
         Dim parameterCode() As Byte
@@ -407,20 +407,20 @@ Partial Public Class ChannelClass
             'Load the queue messages
             If parameters IsNot Nothing AndAlso parameters.Count > 0 Then
                 For Each param In parameters
-                    'L'algoritmo dipende dal Gruppo del parametro se Gruppo = 1 then algoritmo = Constants.PARAMETER_ALGORITHM.Analisys
+                    'L'algoritmo dipende dal Gruppo del parametro se Gruppo = 1 then algoritmo = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM
                     If param.Gruppo = 1 Then
-                        algorithmP = Constants.PARAMETER_ALGORITHM.Analisys
+                        algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM
                     Else
                         ' Outside group 1, a parameter with a parameter address uses the menu
                         ' algorithm; otherwise it gets a plain numeric read.
                         If param.IndirizzoModbusParametro IsNot Nothing AndAlso param.IndirizzoModbusParametro <> String.Empty Then
-                            algorithmP = Constants.PARAMETER_ALGORITHM.Menu
+                            algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.WITH_MODBUS_ADDRESS
                         Else
-                            algorithmP = Constants.PARAMETER_ALGORITHM.Numeric
+                            algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.DIRECT
                         End If
                     End If
                     ' With isAll, group 1 parameters are skipped entirely and send nothing.
-                    If algorithmP = Constants.PARAMETER_ALGORITHM.Analisys And isAll = True Then
+                    If algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM And isAll = True Then
                         Continue For
                     End If
 
@@ -429,7 +429,7 @@ Partial Public Class ChannelClass
                         msg.ParameterAlgo = algorithmP
                         requestP = New ProtocolModbus(_channel.ProtocolloModbus)
 
-                        If algorithmP = Constants.PARAMETER_ALGORITHM.Numeric Then
+                        If algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.DIRECT Then
                             If param.FunzioneLettura = 3 Then
                                 requestP.create03(_device.Nodo, Convert.ToInt32(param.IndirizzoModbus, 16), param.Lunghezza)
                             Else
@@ -440,7 +440,7 @@ Partial Public Class ChannelClass
                             ' parameter that has an address decides it: 3 for numeric, 1 for
                             ' menu and analysis.
                             _numAttempts = 3
-                        ElseIf algorithmP = Constants.PARAMETER_ALGORITHM.Menu Then
+                        ElseIf algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.WITH_MODBUS_ADDRESS Then
                             ' The selection write (three registers holding the parameter code)
                             ' is sent only when the menu changes or the parameter does not
                             ' follow the previous one. Consecutive parameters of the same menu
@@ -468,7 +468,7 @@ Partial Public Class ChannelClass
                             End If
                             _numAttempts = 1
                             followingParameters = param.CodiceParametro
-                        ElseIf algorithmP = Constants.PARAMETER_ALGORITHM.Analisys Then
+                        ElseIf algorithmP = ModbusProtocol.Constants.PARAMETER_ALGORITHM.MODEM Then
                             ' i counts analysis parameters, so the memory area enable and
                             ' select writes go out only once per call, ahead of the first
                             ' analysis read.

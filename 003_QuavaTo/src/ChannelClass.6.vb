@@ -166,7 +166,7 @@ Partial Public Class ChannelClass
         _messages.Add(msg)
 
         msg = New Message
-        msg.SpecialType = Message.SPECIAL_TYPE.REBOOT_COMPLETED
+        msg.SpecialType = Message.SPECIAL_TYPE.CLOSE_CONNECTION
         _messages.Add(msg)
 
         _connectionClosedReason = CONNECTION_CLOSED_REASON.CLOSED_AFTER_DEVICE_REBOOT

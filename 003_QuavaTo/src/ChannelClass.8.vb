@@ -305,7 +305,7 @@ Partial Public Class ChannelClass
             message.RequestP = messageP
             message.IdDevice = _device.IdDispositivo
             message.MeasureId = Convert.ToInt64("0x21F7", 16)
-            message.SpecialType = ModbusProtocol.Message.SPECIAL_TYPE.SYNC
+            message.SpecialType = ModbusProtocol.Message.SPECIAL_TYPE.LOG_OFFLINE_READ_INDEX
             _messages.Add(message)
 
 
@@ -343,7 +343,7 @@ Partial Public Class ChannelClass
             message.RequestP = messageP
             message.IdDevice = _device.IdDispositivo
             message.MeasureId = Convert.ToInt64("0x21F7", 16)
-            message.SpecialType = ModbusProtocol.Message.SPECIAL_TYPE.SYNC
+            message.SpecialType = ModbusProtocol.Message.SPECIAL_TYPE.LOG_OFFLINE_READ_INDEX
             _messages.Add(message)
 
 
