@@ -38,7 +38,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
     Private Sub manageLogOfflineSetSyncWithClock(queueItem As QueueItem)
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             ' Success only when the first answer equals its request. With no messages the index
             ' throws and only the log records it.
@@ -51,7 +51,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         End Try
 
     End Sub
@@ -89,7 +89,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim byte_count As Integer
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             If Not queueItem Is Nothing AndAlso queueItem.Messages IsNot Nothing AndAlso queueItem.Messages.Count > 0 Then
                 For Each m As Message In queueItem.Messages
@@ -238,7 +238,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace} {count.ToString()} {i.ToString()}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace} {count.ToString()} {i.ToString()}")
         Finally
 
         End Try
@@ -253,7 +253,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace} {count.ToString()} {i.ToString()}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace} {count.ToString()} {i.ToString()}")
         Finally
             ' IsBusy stays set while a follow-up item is queued; the last handler in the chain
             ' clears it.
@@ -268,7 +268,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim requestItem As QueueItem
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
             'Se ho smepre la necssità di effettuare una richiesta succvessiva lo faccio qui
             If Not queueItem.NextItem = QueueItem.ITEM_TYPE.UNKNOWN Then
                 requestItem = New QueueItem(queueItem.NextItem)
@@ -278,7 +278,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 _requestQueue.enqueue(requestItem)
             End If
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             If queueItem.NextItem = QueueItem.ITEM_TYPE.UNKNOWN Then
                 IsBusy = False
@@ -289,7 +289,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
     Private Sub manageMessageReceived(ByVal queueItem As QueueItem)
         Try
             If Not queueItem.ActionType = QueueItem.ACTION_TYPE.DUMMY Then
-                _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+                _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
             End If
 
             If Not queueItem Is Nothing Then
@@ -297,7 +297,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
 
         End Try
@@ -309,7 +309,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim value As Nullable(Of Double)
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             'Signals that the check of the device has started
             _CheckDeviceStatus = CHECK_DEVICE_STATUS.CHECK_DEVICE_START
@@ -356,7 +356,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             IsBusy = False
             NotShowErrorMessageOnModelRead = False
@@ -384,7 +384,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim _time As DateTime
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             'Verifico che l'id della pagina sia lo stesso di quello che ho chiesto
             If queueItem.IdMenuMeasure < 1000 Then
@@ -395,7 +395,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 If _menuMeasuresSelected.IdMenuMeasure = queueItem.IdMenuMeasure Then
                     'Se è niovo devo caricarlo 
                     If _isNew Then
-                        _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} New page to load with id: {queueItem.IdMenuMeasure}")
+                        _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} New page to load with id: {queueItem.IdMenuMeasure}")
                         _isNew = False
                         _browserLoadCompleted = False
                         HtmlString = "page.html"
@@ -405,7 +405,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                             ' this method never sets. DateDiff counts whole-second boundaries, so
                             ' the limit fires after 2 to 3 seconds, and the page is built anyway.
                             If DateDiff(DateInterval.Second, _time, Now) > 2 Then
-                                _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {"Browser takes more than 2 sec to loading"}")
+                                _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {"Browser takes more than 2 sec to loading"}")
                                 Exit While
                             End If
                         End While
@@ -419,14 +419,14 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 If _menuMeasuresSelected.IdMenuMeasure = queueItem.IdMenuMeasure Then
                     'Se è niovo devo caricarlo 
                     If _isNew Then
-                        _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} New page to load with id: {queueItem.IdMenuMeasure}")
+                        _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} New page to load with id: {queueItem.IdMenuMeasure}")
                         _isNew = False
                         _browserLoadCompleted = False
                         HtmlString = "page.html"
                         _time = Now
                         While (Not _browserLoadCompleted)
                             If DateDiff(DateInterval.Second, _time, Now) > 2 Then
-                                _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {"Browser takes more than 2 sec to loading"}")
+                                _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {"Browser takes more than 2 sec to loading"}")
                                 Exit While
                             End If
                         End While
@@ -448,7 +448,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             ' The measures menu is re-enabled and the browser shown even when the build failed.
             IsBusy = False
@@ -462,7 +462,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim _isParameterSelected As Boolean = False
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             'Non faccio niente sono in modalità annullo da parte dell'utente
             If Not _isOperationCancelledByUser Then
@@ -516,7 +516,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             IsBusy = False
         End Try
@@ -527,7 +527,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim fname As String = String.Empty
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             Dim parametersT As ObservableCollection(Of Parameter) = getParameters(queueItem)
 
@@ -575,7 +575,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             IsBusy = False
         End Try
@@ -622,7 +622,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             printDialog.PrintDocument(document.DocumentPaginator, "Parameters' setting")
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
 
         End Try
@@ -632,7 +632,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
 
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
             ' With a reboot request and the channel closed, the channel is reopened before the
             ' state below is reset.
             If requestQueueItem.Command.RebootRequest AndAlso Not _device Is Nothing AndAlso Not _device.IsChannelOpen Then
@@ -655,7 +655,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             IsBusy = False
         End Try
@@ -665,7 +665,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim item As QueueItem = Nothing
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             ' Dropping the cache makes the page re-read below show the values the device now
             ' holds.
@@ -683,7 +683,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
 
         Catch ex As Exception
             IsBusy = False
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         End Try
 
     End Sub
@@ -692,7 +692,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim item As QueueItem = Nothing
 
         Try
-            _log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod())}")
+            _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")
 
             'Per ora quando viene chiamato questo evento questa parte di codice viene usata solo per forzare la visualizzazione in scrittura
             'delle pagine 
@@ -702,7 +702,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             Parameters = Nothing
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
             IsBusy = False
         End Try

@@ -87,7 +87,7 @@ Partial Public Class BaseViewModel
                         Catch ex As Exception
                             ' After a failure here the code stays empty or the revision stays
                             ' 0, and identification still goes on with those values.
-                            _log.Error(String.Format("{0} Error while trying to read code and version from ASCII protocol: {1}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message))
+                            _log.Error(String.Format("{0} Error while trying to read code and version from ASCII protocol: {1}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message))
                         End Try
 
                     Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
@@ -98,14 +98,14 @@ Partial Public Class BaseViewModel
 
                 End Select
 
-                _log.Info(String.Format("{0} Data read from device: Code ({1}) - Version ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(Not String.IsNullOrEmpty(codiceModel), codiceModel, "{Empty code}"), revisione))
+                _log.Info(String.Format("{0} Data read from device: Code ({1}) - Version ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(Not String.IsNullOrEmpty(codiceModel), codiceModel, "{Empty code}"), revisione))
                 If codiceModel IsNot Nothing And revisione >= 0 Then
 
                     'scorro i modelli selezionati
                     numAttempt = 0
 
                     Dim lstModels As List(Of DeviceModel) = Model.selectModelliByCodiceRevisione(codiceModel, revisione)
-                    _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
+                    _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
 
                     If lstModels IsNot Nothing AndAlso lstModels.Count > 0 Then
 
@@ -120,7 +120,7 @@ Partial Public Class BaseViewModel
                             cc = Nothing
                             fc = Nothing
 
-                            _log.Info(String.Format("{0} Detection attempt num: {1}", Utility.whoIAm(MethodBase.GetCurrentMethod()), numAttempt))
+                            _log.Info(String.Format("{0} Detection attempt num: {1}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), numAttempt))
 
                             ' Positions are 1-based. A 0 on either one means the record
                             ' carries no family/customer location, and cc and fc stay Nothing.
@@ -159,26 +159,26 @@ Partial Public Class BaseViewModel
                                     ' reset at the next record, so after the loop it reflects
                                     ' the last record tried.
                                     abortSearch = True
-                                    _log.Error(String.Format("{0} FCPosPayload and/or CCPosPayload off range", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+                                    _log.Error(String.Format("{0} FCPosPayload and/or CCPosPayload off range", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
                                 End Try
 
                             ElseIf canReadCodeFamily Then
-                                _log.Info(String.Format("{0} CustumerCode And FamilyCode not available on current record, can't recognizing device with code and revision specified", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+                                _log.Info(String.Format("{0} CustumerCode And FamilyCode not available on current record, can't recognizing device with code and revision specified", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
                                 Exit For
                             End If
 
                             _log.Info(String.Format("{0} Device CustumerCode: ({1}) Expected CustumerCode read from DB ({2})",
-                                                    Utility.whoIAm(MethodBase.GetCurrentMethod()),
+                                                    Common.Utility.whoIAm(MethodBase.GetCurrentMethod()),
                                                     If(cc IsNot Nothing, cc.ToString(), "Nothing"),
                                                     If(tempDeviceModel.CustomerCode IsNot Nothing, tempDeviceModel.CustomerCode.ToString, "Nothing")))
                             _log.Info(String.Format("{0} Device FamilyCode: ({1}) Expected FamilyCode read from DB ({2})",
-                                                    Utility.whoIAm(MethodBase.GetCurrentMethod()),
+                                                    Common.Utility.whoIAm(MethodBase.GetCurrentMethod()),
                                                     If(fc IsNot Nothing, fc.ToString(), "Nothing"),
                                                     If(tempDeviceModel.FamilyCode IsNot Nothing, tempDeviceModel.FamilyCode.ToString, "Nothing")))
 
                             'verifica il codice famiglia solo se presente
                             If tempDeviceModel.FamilyCode IsNot Nothing AndAlso fc IsNot Nothing AndAlso tempDeviceModel.FamilyCode <> fc Then
-                                _log.Error(String.Format("{0} Error during device identification: Device family code read ({1}) is different from family code expected ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), fc, tempDeviceModel.FamilyCode))
+                                _log.Error(String.Format("{0} Error during device identification: Device family code read ({1}) is different from family code expected ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), fc, tempDeviceModel.FamilyCode))
                                 Continue For
                             End If
 
@@ -190,7 +190,7 @@ Partial Public Class BaseViewModel
                                 ' gives the same warning below.
                                 If numAttempt = lstModels.Count Then
 
-                                    _log.Error(String.Format("{0} Error during device identification: Device customer code read ({1}) is different from customer code expected ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), cc, tempDeviceModel.CustomerCode))
+                                    _log.Error(String.Format("{0} Error during device identification: Device customer code read ({1}) is different from customer code expected ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), cc, tempDeviceModel.CustomerCode))
                                     identificationSucces = True
                                     Exit For
 
@@ -220,12 +220,12 @@ Partial Public Class BaseViewModel
                     ElseIf _device.CodiceModello IsNot Nothing Then
 
                         considerCodiceModello = False
-                        _log.Info(String.Format("{0} No devices found on Db with code and revision specified, try to found the device with the current selected device: CodiceModello = {1} and Revision = {2}", Utility.whoIAm(MethodBase.GetCurrentMethod()), _device.CodiceModello, revisione))
+                        _log.Info(String.Format("{0} No devices found on Db with code and revision specified, try to found the device with the current selected device: CodiceModello = {1} and Revision = {2}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), _device.CodiceModello, revisione))
 
                         'nessun modello selezionato in DB uso il codiceModello dell'elemento selezionato nella TreeView
                         lstModels = Nothing
                         lstModels = Model.selectModelliByCodiceModelloRevisione(_device.CodiceModello, revisione)
-                        _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification by codiceModello", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
+                        _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification by codiceModello", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
 
                         If lstModels IsNot Nothing AndAlso lstModels.Count > 0 Then
 
@@ -254,7 +254,7 @@ Partial Public Class BaseViewModel
 
             idModello = Nothing
             _errorOnIdentificationDevice = True
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
 
@@ -322,7 +322,7 @@ Partial Public Class BaseViewModel
             Return True
 
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
             Return False
         End Try
     End Function
@@ -382,7 +382,7 @@ Partial Public Class BaseViewModel
 
         Catch ex As Exception
 
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
     End Sub
@@ -403,7 +403,7 @@ Partial Public Class BaseViewModel
 
         Catch ex As Exception
 
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
 
@@ -416,7 +416,7 @@ Partial Public Class BaseViewModel
             ' event.
             manageDisconnect(e.CloseReason)
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
 

@@ -186,7 +186,7 @@ Partial Public Class ChannelClass
                                 ReDim Preserve aBuffer(quantiDatiLetti)
                             End With
 
-                            Dim msg As String = Utility.getString(aBuffer)
+                            Dim msg As String = Common.Utility.getString(aBuffer)
 
                             ' The reply is only logged. A missing "OK" does not change what
                             ' follows.

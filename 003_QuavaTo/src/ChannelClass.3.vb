@@ -28,7 +28,7 @@ Partial Public Class ChannelClass
 
         Try
             If _channel Is Nothing Then
-                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} Channel is nothing: impossible to open a connection")
+                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} Channel is nothing: impossible to open a connection")
                 Return False
             End If
 
@@ -54,7 +54,7 @@ Partial Public Class ChannelClass
                         Try
                             _serialPort.Open()
 
-                            _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                            _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
                             qi = New QueueItem(QueueItem.ITEM_TYPE.COMMUNICATION_STATUS_CHANGE)
                             qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.CONNECTED
@@ -69,14 +69,14 @@ Partial Public Class ChannelClass
                             qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.TENTATIVE_FAILURE
                             Me._answerQueue.enqueue(qi)
 
-                            _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                         End Try
                     End If
                 Catch ex As Exception
                     ' Any failure outside Open closes the connection, so the next call starts from
                     ' a new port object.
                     Call closeConnection(False)
-                    _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                    _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                 End Try
 
                 If _serialPort IsNot Nothing Then
@@ -92,7 +92,7 @@ Partial Public Class ChannelClass
                         qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.CONNECTING
                         Me._answerQueue.enqueue(qi)
 
-                        ipA = New IPAddress(Utility.fromIpAddressToBytes(_channel.IndirizzoIp))
+                        ipA = New IPAddress(Common.Utility.fromIpAddressToBytes(_channel.IndirizzoIp))
                         ipen = New IPEndPoint(ipA, _channel.Porta)
 
                         _socket = New Socket(ipA.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
@@ -100,7 +100,7 @@ Partial Public Class ChannelClass
                         _socket.SendTimeout = Constants.SocketSendTimeout
                         _socket.Connect(ipen)
 
-                        _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                        _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
                         qi = New QueueItem(QueueItem.ITEM_TYPE.COMMUNICATION_STATUS_CHANGE)
                         qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.CONNECTED
@@ -116,7 +116,7 @@ Partial Public Class ChannelClass
                     qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.TENTATIVE_FAILURE
                     Me._answerQueue.enqueue(qi)
 
-                    _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                    _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                 End Try
 
                 ' An existing socket counts as connected, even if it was opened by an earlier
@@ -159,7 +159,7 @@ Partial Public Class ChannelClass
                             End If
                         End While
 
-                        _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                        _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
                         _socket = _serverSocket.AcceptSocket
 
@@ -174,7 +174,7 @@ Partial Public Class ChannelClass
                         Me._answerQueue.enqueue(qi)
                     Catch ex As Exception
                         Call closeConnection(False)
-                        _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                        _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                     Finally
                         ' Only the listener is stopped here. The socket already accepted stays
                         ' open, so each call serves one client.
@@ -187,7 +187,7 @@ Label1:
 
             ElseIf _channel.Type = Channel.CHANNEL_TYPE.MODEM Then
 
-                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
                 Dim isContinue As Boolean = False
 
@@ -216,7 +216,7 @@ Label1:
 
                                 _serialPort.Write(modemCommand.Command)
                                 comTimeout = Now()
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}][MODEM] {modemCommand.Command}")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}][MODEM] {modemCommand.Command}")
 
                                 isContinue = False
                                 Dim nI As Integer = 0
@@ -259,9 +259,9 @@ Label1:
 
                                 ReDim Preserve buffer(nI)
 
-                                Dim message As String = Utility.getString(buffer)
+                                Dim message As String = Common.Utility.getString(buffer)
 
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}][MODEM] Received: {message}")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}][MODEM] Received: {message}")
 
                                 ' For a command that is not the connect step, a matching answer
                                 ' just moves on to the next command. Any mismatch stops the
@@ -305,7 +305,7 @@ Label1:
                     _serialPort = Nothing
                     esito = False
 
-                    _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                    _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {ex.Message}{ vbNewLine}{ex.StackTrace}")
                 End Try
 
             ElseIf _channel.Type = Channel.CHANNEL_TYPE.CX01 Then
@@ -321,7 +321,7 @@ Label1:
                         numDev = devices.Count
                         If numDev > 1 Then
                             ' multi adapter found on pc
-                            _log.Warn($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Found {numDev.ToString} Usb Adapters connected to computer, can choose which adapter select")
+                            _log.Warn($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Found {numDev.ToString} Usb Adapters connected to computer, can choose which adapter select")
                             RaiseEvent MultiAdapterFound(Me, Nothing)
                             esito = False
                             ' Skips the Lab0 check, so the result stays False and no adapter is
@@ -346,15 +346,15 @@ Label1:
 
                             If _channel.UsbConnectionType = Channel.USB_CONNECTION_TYPE.NON_OVERLAPPED Then
                                 _hidDevice.OpenDevice()
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Opened in NON overlapped mode")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Opened in NON overlapped mode")
                             Else
                                 _hidDevice.OpenDevice(DeviceMode.Overlapped, DeviceMode.Overlapped)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Opened in overlapped mode")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Opened in overlapped mode")
                             End If
 
                             _hidDevice.IsFastTransferEnabled = Constants.CX01FastTransfer
 
-                            _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Fast transfer Enabled: {_hidDevice.IsFastTransferEnabled.ToString}")
+                            _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] USB Fast transfer Enabled: {_hidDevice.IsFastTransferEnabled.ToString}")
 
                             _hidDevice.IsHIDConnected = True
 
@@ -368,18 +368,18 @@ Label1:
 
                             If _cx01ConnectionSettings = CX01_CONNECTION_SETTING.DEFAULT_CONNECTION_WITH_RESET Then
                                 If _cx01ReadDataCorrectly = False AndAlso _isPendingCancelByManualOrCommError Then
-                                    _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Last message sent to CX01 has not been answered, try to do a CX01 reset")
+                                    _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Last message sent to CX01 has not been answered, try to do a CX01 reset")
                                 End If
                                 ' Setting this True makes the receive timeout be sent again after
                                 ' the reset.
                                 _neverConnectedToDevice = True
                                 serverCommand = UtilityCX01.build_Reset(Me.getNextMessageIndex())
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
                                 _hidDevice.Write(serverCommand, Constants.SerialPortWriteTimeout)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Reset CX01")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Reset CX01")
 
                                 Me.DoingAThreadSleep(4)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 4000 ms")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 4000 ms")
 
                             End If
 
@@ -412,7 +412,7 @@ Label1:
                             If _cx01ConnectionSettings <= 1 Then
                                 If _neverConnectedToDevice Then
                                     serverCommand = UtilityCX01.build_ReceiveTimeout(Me.getNextMessageIndex(), Constants.CX01ReceiveTimeout)
-                                    _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
+                                    _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
                                     _hidDevice.Write(serverCommand, Constants.SerialPortWriteTimeout)
                                     ' The receive timeout is sent only once per connection to the
                                     ' device, unless a reset sets the flag again.
@@ -423,9 +423,9 @@ Label1:
                                 ' one-second pause after the previous command.
                                 If Constants.CX01IntercharInterval > 1 Then
                                     System.Threading.Thread.Sleep(1000)
-                                    _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 1000 ms")
+                                    _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 1000 ms")
                                     serverCommand = UtilityCX01.build_IntercharInterval(Me.getNextMessageIndex(), Constants.CX01IntercharInterval)
-                                    _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
+                                    _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
                                     _hidDevice.Write(serverCommand, Constants.SerialPortWriteTimeout)
                                 End If
                                 Me.DoingAThreadSleep(15.5D)
@@ -433,14 +433,14 @@ Label1:
                             ElseIf _cx01ConnectionSettings = CX01_CONNECTION_SETTING.CONNECTION_WITH_HIGH_DELAYS Then
 
                                 serverCommand = UtilityCX01.build_ReceiveTimeout(Me.getNextMessageIndex(), Constants.CX01HighReceiveTimeout)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
                                 _hidDevice.Write(serverCommand, Constants.SerialPortWriteTimeout)
 
                                 System.Threading.Thread.Sleep(1000)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 1000 ms")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] Sleep 1000 ms")
 
                                 serverCommand = UtilityCX01.build_IntercharInterval(Me.getNextMessageIndex(), Constants.CX01HighIntercharInterval)
-                                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
+                                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())}[{_channel.IdCanale.ToString()}] {UtilityCX01.fromByteToString(serverCommand)}")
                                 _hidDevice.Write(serverCommand, Constants.SerialPortWriteTimeout)
 
                                 Me.DoingAThreadSleep(15.5D)
@@ -448,7 +448,7 @@ Label1:
                             End If
 
 
-                            _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                            _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
                             qi = New QueueItem(QueueItem.ITEM_TYPE.COMMUNICATION_STATUS_CHANGE)
                             qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.CONNECTED
@@ -474,7 +474,7 @@ Label1:
                             Me._answerQueue.enqueue(qi)
                             esito = False
 
-                            _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                         End Try
                     End If
 Lab0:
@@ -485,21 +485,21 @@ Lab0:
                 Catch ex As Exception
                     esito = False
 
-                    _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+                    _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                 End Try
 Label2:
-                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
+                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}")
 
             End If
 
             ' Only failure gets an extra log line. Success is already logged on each path.
             If esito = False Then
-                _log.Info($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}: failed")
+                _log.Info($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {_channel.ToString()}: failed")
 
             End If
 
         Catch ex As Exception
-            _log.Error($"{Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
 
         Finally
             ' Runs on every exit, including the early Return when _channel is Nothing. The flags

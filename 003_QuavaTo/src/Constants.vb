@@ -5,6 +5,7 @@ Imports System.Configuration
 ''' on each access, so edits to the config file show up without a restart.
 ''' </summary>
 Public Class Constants
+    Inherits Common.Constants
     ''' <summary>
     ''' Stored as Byte with NO = 0 and YES = 1; reordering the members changes the numbers that get
     ''' stored or compared.

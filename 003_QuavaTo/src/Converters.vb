@@ -396,7 +396,7 @@ Public Class NodeModbusVisibilityValueConverter
 
             ' Under RTU the node number is hidden behind "---". For every other protocol the
             ' number is shown as text.
-            If CByte(values(0)) <> Common.ProtocolModbus.eProtocolType.RTU Then
+            If CByte(values(0)) <> ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU Then
                 Return CLng(values(1)).ToString
 
             Else

@@ -70,7 +70,7 @@ Partial Public Class Model
         Catch ex As Exception
             ' Callers get Nothing rather than a partial list, so they must check for it.
             listaVoci = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             ' Runs on both success and failure, so the table and adapter are always disposed.
             If Not tableConfigurazione Is Nothing Then
@@ -120,7 +120,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             listaVoci = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tableConfigurazione Is Nothing Then
                 tableConfigurazione.Dispose()
@@ -156,7 +156,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             listaFiles = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaFiles Is Nothing Then
                 tabellaFiles.Dispose()
@@ -190,7 +190,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             listaFiles = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaFiles Is Nothing Then
                 tabellaFiles.Dispose()
@@ -222,7 +222,7 @@ Partial Public Class Model
                 tableAdapterFiles.UpdateQuery(nomeFile, idDispositivo, itemProject)
             End Try
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaFiles Is Nothing Then
                 tabellaFiles.Dispose()
@@ -245,7 +245,7 @@ Partial Public Class Model
             tableAdapterFiles = New DataSetTableAdapters.DispositivoFileProgettiTableAdapter
             tableAdapterFiles.DeleteByIdDispositivo(idDispositivo)
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaFiles Is Nothing Then
                 tabellaFiles.Dispose()
@@ -275,7 +275,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             cultura = "en"
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaUtente Is Nothing Then
                 tabellaUtente.Dispose()
@@ -308,7 +308,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             utente = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tabellaUtente Is Nothing Then
                 tabellaUtente.Dispose()
@@ -337,7 +337,7 @@ Partial Public Class Model
                 End If
             End With
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
             If Not tableAdapterUser Is Nothing Then
                 tableAdapterUser.Dispose()
@@ -361,7 +361,7 @@ Partial Public Class Model
                 list.Add(item)
             End If
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
 

@@ -148,7 +148,7 @@ Partial Public Class Model
             ' Any failure is logged with method name, message and stack trace, and it returns
             ' Nothing. A caller cannot tell a failure from a missing command.
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         Finally
             ' The reader is closed before the command and connection are released. Each one is
             ' checked for Nothing because the Try can fail before it is created.
@@ -195,7 +195,7 @@ Partial Public Class Model
         Catch ex As Exception
             ' On failure the caller gets Nothing, not a partial list.
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         End Try
         Return result
     End Function
@@ -282,7 +282,7 @@ Partial Public Class Model
             ' One bad setting on any device discards the whole list, and the caller receives
             ' Nothing.
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         Finally
             ' Table and adapter are disposed whether the load worked or not, and each is checked
             ' for Nothing because the Try can fail before it is created.
@@ -371,7 +371,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         Finally
             If dtDispositivo IsNot Nothing Then
                 dtDispositivo.Dispose()
@@ -466,7 +466,7 @@ Partial Public Class Model
             End If
         Catch ex As Exception
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         Finally
             If dtDispositivo IsNot Nothing Then
                 dtDispositivo.Dispose()
@@ -555,7 +555,7 @@ Partial Public Class Model
             ' A failure in any selectCfg call or Long.Parse discards the device as well, not just
             ' the setting that failed.
             result = Nothing
-            _log.Error(String.Format("{0} {1}{2}{3}", Common.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(Reflection.MethodInfo.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
         Finally
             If dtDispositivo IsNot Nothing Then
                 dtDispositivo.Dispose()

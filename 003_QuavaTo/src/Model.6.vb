@@ -118,7 +118,7 @@ Partial Public Class Model
             ' Callers get Nothing rather than a partly filled collection. The error is logged with
             ' the method name and stack trace.
             result = Nothing
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
         Finally
 
             ' Cleanup runs in the reverse order of creation: reader, then command, then
@@ -229,7 +229,7 @@ Partial Public Class Model
 
         Catch ex As Exception
             result = Nothing
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
         Finally
 
             If result2 IsNot Nothing Then
@@ -352,7 +352,7 @@ Partial Public Class Model
 
         Catch ex As Exception
             result = Nothing
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
         Finally
 
             If result2 IsNot Nothing Then
@@ -719,7 +719,7 @@ Partial Public Class Model
             ' Any failure while reading discards the rows read so far, and the caller gets
             ' Nothing.
             dt = Nothing
-            _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
         Finally
 
             If result IsNot Nothing Then

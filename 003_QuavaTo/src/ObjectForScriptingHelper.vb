@@ -51,14 +51,14 @@ Public Class ObjectForScriptingHelper
                     vm = CType(Me._extWin.DataContext, ViewModelPage)
                     cmd = Model.selectComandoByIdComando(vm.Device.IdDispositivo, idCommand, vm.User.Culture)
                     If cmd Is Nothing Then
-                        _log.Error(String.Format("{0} {1}{2}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), "No command to exec for indicator: ", idPage))
+                        _log.Error(String.Format("{0} {1}{2}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), "No command to exec for indicator: ", idPage))
                     Else
                         vm.ExecCommand(cmd)
                     End If
                 End If
             End If
         Catch ex As System.Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
 

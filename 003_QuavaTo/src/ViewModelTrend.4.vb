@@ -82,7 +82,7 @@ Partial Public Class ViewModelTrend
             Next
 
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
     End Sub
 
@@ -96,7 +96,7 @@ Partial Public Class ViewModelTrend
 
             Return extractedList
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
             Return New ObservableCollection(Of Measure)
         End Try
     End Function
@@ -105,7 +105,7 @@ Partial Public Class ViewModelTrend
         Try
             PlotModel.PlotAreaBorderThickness = New OxyThickness(0, 0, 0, 0)
             PlotModel.DefaultFontSize = 14
-            _log.Info(String.Format("{0}", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+            _log.Info(String.Format("{0}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
             PlotModel.Title = Application.InteractionLayer.getResource("20018")
 
             PlotModel.LegendTitle = Application.InteractionLayer.getResource("20019")
@@ -154,7 +154,7 @@ Partial Public Class ViewModelTrend
             AddHandler _yAxis.AxisChanged, AddressOf CheckEventType
             AddHandler _yAxis.TransformChanged, AddressOf AdjustYExtent
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
     End Sub
 
@@ -362,7 +362,7 @@ Partial Public Class ViewModelTrend
                 SetAllAxesVisibility(ExecuteOperationFor.Measures)
             End If
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class ViewModelTrend
             End If
 
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
     End Sub
 
@@ -412,7 +412,7 @@ Partial Public Class ViewModelTrend
 
             Dim item As QueueItem
 
-            _log.Info(String.Format("{0}", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+            _log.Info(String.Format("{0}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
 
 
             If _device IsNot Nothing Then
@@ -444,7 +444,7 @@ Partial Public Class ViewModelTrend
             End If
 
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
     End Sub
 
