@@ -186,13 +186,13 @@ Public Class Indicator
         Return Nothing
     End Function
     ''' <summary>
-    ''' Any size other than Small and Middle scales by 1.
+    ''' Any size other than SMALL and MEDIUM scales by 1.
     ''' </summary>
-    Friend Function getSize(size As Common.Constants.INDICATOR_SIZE) As Double
+    Friend Function getSize(size As Constants.INDICATOR_SIZE) As Double
         Select Case size
-            Case Common.Constants.INDICATOR_SIZE.Small
+            Case Constants.INDICATOR_SIZE.Small
                 Return 0.6
-            Case Common.Constants.INDICATOR_SIZE.Middle
+            Case Constants.INDICATOR_SIZE.MEDIUM
                 Return 0.8
         End Select
         Return 1
