@@ -233,7 +233,7 @@ Partial Public Class ChannelClass
             'Load the queue message
             _lastMessageType = QueueItem.ITEM_TYPE.THERM_PROT_READ
             ' Sets the last transmission 86 400 000 ms (24 hours) before now.
-            _lastTxDate = CLng(getMsFrom1970() - 86400000)
+            _lastTxDate = CLng(ModbusProtocol.Utility.getMsFrom1970() - 86400000)
             ' Replaces the message list instead of appending to it. The length is the table
             ' length times 4, computed as Long, so 10 entries give 40.
             _messages = loadReadEeprom(Convert.ToInt32(_device.OilSensorTableModbusAddressCfg, 16), _device.OilSensorTableLenCfg * CLng(4))
@@ -257,7 +257,7 @@ Partial Public Class ChannelClass
 
             'Load the queue message
             _lastMessageType = QueueItem.ITEM_TYPE.THERM_PROT_WRITE
-            _lastTxDate = CLng(getMsFrom1970() - 86400000)
+            _lastTxDate = CLng(ModbusProtocol.Utility.getMsFrom1970() - 86400000)
             thermProtection = New Protection
             thermProtection.load(item.FileName)
             ' Writes the table loaded from item.FileName at the same address the read uses.
