@@ -119,10 +119,6 @@ Public Class Constants
 
 #Region "Serial, Usb and Socket"
 
-    ' Receive buffer size: the largest Modbus frame, a TCP reply of 125 registers (7-byte header,
-    ' function, byte count, 250 data bytes = 259), within the 260-byte Modbus TCP frame limit.
-    Public Const MaxBufferLen As Integer = 260
-
     ' Tutti i seguenti valori vengono messi in constants poiche' vengono
     ' usati sia in quavaTo che in quavaToSetup
 
