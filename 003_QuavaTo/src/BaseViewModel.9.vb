@@ -319,12 +319,12 @@ Partial Public Class BaseViewModel
         End Set
     End Property
 
-    Private _trendingMeasures As Dictionary(Of Integer, Message)
-    Public Property TrendingMeasures As Dictionary(Of Integer, Message)
+    Private _trendingMeasures As Dictionary(Of Integer, ModbusProtocol.Message)
+    Public Property TrendingMeasures As Dictionary(Of Integer, ModbusProtocol.Message)
         Get
             Return _trendingMeasures
         End Get
-        Set(value As Dictionary(Of Integer, Message))
+        Set(value As Dictionary(Of Integer, ModbusProtocol.Message))
             SetField(_trendingMeasures, value, "TrendingMeasures")
         End Set
     End Property
@@ -591,7 +591,7 @@ Partial Public Class BaseViewModel
         Dim notShow As Boolean = NotShowErrorMessageOnModelRead
         Try
             NotShowErrorMessageOnModelRead = True
-            Dim idModello As Long? = getIdModello(New List(Of Message) From {item.Messages(0)})
+            Dim idModello As Long? = getIdModello(New List(Of ModbusProtocol.Message) From {item.Messages(0)})
             Return idModello.HasValue AndAlso (_device Is Nothing OrElse idModello.Value = _device.IdModello)
         Finally
             NotShowErrorMessageOnModelRead = notShow
