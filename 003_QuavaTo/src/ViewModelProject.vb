@@ -782,6 +782,8 @@ Public Class ViewModelProject
             copyAllTemplateFiles()
 
             _fontFolder = String.Format("{0}Repository\Projects\Fonts", AppDomain.CurrentDomain.BaseDirectory)
+            ' DeviceLanguages reads the font files from this folder, so it has to exist.
+            Directory.CreateDirectory(_fontFolder)
 
             ' This must be loaded before MenuItemSelected is set below. The loaders it triggers
             ' read _projectFilesDevice and would fail on Nothing.
