@@ -144,3 +144,23 @@ Public Class SystemConfiguration
         End Set
     End Property
 End Class
+
+''' <summary>
+''' The choices of an enumerated parameter (ViewParameter's ENU editor): its IdParametroEnumeratore
+''' to the value / description pairs of Application.InteractionLayer.ParameterEnumerator, the value
+''' as a Double like Parameter.Value.
+''' </summary>
+Public Class ParameterEnumeratorConverter
+    Implements IValueConverter
+
+    Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
+        Dim list As Dictionary(Of String, MeasureEnumerator) = Application.InteractionLayer?.ParameterEnumerator
+        If value Is Nothing OrElse list Is Nothing Then Return Nothing
+        Dim id As Long = System.Convert.ToInt64(value)
+        Return list.Values.Where(Function(m) m.IdMisuraEnumeratore = id).OrderBy(Function(m) m.Valore).Select(Function(m) New KeyValuePair(Of Double, String)(m.Valore, m.Descrizione)).ToList()
+    End Function
+
+    Public Function ConvertBack(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.ConvertBack
+        Throw New NotSupportedException()
+    End Function
+End Class
