@@ -18,18 +18,18 @@ Public Class ViewModelCompare
         Public Property Note As String
     End Class
 
-    Private _differences As Dictionary(Of Parameter, Object)
+    Private _diff As Dictionary(Of Parameter, Object)
 
     Public Sub New()
         MyBase.New("ViewModelCompare", Application.InteractionLayer.getResource("20000"))
-        DownloadXls = New Common.DelegateCommand(AddressOf DownloadXls_Execute, Function() _differences IsNot Nothing AndAlso _differences.Count > 0)
+        DownloadXls = New Common.DelegateCommand(AddressOf DownloadXls_Execute, Function() _diff IsNot Nothing AndAlso _diff.Count > 0)
     End Sub
 
     Public ReadOnly Property Differences As New ObservableCollection(Of ParameterDifference)
     Public ReadOnly Property DownloadXls As Common.DelegateCommand
 
     Public Sub load(diff As Dictionary(Of Parameter, Object))
-        _differences = diff
+        _diff = diff
         Differences.Clear()
         If diff Is Nothing Then Return
         For Each k In diff
@@ -52,7 +52,7 @@ Public Class ViewModelCompare
 
     Private Sub DownloadXls_Execute()
         Dim dialog As New Microsoft.Win32.SaveFileDialog With {.InitialDirectory = UserDefaultSaveFolder, .DefaultExt = ".xlsx", .Filter = "Excel files (*.xlsx)|*.xlsx"}
-        If dialog.ShowDialog() = True Then Downloader.downloadParametersDiffXls(_differences, dialog.FileName)
+        If dialog.ShowDialog() = True Then Downloader.downloadParametersDiffXls(_diff, dialog.FileName)
     End Sub
 
 End Class
