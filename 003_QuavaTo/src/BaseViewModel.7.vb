@@ -70,14 +70,14 @@ Partial Public Class BaseViewModel
 
                 Select Case messages(0).AnswerP.ModbusProtocol
 
-                    Case MODBUS_PROTOCOL.IEC_U
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
 
                         ' A single byte is written as two hex digits, for example 10 gives
                         ' "0x0A", which is the form passed to the model query.
                         codiceModel = String.Format("0x{0}", Hex(message.AnswerP.Buffer(0)).ToString().PadLeft(2, "0"c))
                         revisione = message.AnswerP.Buffer(1)
 
-                    Case MODBUS_PROTOCOL.IEC_HASCII
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
 
                         Try
                             codiceModel = String.Format("0x{0}{1}", Chr(message.AnswerP.Buffer(7)), Chr(message.AnswerP.Buffer(8)))
@@ -87,25 +87,25 @@ Partial Public Class BaseViewModel
                         Catch ex As Exception
                             ' After a failure here the code stays empty or the revision stays
                             ' 0, and identification still goes on with those values.
-                            _log.Error(String.Format("{0} Error while trying to read code and version from ASCII protocol: {1}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message))
+                            _log.Error(String.Format("{0} Error while trying to read code and version from ASCII protocol: {1}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message))
                         End Try
 
-                    Case MODBUS_PROTOCOL.IEC_B
+                    Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
 
-                        ' IEC_B carries code and revision at offsets 9 and 10.
+                        ' TCP carries code and revision at offsets 9 and 10.
                         codiceModel = String.Format("0x{0}", Hex(message.AnswerP.Buffer(9)).ToString().PadLeft(2, "0"c))
                         revisione = message.AnswerP.Buffer(10)
 
                 End Select
 
-                _log.Info(String.Format("{0} Data read from device: Code ({1}) - Version ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(Not String.IsNullOrEmpty(codiceModel), codiceModel, "{Empty code}"), revisione))
+                _log.Info(String.Format("{0} Data read from device: Code ({1}) - Version ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(Not String.IsNullOrEmpty(codiceModel), codiceModel, "{Empty code}"), revisione))
                 If codiceModel IsNot Nothing And revisione >= 0 Then
 
                     'scorro i modelli selezionati
                     numAttempt = 0
 
                     Dim lstModels As List(Of DeviceModel) = Model.selectModelliByCodiceRevisione(codiceModel, revisione)
-                    _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
+                    _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
 
                     If lstModels IsNot Nothing AndAlso lstModels.Count > 0 Then
 
@@ -120,7 +120,7 @@ Partial Public Class BaseViewModel
                             cc = Nothing
                             fc = Nothing
 
-                            _log.Info(String.Format("{0} Detection attempt num: {1}", Utility.whoIAm(MethodBase.GetCurrentMethod()), numAttempt))
+                            _log.Info(String.Format("{0} Detection attempt num: {1}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), numAttempt))
 
                             ' Positions are 1-based. A 0 on either one means the record
                             ' carries no family/customer location, and cc and fc stay Nothing.
@@ -130,14 +130,14 @@ Partial Public Class BaseViewModel
 
                                     Select Case messages(0).AnswerP.ModbusProtocol
 
-                                        Case MODBUS_PROTOCOL.IEC_U
-                                            ' In IEC_U the payload starts at offset 0, so a
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU
+                                            ' In RTU the payload starts at offset 0, so a
                                             ' 1-based position p is Buffer(p - 1).
                                             fc = message.AnswerP.Buffer(tempDeviceModel.FCPosPayload - 1)
                                             cc = message.AnswerP.Buffer(tempDeviceModel.CCPosPayload - 1)
 
-                                        Case MODBUS_PROTOCOL.IEC_HASCII
-                                            ' HASCII sends each payload byte as two ASCII
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII
+                                            ' ASCII sends each payload byte as two ASCII
                                             ' characters starting at offset 7, so a 1-based
                                             ' position p is read from offsets 7+(p-1)*2 and the
                                             ' one after it. For example, FCPosPayload 3 reads
@@ -145,8 +145,8 @@ Partial Public Class BaseViewModel
                                             ' unlike the hex revision.
                                             fc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2) + 1)))
                                             cc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2) + 1)))
-                                        Case MODBUS_PROTOCOL.IEC_B
-                                            ' In IEC_B the payload starts at offset 9, so
+                                        Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
+                                            ' In TCP the payload starts at offset 9, so
                                             ' position 1 is Buffer(9).
                                             fc = message.AnswerP.Buffer(9 + tempDeviceModel.FCPosPayload - 1)
                                             cc = message.AnswerP.Buffer(9 + tempDeviceModel.CCPosPayload - 1)
@@ -159,26 +159,26 @@ Partial Public Class BaseViewModel
                                     ' reset at the next record, so after the loop it reflects
                                     ' the last record tried.
                                     abortSearch = True
-                                    _log.Error(String.Format("{0} FCPosPayload and/or CCPosPayload off range", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+                                    _log.Error(String.Format("{0} FCPosPayload and/or CCPosPayload off range", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
                                 End Try
 
                             ElseIf canReadCodeFamily Then
-                                _log.Info(String.Format("{0} CustumerCode And FamilyCode not available on current record, can't recognizing device with code and revision specified", Utility.whoIAm(MethodBase.GetCurrentMethod())))
+                                _log.Info(String.Format("{0} CustumerCode And FamilyCode not available on current record, can't recognizing device with code and revision specified", Common.Utility.whoIAm(MethodBase.GetCurrentMethod())))
                                 Exit For
                             End If
 
                             _log.Info(String.Format("{0} Device CustumerCode: ({1}) Expected CustumerCode read from DB ({2})",
-                                                    Utility.whoIAm(MethodBase.GetCurrentMethod()),
+                                                    Common.Utility.whoIAm(MethodBase.GetCurrentMethod()),
                                                     If(cc IsNot Nothing, cc.ToString(), "Nothing"),
                                                     If(tempDeviceModel.CustomerCode IsNot Nothing, tempDeviceModel.CustomerCode.ToString, "Nothing")))
                             _log.Info(String.Format("{0} Device FamilyCode: ({1}) Expected FamilyCode read from DB ({2})",
-                                                    Utility.whoIAm(MethodBase.GetCurrentMethod()),
+                                                    Common.Utility.whoIAm(MethodBase.GetCurrentMethod()),
                                                     If(fc IsNot Nothing, fc.ToString(), "Nothing"),
                                                     If(tempDeviceModel.FamilyCode IsNot Nothing, tempDeviceModel.FamilyCode.ToString, "Nothing")))
 
                             'verifica il codice famiglia solo se presente
                             If tempDeviceModel.FamilyCode IsNot Nothing AndAlso fc IsNot Nothing AndAlso tempDeviceModel.FamilyCode <> fc Then
-                                _log.Error(String.Format("{0} Error during device identification: Device family code read ({1}) is different from family code expected ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), fc, tempDeviceModel.FamilyCode))
+                                _log.Error(String.Format("{0} Error during device identification: Device family code read ({1}) is different from family code expected ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), fc, tempDeviceModel.FamilyCode))
                                 Continue For
                             End If
 
@@ -190,7 +190,7 @@ Partial Public Class BaseViewModel
                                 ' gives the same warning below.
                                 If numAttempt = lstModels.Count Then
 
-                                    _log.Error(String.Format("{0} Error during device identification: Device customer code read ({1}) is different from customer code expected ({2})", Utility.whoIAm(MethodBase.GetCurrentMethod()), cc, tempDeviceModel.CustomerCode))
+                                    _log.Error(String.Format("{0} Error during device identification: Device customer code read ({1}) is different from customer code expected ({2})", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), cc, tempDeviceModel.CustomerCode))
                                     identificationSucces = True
                                     Exit For
 
@@ -220,12 +220,12 @@ Partial Public Class BaseViewModel
                     ElseIf _device.CodiceModello IsNot Nothing Then
 
                         considerCodiceModello = False
-                        _log.Info(String.Format("{0} No devices found on Db with code and revision specified, try to found the device with the current selected device: CodiceModello = {1} and Revision = {2}", Utility.whoIAm(MethodBase.GetCurrentMethod()), _device.CodiceModello, revisione))
+                        _log.Info(String.Format("{0} No devices found on Db with code and revision specified, try to found the device with the current selected device: CodiceModello = {1} and Revision = {2}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), _device.CodiceModello, revisione))
 
                         'nessun modello selezionato in DB uso il codiceModello dell'elemento selezionato nella TreeView
                         lstModels = Nothing
                         lstModels = Model.selectModelliByCodiceModelloRevisione(_device.CodiceModello, revisione)
-                        _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification by codiceModello", Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
+                        _log.Info(String.Format("{0} Query executed correctly, found {1} models to perform identification by codiceModello", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), If(lstModels Is Nothing, "0", lstModels.Count)))
 
                         If lstModels IsNot Nothing AndAlso lstModels.Count > 0 Then
 
@@ -254,7 +254,7 @@ Partial Public Class BaseViewModel
 
             idModello = Nothing
             _errorOnIdentificationDevice = True
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
 
@@ -269,10 +269,10 @@ Partial Public Class BaseViewModel
             'in caso di errore lettura codice modello da device mostra errore e imposta un messaggio di errore
             If (messages Is Nothing OrElse
                 (messages.Count = 1 AndAlso
-                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_MODEL_PARAMETERS AndAlso
+                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.REPORT_SLAVE_ID AndAlso
                  abortSearch = False) OrElse
                 (messages.Count = 1 AndAlso
-                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_MODEL_PARAMETERS AndAlso
+                 messages(0).RequestP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.REPORT_SLAVE_ID AndAlso
                  abortSearch = True AndAlso
                  If(TypeOf messages(0).Tag Is String, messages(0).Tag, "") <> "RECURSIVE")) Then ' aggiunto per attivvare da gestire errore anche in caso di richiesta dei soli posizionamenti FC/CC 
 
@@ -312,7 +312,7 @@ Partial Public Class BaseViewModel
 
             ' A device whose last read was not OK is refused silently. Only the empty
             ' offline-measure case shows a message.
-            If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.OK Then
+            If _device Is Nothing OrElse _device.EsitoUltimaLettura <> COMMUNICATION_STATUS.CONNECTED Then
                 Return False
             ElseIf _measuresOffline Is Nothing OrElse _measuresOffline.Count = 0 Then
                 MessageBox.Show(Application.InteractionLayer.getResource("970"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
@@ -322,7 +322,7 @@ Partial Public Class BaseViewModel
             Return True
 
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
             Return False
         End Try
     End Function
@@ -382,7 +382,7 @@ Partial Public Class BaseViewModel
 
         Catch ex As Exception
 
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
     End Sub
@@ -403,7 +403,7 @@ Partial Public Class BaseViewModel
 
         Catch ex As Exception
 
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
 
         End Try
 
@@ -416,7 +416,7 @@ Partial Public Class BaseViewModel
             ' event.
             manageDisconnect(e.CloseReason)
         Catch ex As Exception
-            _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
 
