@@ -45,6 +45,8 @@ Public Class ViewModelPage
         Try
             If _device.IsChannelOpen Then
                 disconnect(False)
+            ElseIf MenuMeasuresSelected Is Nothing Then
+                connect(ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)
             Else
                 loadPage()
             End If

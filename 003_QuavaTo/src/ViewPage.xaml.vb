@@ -19,7 +19,6 @@ Public Class ViewPage
             _viewModel = New ViewModelPage()
             Me.DataContext = _viewModel
             LabelDevice.Content = Application.InteractionLayer.getResource("159")
-            ButtonSelect.Content = Application.InteractionLayer.getResource("1050")
             BusyIndicator.BusyContent = Application.InteractionLayer.getResource("189")
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
