@@ -8,16 +8,6 @@ Imports System.Collections.ObjectModel
 Public Class ViewModelCompare
     Inherits BaseViewModel
 
-    ''' <summary>One row: parameter code and description, value on the device, value loaded, and
-    ''' the side that lacks the parameter (Note), as the Excel export writes it.</summary>
-    Public Class ParameterDifference
-        Public Property Code As String
-        Public Property Description As String
-        Public Property DeviceValue As String
-        Public Property LoadedValue As String
-        Public Property Note As String
-    End Class
-
     Private _diff As Dictionary(Of Parameter, Object)
 
     Public Sub New()
@@ -54,5 +44,15 @@ Public Class ViewModelCompare
         Dim dialog As New Microsoft.Win32.SaveFileDialog With {.InitialDirectory = UserDefaultSaveFolder, .DefaultExt = ".xlsx", .Filter = "Excel files (*.xlsx)|*.xlsx"}
         If dialog.ShowDialog() = True Then Downloader.downloadParametersDiffXls(_diff, dialog.FileName)
     End Sub
+
+    ''' <summary>One row: parameter code and description, value on the device, value loaded, and
+    ''' the side that lacks the parameter (Note), as the Excel export writes it.</summary>
+    Public Class ParameterDifference
+        Public Property Code As String
+        Public Property Description As String
+        Public Property DeviceValue As String
+        Public Property LoadedValue As String
+        Public Property Note As String
+    End Class
 
 End Class
