@@ -314,6 +314,11 @@ Partial Public Class ChannelClass
                                 Case QueueItem.ITEM_TYPE.PARAMETER_SETUP_TO_DEFAULT
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
                                     _answerQueueItem.Command = _requestQueueItem.Command
+                                Case QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS, QueueItem.ITEM_TYPE.PARAMETER_WRITE_CHECK_PASSWORDS,
+                                     QueueItem.ITEM_TYPE.PARAMETER_WRITE_ALL_CHECK_PASSWORDS
+                                    _answerQueueItem.Parameters = _requestQueueItem.Parameters
+                                    _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
+                                    _answerQueueItem.ParametersAll = _requestQueueItem.ParametersAll
                                 Case QueueItem.ITEM_TYPE.STORAGE_WRITE
                                 Case QueueItem.ITEM_TYPE.FILE_TO_EEPROM_WRITE
                                 Case QueueItem.ITEM_TYPE.MODEL_WRITE
@@ -367,8 +372,7 @@ Partial Public Class ChannelClass
                                 Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_WRITE
                                     _answerQueueItem.MeasuresOffline = _requestQueueItem.MeasuresOffline
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
-                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ, QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS,
-                                     QueueItem.ITEM_TYPE.PARAMETER_WRITE_CHECK_PASSWORDS, QueueItem.ITEM_TYPE.PARAMETER_WRITE_ALL_CHECK_PASSWORDS
+                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ
                                     _answerQueueItem.Measure = _requestQueueItem.Measure
                                     _answerQueueItem.Parameters = _requestQueueItem.Parameters
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
