@@ -291,12 +291,12 @@ Partial Public Class ChannelClass
                                 Case QueueItem.ITEM_TYPE.EVENT_READ
                                 Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_READ
                                 Case QueueItem.ITEM_TYPE.DATA_LOADER_READ
-                                Case QueueItem.ITEM_TYPE.MEASURE_READ
+                                Case QueueItem.ITEM_TYPE.MEASURE_READ, QueueItem.ITEM_TYPE.LOG_OFFLINE_SETTING_READING
                                     _answerQueueItem.DateFrom = _requestQueueItem.DateFrom
                                     _answerQueueItem.DateTo = _requestQueueItem.DateTo
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
                                     _answerQueueItem.NumMeasures = _requestQueueItem.NumMeasures
-                                Case QueueItem.ITEM_TYPE.MEASURE_SNIFFER
+                                Case QueueItem.ITEM_TYPE.MEASURE_SNIFFER, QueueItem.ITEM_TYPE.LOG_OFFLINE_READING
                                     _answerQueueItem.Index1 = _requestQueueItem.Index1
                                     _answerQueueItem.Index2 = _requestQueueItem.Index2
                                     _answerQueueItem.DateFrom = _requestQueueItem.DateFrom
@@ -341,7 +341,7 @@ Partial Public Class ChannelClass
                                     _answerQueueItem.TrendingMeasures = _requestQueueItem.TrendingMeasures
                                 Case QueueItem.ITEM_TYPE.MEASURE_UPDATE_SENSOR_CIRCUIT
                                 Case QueueItem.ITEM_TYPE.MEASURE_UPDATE_DRIFT_CORRECTION
-                                Case QueueItem.ITEM_TYPE.IM_ALIVE
+                                Case QueueItem.ITEM_TYPE.IM_ALIVE, QueueItem.ITEM_TYPE.SET_CLOCK_DEVICE
                                     _answerQueueItem.Measure = _requestQueueItem.Measure
                                     _answerQueueItem.DateFrom = _requestQueueItem.DateFrom
                                     ' The answer carries the request's retry count plus one; for
@@ -362,10 +362,10 @@ Partial Public Class ChannelClass
                                     _answerQueueItem.ComplexMeasure = _requestQueueItem.ComplexMeasure
                                 Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_SETUP
                                 Case QueueItem.ITEM_TYPE.RESET_DATE_ON_INSTRUMENT
-                                Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_WRITE
+                                Case QueueItem.ITEM_TYPE.MEASURES_OFFLINE_WRITE, QueueItem.ITEM_TYPE.LOG_OFFLINE_BUILTIN_MEM_READING
                                     _answerQueueItem.MeasuresOffline = _requestQueueItem.MeasuresOffline
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
-                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ
+                                Case QueueItem.ITEM_TYPE.PARAMETER_SETPOINT_READ, QueueItem.ITEM_TYPE.READ_PAR_AUTH
                                     _answerQueueItem.Measure = _requestQueueItem.Measure
                                     _answerQueueItem.Parameters = _requestQueueItem.Parameters
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
