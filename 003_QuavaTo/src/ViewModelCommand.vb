@@ -36,6 +36,34 @@ Public Class ViewModelCommand
         End Get
     End Property
 
+    Private _commands As ObjectModel.ObservableCollection(Of Command)
+    ''' <summary>
+    ''' The device's commands (Model.selectComando), loaded when the device is connected.
+    ''' </summary>
+    Public Property Commands As ObjectModel.ObservableCollection(Of Command)
+        Get
+            Return _commands
+        End Get
+        Set(value As ObjectModel.ObservableCollection(Of Command))
+            _commands = value
+            RaisePropertyChanged("Commands")
+        End Set
+    End Property
+
+    Private _commandSelected As Command
+    ''' <summary>
+    ''' The command CommandExecute sends.
+    ''' </summary>
+    Public Property CommandSelected As Command
+        Get
+            Return _commandSelected
+        End Get
+        Set(value As Command)
+            _commandSelected = value
+            RaisePropertyChanged("CommandSelected")
+        End Set
+    End Property
+
 
 
     Public Sub New()

@@ -331,10 +331,18 @@ Public Class ViewModelDevices
 
 #Region " Private method "
 
+    ''' <summary>
+    ''' The flasher has ended (Exited comes on a pool thread): the device, which may now run another
+    ''' firmware revision, is identified again on the window's thread.
+    ''' </summary>
     Private Sub ExtProcess_Exited(sender As Object, e As EventArgs)
         Dim app As System.Windows.Threading.Dispatcher = System.Windows.Application.Current.Dispatcher
 
+        _log.Info(String.Format("{0} FlashLoader exit code {1}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), CType(sender, Process).ExitCode))
         If app.CheckAccess() = True Then
+            Reconnect_Execute()
+        Else
+            app.BeginInvoke(New Action(AddressOf Reconnect_Execute))
         End If
 
     End Sub

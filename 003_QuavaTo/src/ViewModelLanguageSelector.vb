@@ -12,13 +12,41 @@ Partial Public Class ViewModelLanguageSelector
             ' CALLED WHEN PRESS BUTTON REMOVE
             _remove = New Common.DelegateCommand(AddressOf Remove_Execute, AddressOf Remove_CanExecute)
             'CALLED WHEN PRESS BUTTON CANCEL
-            _cancel = New Common.DelegateCommand(AddressOf Cancel_Execute, AddressOf Cancel_CanExecute)
+            _cancel = New Common.DelegateCommand(AddressOf CancelCommand_Execute, AddressOf CancelCommand_CanExecute)
             'CALLED WHEN PRESS BUTTON OK
             _ok = New Common.DelegateCommand(AddressOf Ok_Execute, AddressOf Ok_CanExecute)
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
+
+    Private _deviceLanguage As DeviceLanguage
+    ''' <summary>
+    ''' The language picked in the list of the available ones, which Add adds.
+    ''' </summary>
+    Public Property DeviceLanguage As DeviceLanguage
+        Get
+            Return _deviceLanguage
+        End Get
+        Set(value As DeviceLanguage)
+            _deviceLanguage = value
+            RaisePropertyChanged("DeviceLanguage")
+        End Set
+    End Property
+
+    Private _deviceLanguageSelected As DeviceLanguage
+    ''' <summary>
+    ''' The language picked in the list of the selected ones, which Remove removes.
+    ''' </summary>
+    Public Property DeviceLanguageSelected As DeviceLanguage
+        Get
+            Return _deviceLanguageSelected
+        End Get
+        Set(value As DeviceLanguage)
+            _deviceLanguageSelected = value
+            RaisePropertyChanged("DeviceLanguageSelected")
+        End Set
+    End Property
 
     Private _add As Common.DelegateCommand
     Public ReadOnly Property Add As Common.DelegateCommand
@@ -141,6 +169,7 @@ Partial Public Class ViewModelLanguageSelector
 
     Public Sub CancelCommand_Execute()
         Try
+            Application.InteractionLayer.closeWindows(GetType(ViewLanguageSelector))
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
         End Try

@@ -90,6 +90,53 @@ Public Class ViewModelLog : Inherits BaseViewModel
     End Set
   End Property
 
+  Private _dataLogSelectedTabIndex As Integer
+  ''' <summary>
+  ''' The tab shown: 0 the configuration, 1 the data read or imported.
+  ''' </summary>
+  Public Property DataLogSelectedTabIndex As Integer
+    Get
+      Return _dataLogSelectedTabIndex
+    End Get
+    Set(value As Integer)
+      _dataLogSelectedTabIndex = value
+      Me.RaisePropertyChanged("DataLogSelectedTabIndex")
+    End Set
+  End Property
+
+  Private _logDaylightSavingTimeDesc As String
+  ''' <summary>
+  ''' The daylight-saving flag as its "Stato" text (Elenco).
+  ''' </summary>
+  Public Property LogDaylightSavingTimeDesc As String
+    Get
+      Return _logDaylightSavingTimeDesc
+    End Get
+    Set(value As String)
+      _logDaylightSavingTimeDesc = value
+      Me.RaisePropertyChanged("LogDaylightSavingTimeDesc")
+    End Set
+  End Property
+
+  Private _logSyncWithClockDesc As String
+  ''' <summary>
+  ''' The sync-with-clock flag as its "Stato" text (Elenco).
+  ''' </summary>
+  Public Property LogSyncWithClockDesc As String
+    Get
+      Return _logSyncWithClockDesc
+    End Get
+    Set(value As String)
+      _logSyncWithClockDesc = value
+      Me.RaisePropertyChanged("LogSyncWithClockDesc")
+    End Set
+  End Property
+
+  ''' <summary>
+  ''' Set when the configuration is asked of the device.
+  ''' </summary>
+  Private _avoidLogExecuteCommand As Boolean = False
+
   Private _sendClockSettingWithConfig As Boolean = False
   Private _sendDSTWithConfig As Boolean = False
   Private _sendSWCWithConfig As Boolean = False
@@ -446,8 +493,31 @@ Public Class ViewModelLog : Inherits BaseViewModel
     Return True
   End Function
 
+  ''' <summary>
+  ''' As DownloadXls, in text only: with no data loaded it starts a memory read tagged
+  ''' DOWNLOAD_TXT, whose answer comes back here.
+  ''' </summary>
   Public Sub DownloadTxt_Execute()
+    Try
+      If Me.DataLog Is Nothing Then
+        GetDataFromMemory(QueueItem.ACTION_TYPE.DOWNLOAD_TXT)
+      Else
+        Dim fileDialog = New Microsoft.Win32.SaveFileDialog
+        With fileDialog
+          .InitialDirectory = UserDefaultSaveFolder
+          .FileName = $"{Me.Device.Descrizione}_{String.Format("{0:yyyyMMddHHmmss}", Date.Now)}"
+          .DefaultExt = ".txt"
+          .Filter = "Text files (*.txt)|*.txt"
+        End With
 
+        If fileDialog.ShowDialog = True Then
+          UserDefaultSaveFolder = IO.Path.GetDirectoryName(fileDialog.FileName)
+          Downloader.downloadLogOfflineTxt(_measuresOffline, Me.DataLog.ToTable, fileDialog.FileName)
+        End If
+      End If
+    Catch ex As Exception
+      _log.Error($"{whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
+    End Try
   End Sub
 #End Region
 

@@ -77,6 +77,20 @@ Public Class ViewModelLogConfiguration
         End Get
     End Property
 
+    Private _measureOfflineSelected As MeasureOffline = Nothing
+    ''' <summary>
+    ''' The logged measure picked in the list, which Remove removes.
+    ''' </summary>
+    Public Property MeasureOfflineSelected As MeasureOffline
+        Set(value As MeasureOffline)
+            _measureOfflineSelected = value
+            RaisePropertyChanged("MeasureOfflineSelected")
+        End Set
+        Get
+            Return _measureOfflineSelected
+        End Get
+    End Property
+
     Private _add As DelegateCommand
     Public ReadOnly Property Add As DelegateCommand
         Get
@@ -114,7 +128,7 @@ Public Class ViewModelLogConfiguration
             _add = New DelegateCommand(AddressOf Add_Execute, AddressOf Add_CanExecute)
             _remove = New DelegateCommand(AddressOf Remove_Execute, AddressOf Remove_CanExecute)
 
-            _cancel = New DelegateCommand(AddressOf Cancel_Execute, AddressOf Cancel_CanExecute)
+            _cancel = New DelegateCommand(AddressOf CancelCommand_Execute, AddressOf CancelCommand_CanExecute)
             _ok = New DelegateCommand(AddressOf Ok_Execute, AddressOf Ok_CanExecute)
 
             ' This must run after the commands are built. Its setter cascades into a device query
@@ -206,7 +220,7 @@ Public Class ViewModelLogConfiguration
     End Function
     Public Sub CancelCommand_Execute()
         Try
-
+            Application.InteractionLayer.closeWindows(GetType(ViewLogConfiguration))
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try

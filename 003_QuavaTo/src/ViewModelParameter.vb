@@ -17,7 +17,7 @@ Imports QuavaTo.Model
 Imports QuavaTo.BaseViewModel
 Imports QuavaTo.ChannelClass
 
-Public Class ViewModelParameter
+Partial Public Class ViewModelParameter
     Inherits BaseViewModel
 
 #Region "Fields and properties"
