@@ -216,4 +216,61 @@ Partial Public Class ViewModelChartBoard
         Return (jsSerializer.Serialize(lstDictionary))
     End Function
 
+    ''' <summary>
+    ''' The chart page of the data read from the logger (InteractionLayer.DataLog), built from
+    ''' js\chart.html as buildChartSensor builds its own and written to js\chart01.html: a series per
+    ''' measure of the device's chart, [time in ms, value as 0-100 of its scale], on the y axis of its
+    ''' scale (min, max, unit), and the rows as JSON.
+    ''' </summary>
+    Private Sub buildChart()
+        Try
+            DataLog = Application.InteractionLayer.DataLog
+            MeasuresOffline = Application.InteractionLayer.MeasuresOffline
+            _chart = Model.selectGraficoByIdDispositivo(_device.IdDispositivo)
+            If DataLog Is Nothing OrElse MeasuresOffline Is Nothing OrElse _chart Is Nothing Then Return
+
+            Dim chartMeasures As ObservableCollection(Of ChartMeasure) = Model.selectGraficoMisuraByIdGrafico(_chart.IdGrafico, _device.IdDispositivo, _user.Culture)
+            Dim scales As List(Of ChartScale) = getChartScales(chartMeasures.ToArray())
+            Dim yaxes As String = String.Join(",", scales.Select(Function(s) SERIE_LABEL.Replace(SERIES_NAME_TAG, s.UM)))
+            Dim rows As System.Data.DataRowCollection = DataLog.Table.Rows
+            Dim times As List(Of String) = (From r As System.Data.DataRow In rows Select rowTime(r)).ToList()
+            Dim datasets As New List(Of String)
+            For Each cm As ChartMeasure In chartMeasures
+                Dim mo As MeasureOffline = MeasuresOffline.FirstOrDefault(Function(m) m.IdMisura = cm.IdMisura)
+                If mo Is Nothing Then Continue For
+                Dim col As Integer = getColIndexItemFromDataLog(mo.Descrizione.Replace(".", "REPLACE_WITH_DOT"))
+                Dim points As New List(Of String)
+                For r As Integer = 0 To rows.Count - 1
+                    Dim v As String = getNormalizedValue(rows(r)(col).ToString(), cm.Min, cm.Max)
+                    If times(r) <> String.Empty AndAlso v <> String.Empty Then points.Add($"[{times(r)},{v}]")
+                Next
+                datasets.Add($"'{mo.Descrizione}': {{ 'data': [{String.Join(",", points)}], 'label': '{mo.Descrizione}', 'xaxis': 1, 'yaxis': {getChartScaleIndex(scales, cm)}, 'color': '{getColor(cm.Colore)}'}}")
+            Next
+
+            Dim page As String = Common.Utility.readTxtFile(String.Format("{0}js\{1}", AppDomain.CurrentDomain.BaseDirectory, "chart.html"))
+            page = page.Replace(DATASETS_TAG, String.Join(",", datasets)).Replace(YAXES_TAG, yaxes).Replace(MEASURES_ARRAY, GetJson(DataLog.Table))
+            ' Cleared first so that the same file name, set again, is seen as a change.
+            HtmlString = Nothing
+            Common.Utility.saveTxtFile(String.Format("{0}js\{1}", AppDomain.CurrentDomain.BaseDirectory, "chart01.html"), page)
+            HtmlString = "chart01.html"
+        Catch ex As Exception
+            _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A row's time in ms from 1970: its date column (the built-in memory's "time" measure) or the
+    ''' time text of the expansion memory's first column; empty when it has neither.
+    ''' </summary>
+    Private Function rowTime(row As System.Data.DataRow) As String
+        Dim t As Date
+        For Each value As Object In row.ItemArray
+            If TypeOf value Is Date Then Return ModbusProtocol.Utility.getMsFrom1970(CDate(value)).ToString("0", Globalization.CultureInfo.InvariantCulture)
+        Next
+        If Date.TryParseExact(row(0).ToString(), AnswerDecoder.DATE_FORMAT, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, t) Then
+            Return ModbusProtocol.Utility.getMsFrom1970(t).ToString("0", Globalization.CultureInfo.InvariantCulture)
+        End If
+        Return String.Empty
+    End Function
+
 End Class

@@ -188,10 +188,10 @@ Partial Public Class ViewModelParameter
     End Sub
 
     ''' <summary>
-    ''' The values just read from the device against the loaded ones, by parameter code, in the form
-    ''' Downloader.downloadParametersDiffXls writes: device parameter → file parameter for a value
-    ''' that differs, → "FILE" for a code the file lacks; file parameter → "DEVICE" for a code the
-    ''' device lacks.
+    ''' The values just read from the device against the loaded ones, by parameter code, shown in
+    ''' ViewCompare (which exports them with Downloader.downloadParametersDiffXls): device parameter
+    ''' → file parameter for a value that differs, → "FILE" for a code the file lacks; file parameter
+    ''' → "DEVICE" for a code the device lacks. No row means no difference.
     ''' </summary>
     Private Sub loadAndCompareParameters()
         Try
@@ -211,19 +211,8 @@ Partial Public Class ViewModelParameter
             For Each f As Parameter In loaded.Where(Function(x) Not _parametersAllFromDevice.Any(Function(d) d.CodiceParametro = x.CodiceParametro))
                 diff.Add(f, "DEVICE")
             Next
-            If diff.Count = 0 Then
-                MessageBox.Show(InteractionLayer.getResource("20027"), InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Information)
-                Return
-            End If
-            Dim dialog As New Microsoft.Win32.SaveFileDialog With {
-                .InitialDirectory = UserDefaultSaveFolder,
-                .FileName = $"{DateTime.Now:yyyyMMddHHmmss}_{_device.CodiceModello}_compare.xlsx",
-                .DefaultExt = ".xlsx",
-                .Filter = "Excel files (*.xlsx)|*.xlsx"}
-            If dialog.ShowDialog().GetValueOrDefault() Then
-                UserDefaultSaveFolder = Path.GetDirectoryName(dialog.FileName)
-                Downloader.downloadParametersDiffXls(diff, dialog.FileName)
-            End If
+            Dim view As New ViewCompare(diff)
+            view.ShowDialog()
         Catch ex As Exception
             _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         End Try
