@@ -238,6 +238,15 @@ Partial Public Class BaseViewModel
             SamplingIntervalHour = interval(0)
             SamplingIntervalMinute = interval(1)
             SamplingIntervalSecond = interval(2)
+            ' ViewLog takes these back from InteractionLayer whenever it is activated.
+            With Application.InteractionLayer
+                .MeasuresOffline = MeasuresOffline
+                .LogDaylightSavingTimeEnabled = LogDaylightSavingTimeEnabled
+                .LogSyncWithClockEnabled = LogSyncWithClockEnabled
+                .SamplingIntervalHour = SamplingIntervalHour
+                .SamplingIntervalMinute = SamplingIntervalMinute
+                .SamplingIntervalSecond = SamplingIntervalSecond
+            End With
         Catch ex As Exception
             _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
         Finally
@@ -294,9 +303,12 @@ Partial Public Class BaseViewModel
     ''' export goes on to its file dialog.
     ''' </summary>
     Private Sub showDataLog(dt As Data.DataTable, actionType As QueueItem.ACTION_TYPE)
+        ' ViewLog matches the columns it generates to the table's by counting from 0, before and
+        ' after the table changes (as DoDatalogColumnConversion does).
+        Dim log As ViewModelLog = TryCast(Me, ViewModelLog)
+        If log IsNot Nothing Then log.ColumnIndex = 0
         DataLog = dt.DefaultView
         Application.InteractionLayer.DataLog = DataLog
-        Dim log As ViewModelLog = TryCast(Me, ViewModelLog)
         If log Is Nothing Then Return
         log.ColumnIndex = 0
         log.DataLogSelectedTabIndex = 1

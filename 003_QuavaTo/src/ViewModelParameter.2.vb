@@ -169,7 +169,8 @@ Partial Public Class ViewModelParameter
                     Dim v As Double
                     If Not Double.TryParse(fields(4), v) Then Continue For
                     If fileType = PARAMETER_FILE_TYPE.NEW_FILE_WITH_VALUE_NOTSCALED AndAlso p.Scala IsNot Nothing Then v /= p.Scala.Value
-                    p.Value = GetValidParameterValue(v, p, importErrorList)
+                    ' As OkCommand_Execute, a value is held to the limits only when they are set.
+                    p.Value = If(p.ValoreMinDouble.HasValue AndAlso p.ValoreMaxDouble.HasValue, GetValidParameterValue(v, p, importErrorList), v)
                 End If
                 p.IsChanged = True
             Next
