@@ -782,6 +782,8 @@ Public Class ViewModelProject
             copyAllTemplateFiles()
 
             _fontFolder = String.Format("{0}Repository\Projects\Fonts", AppDomain.CurrentDomain.BaseDirectory)
+            ' DeviceLanguages reads the font files from this folder, so it has to exist.
+            Directory.CreateDirectory(_fontFolder)
 
             ' This must be loaded before MenuItemSelected is set below. The loaders it triggers
             ' read _projectFilesDevice and would fail on Nothing.
@@ -2534,7 +2536,7 @@ Public Class ViewModelProject
             If e.PropertyName = "IsBusy" Then
                 ' Chart rebuilding follows only a finished operation: IsBusy went False, the user
                 ' did not cancel, and the last read was not CANCELLED.
-                If _device IsNot Nothing AndAlso Not IsBusy AndAlso Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CANCELLED Then
+                If _device IsNot Nothing AndAlso Not IsBusy AndAlso Not _isOperationCancelledByUser AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CANCELLED_BY_USER Then
                     Dim guiDispatcher As Dispatcher = System.Windows.Application.Current.Dispatcher
                     If (guiDispatcher.CheckAccess()) Then
                         'Call here the updates to the UI
