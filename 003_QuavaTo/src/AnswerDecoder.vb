@@ -162,9 +162,10 @@ Public NotInheritable Class AnswerDecoder
     End Function
 
     ''' <summary>
-    ''' The samples of the built-in memory: the answers of a measure (MeasureId = IdMisura) give its
-    ''' samples in order, Lunghezza registers each; a measure whose unit is "time" counts seconds
-    ''' from 1990. A row per sample, a column per measure.
+    ''' The samples of the built-in memory: loadLogOfflineBuiltInMemoryReadMeasures reads each
+    ''' measure's area (Lunghezza registers, MeasureId = IdMisura); the area holds its samples in
+    ''' order, of the registers its format takes (1 for UI/SI, 2 for UL/SL). A measure whose unit is
+    ''' "time" counts seconds from 1990. A row per sample, a column per measure.
     ''' </summary>
     Public Shared Function builtInRecords(messages As List(Of ModbusProtocol.Message), measures As IList(Of MeasureOffline)) As DataTable
         Dim dt As DataTable = newLogTable(measures, Nothing)
@@ -174,7 +175,8 @@ Public NotInheritable Class AnswerDecoder
             For Each m In messages
                 If m.MeasureId = mo.IdMisura AndAlso m.AnswerP IsNot Nothing AndAlso m.AnswerP.Buffer IsNot Nothing Then data.AddRange(m.AnswerP.Buffer)
             Next
-            Dim len As Integer = 2 * CInt(mo.Lunghezza)
+            Dim len As Integer = 2 * ModbusProtocol.Utility.getParameterLength(mo.Formato, CShort(mo.Lunghezza))
+            If len = 0 Then Continue For
             For s As Integer = 0 To data.Count \ len - 1
                 If dt.Rows.Count <= s Then dt.Rows.Add(dt.NewRow())
                 Dim raw As Long = ModbusProtocol.Utility.convertToLong(s * len, data.ToArray(), len)
