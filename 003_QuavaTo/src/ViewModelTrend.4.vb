@@ -64,7 +64,7 @@ Partial Public Class ViewModelTrend
                 ' The property names are built from the slot index. They must match the
                 ' Um<n>Selected and TrendingMeasure<n>Selected properties.
                 SetObjectProperty("Um" + trendSetting.Index.ToString() + "Selected", Device.TrendMeasureSettingsList.FirstOrDefault(Function(p) p.Index.Equals(trendSetting.Index)).UnitOfMeasure, Nothing)
-                SetObjectProperty("TrendingMeasure" + trendSetting.Index.ToString() + "Selected", _trendingMeasuresFullToShow.FirstOrDefault(Function(p) p.IdMisura.Equals(trendSetting.IdMisura)), Nothing)
+                SetObjectProperty("TrendingMeasure" + trendSetting.Index.ToString() + "Selected", _trendingMeasuresFullToShow.FirstOrDefault(Function(p) p.IdMisura.Equals(trendSetting.IdMeasure)), Nothing)
 
 
                 oldProp = Me.GetType().GetProperty("TrendingMeasure" + trendSetting.Index.ToString() + "Selected")

@@ -107,7 +107,7 @@ Partial Public Class ViewModelTrend
         Try
             If (PlotModel.Series Is Nothing OrElse PlotModel.Series.Count <= 0) Then Exit Sub
 
-            For Each x As Series.Series In PlotModel.Series
+            For Each x As OxyPlot.Series.Series In PlotModel.Series
                 Dim ls = CType(x, LineSeries)
                 If tag.HasValue AndAlso Not (CType(ls.Tag, Long?) = tag).GetValueOrDefault() Then Continue For
 
