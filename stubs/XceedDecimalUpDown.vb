@@ -1,3 +1,4 @@
+' Stand-in for Xceed.Wpf.Toolkit's DecimalUpDown (package not served): the number box ViewParameter uses.
 Namespace Xceed.Wpf.Toolkit
 
     ''' <summary>A text box for a decimal number (empty for none), kept within Minimum..Maximum; the Up
