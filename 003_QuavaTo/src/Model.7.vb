@@ -234,8 +234,8 @@ Partial Public Class Model
                 ' INNER JOINs. Nothing always means an exception was logged.
                 ris = New ObservableCollection(Of Measure)
                 While rdrSQLite.Read
-                    ' The Measure constructor takes its arguments by position. precision comes
-                    ' before readFunction there, although readFunction is read first here. Keep
+                    ' The Measure constructor takes its arguments by position. Scala comes
+                    ' before Scalabile there, although Scalabile is read first here. Keep
                     ' the argument list in the constructor's order, not in reading order.
                     With rdrSQLite
                         ' IndirizzoNodo
@@ -308,27 +308,27 @@ Partial Public Class Model
                         Else
                             access = Nothing
                         End If
-                        ' FunzioneLettura
+                        ' Scalabile (these five locals are not named after the columns they hold; each value goes to its Measure field)
                         readFunction = .GetByte(12)
-                        ' Precisione
+                        ' Scala
                         If Not .IsDBNull(13) Then
                             precision = .GetInt64(13)
                         Else
                             precision = Nothing
                         End If
-                        ' Scalabile
+                        ' Mask
                         If Not .IsDBNull(14) Then
                             allowScale = .GetString(14)
                         Else
                             allowScale = Nothing
                         End If
-                        ' Scala
+                        ' FunzioneLettura
                         If Not .IsDBNull(15) Then
                             scale = .GetInt16(15)
                         Else
                             scale = Nothing
                         End If
-                        ' Maschera
+                        ' Precisione
                         If Not .IsDBNull(16) Then
                             mask = .GetInt16(16)
                         Else
@@ -706,27 +706,27 @@ Partial Public Class Model
                         Else
                             access = Nothing
                         End If
-                        ' FunzioneLettura
+                        ' Scalabile (these five locals are not named after the columns they hold; each value goes to its Measure field)
                         readFunction = .GetByte(12)
-                        ' Precisione
+                        ' Scala
                         If Not .IsDBNull(13) Then
                             precision = .GetInt64(13)
                         Else
                             precision = Nothing
                         End If
-                        ' Scalabile
+                        ' Mask
                         If Not .IsDBNull(14) Then
                             allowScale = .GetString(14)
                         Else
                             allowScale = Nothing
                         End If
-                        ' Scala
+                        ' FunzioneLettura
                         If Not .IsDBNull(15) Then
                             scale = .GetInt16(15)
                         Else
                             scale = Nothing
                         End If
-                        ' Maschera
+                        ' Precisione
                         If Not .IsDBNull(16) Then
                             mask = .GetInt16(16)
                         Else

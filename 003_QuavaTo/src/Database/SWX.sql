@@ -15,7 +15,7 @@ CREATE TABLE Dispositivo (
   ContatoriEventi INTEGER, Allarme INTEGER, NumeroEventi INTEGER, NumeroEventiDaScaricare INTEGER,
   Log INTEGER, FormeOnda INTEGER, DatalogIntegrato INTEGER, NumeroRevisione INTEGER, NumeroSeriale INTEGER);
 CREATE TABLE DispositivoFileProgetti (
-  IdDispositivo INTEGER, IdItemProgetto INTEGER, NomeFile TEXT);
+  IdDispositivo INTEGER, IdItemProgetto INTEGER, NomeFile TEXT, PRIMARY KEY (IdDispositivo, IdItemProgetto));
 CREATE TABLE Dizionario2 (
   IdDizionario TEXT, Classe TEXT, it TEXT, en TEXT, fr TEXT, pl TEXT, es TEXT, ru TEXT, vi TEXT);
 CREATE TABLE Elenco (
