@@ -91,7 +91,7 @@ CREATE TABLE Utente (
   Username TEXT, Password TEXT, Email TEXT, Cultura TEXT);
 
 -- The application user; its culture picks the text column.
-INSERT INTO Utente (Username, Password, Email, Cultura) VALUES ('admin', 'admin', 'support@vendor.example', 'en');
+INSERT INTO Utente (Username, Password, Email, Cultura) VALUES ('admin', '', '', 'en');
 
 -- Settings, only updated by the program: 1 = id of the last device used (ValoreInt), 5 = date of the driver
 -- package last imported (ValoreString, dd/MM/yyyy).
