@@ -22,6 +22,7 @@ Public Class MenuControl
             MenuDevice.Header = Application.InteractionLayer.getResource("1042")
             MenuDeviceNew.Header = Application.InteractionLayer.getResource("1043")
             MenuDeviceView.Header = Application.InteractionLayer.getResource("1044")
+            MenuChart.Header = Application.InteractionLayer.getResource("1062")
             MenuEvent.Header = Application.InteractionLayer.getResource("1045")
             MenuLog.Header = Application.InteractionLayer.getResource("1048")
             MenuPage.Header = Application.InteractionLayer.getResource("1050")
