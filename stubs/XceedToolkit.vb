@@ -45,6 +45,23 @@ Namespace Xceed.Wpf.Toolkit
     ''' <summary>Picks a date, as the plain WPF DatePicker does.</summary>
     Public Class DateTimePicker
         Inherits DatePicker
+
+        ''' <summary>The picked date, bound two-way as the toolkit's Value; kept equal to SelectedDate.</summary>
+        Public Shared ReadOnly ValueProperty As DependencyProperty = DependencyProperty.Register("Value", GetType(DateTime?), GetType(DateTimePicker),
+            New FrameworkPropertyMetadata(Nothing, FrameworkPropertyMetadataOptions.BindsTwoWayByDefault, Sub(d, e) CType(d, DateTimePicker).SelectedDate = CType(e.NewValue, DateTime?)))
+
+        Public Sub New()
+            AddHandler SelectedDateChanged, Sub(s, e) Value = SelectedDate
+        End Sub
+
+        Public Property Value As DateTime?
+            Get
+                Return CType(GetValue(ValueProperty), DateTime?)
+            End Get
+            Set(value As DateTime?)
+                SetValue(ValueProperty, value)
+            End Set
+        End Property
     End Class
 
     ''' <summary>A text box for a whole number (empty for none), kept within Minimum..Maximum; the Up and
