@@ -94,7 +94,9 @@ Partial Public Class BaseViewModel
 
     ''' <summary>
     ''' Setting the device also sets the project folders: Repository\Projects holds the shared
-    ''' files (void.bmp), Repository\Projects\IdDispositivo the files of this device.
+    ''' files (void.bmp), Repository\Projects\IdDispositivo the files of this device. The device
+    ''' picked (a view's device list, a saved device) becomes the current one of InteractionLayer,
+    ''' which the other views and the password window load.
     ''' </summary>
     Public Property Device As Device
         Get
@@ -102,6 +104,7 @@ Partial Public Class BaseViewModel
         End Get
         Set(value As Device)
             _device = value
+            Application.InteractionLayer.Device = value
             _projectMainFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Repository", "Projects")
             If value IsNot Nothing Then _projectFolder = IO.Path.Combine(_projectMainFolder, value.IdDispositivo.ToString())
             RaisePropertyChanged("Device")

@@ -203,6 +203,7 @@ Public Class ViewModelDevices
             ElseIf Not _user.IsAuthenticated Then
                 ' Records the requested view before showing the login window, then always exits
                 ' without opening the project here.
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
                 InteractionLayer.LastRequestedView = "ViewProject"
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 Exit Sub
@@ -258,6 +259,7 @@ Public Class ViewModelDevices
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 If Not _device.IsPswUserAuthenticated Then Exit Sub
             ElseIf Not _device.isPswAdvAuthenticated AndAlso Not _user.IsAuthenticated Then
+                InteractionLayer.LastPasswordLevel = Common.Constants.PASSWORD_LEVEL.APPLICATION
                 InteractionLayer.LastRequestedView = "RunFlashLoader"
                 InteractionLayer.openWindow(GetType(QuavaTo.ViewUserPassword))
                 If Not _user.IsAuthenticated Then Exit Sub

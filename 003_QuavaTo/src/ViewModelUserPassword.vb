@@ -118,6 +118,8 @@ Public Class ViewModelUserPassword
 		If _editUserPwdMode Then
 			Application.InteractionLayer.UserChangePassword = Constants.USER_CHANGE_PASSWORD.OFF
 		End If
+		' The view asked for is dropped, so a later login for another caller does not open it.
+		Application.InteractionLayer.LastRequestedView = String.Empty
 		Application.InteractionLayer.closeWindows(GetType(ViewUserPassword))
 	End Sub
 	
@@ -171,7 +173,12 @@ Public Class ViewModelUserPassword
 								Application.InteractionLayer.openWindow(GetType(ViewDriver))
 							ElseIf Application.InteractionLayer.LastRequestedView = "ViewCulture" Then
 								Application.InteractionLayer.openWindow(GetType(ViewCulture))
+							ElseIf Application.InteractionLayer.LastRequestedView = "RunFlashLoader" Then
+								' Nothing to open: RunFlashLoader_Execute starts the flasher itself once this
+								' modal window has closed with User.IsAuthenticated set.
 							End If
+							' Used once, so a later login for another caller does not open it again.
+							Application.InteractionLayer.LastRequestedView = String.Empty
 						Else
 							MessageBox.Show(Application.InteractionLayer.getResource("992"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
 						End If
