@@ -10,6 +10,7 @@ Namespace Xceed.Wpf.Toolkit
 
         Public Shared ReadOnly IsBusyProperty As DependencyProperty = DependencyProperty.Register("IsBusy", GetType(Boolean), GetType(BusyIndicator), New PropertyMetadata(False))
         Public Shared ReadOnly BusyContentProperty As DependencyProperty = DependencyProperty.Register("BusyContent", GetType(Object), GetType(BusyIndicator), New PropertyMetadata("Please wait..."))
+        Public Shared ReadOnly BusyContentTemplateProperty As DependencyProperty = DependencyProperty.Register("BusyContentTemplate", GetType(DataTemplate), GetType(BusyIndicator), New PropertyMetadata(Nothing))
 
         Private Const TemplateXaml As String =
             "<ControlTemplate xmlns='http://schemas.microsoft.com/winfx/2006/xaml/presentation' xmlns:x='http://schemas.microsoft.com/winfx/2006/xaml'>" &
@@ -17,7 +18,7 @@ Namespace Xceed.Wpf.Toolkit
             "<ContentPresenter Content='{TemplateBinding Content}' ContentTemplate='{TemplateBinding ContentTemplate}'/>" &
             "<Border Background='#80FFFFFF' Visibility='{Binding IsBusy, RelativeSource={RelativeSource TemplatedParent}, Converter={StaticResource visible}}'>" &
             "<Border Background='White' BorderBrush='Gray' BorderThickness='1' Padding='16,8' HorizontalAlignment='Center' VerticalAlignment='Center'>" &
-            "<ContentPresenter Content='{Binding BusyContent, RelativeSource={RelativeSource TemplatedParent}}'/></Border></Border></Grid></ControlTemplate>"
+            "<ContentPresenter Content='{Binding BusyContent, RelativeSource={RelativeSource TemplatedParent}}' ContentTemplate='{Binding BusyContentTemplate, RelativeSource={RelativeSource TemplatedParent}}'/></Border></Border></Grid></ControlTemplate>"
 
         Public Sub New()
             Template = CType(XamlReader.Parse(TemplateXaml), ControlTemplate)
@@ -38,6 +39,15 @@ Namespace Xceed.Wpf.Toolkit
             End Get
             Set(ByVal value As Object)
                 SetValue(BusyContentProperty, value)
+            End Set
+        End Property
+
+        Public Property BusyContentTemplate As DataTemplate
+            Get
+                Return CType(GetValue(BusyContentTemplateProperty), DataTemplate)
+            End Get
+            Set(ByVal value As DataTemplate)
+                SetValue(BusyContentTemplateProperty, value)
             End Set
         End Property
     End Class

@@ -267,7 +267,7 @@ Partial Public Class BaseViewModel
                 ' user asked for it.
                 _isOperationCancelledByUser = True
                 _channelClass.closeConnection(True)
-                _isBusy = False
+                IsBusy = False
             End If
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(MethodBase.GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
