@@ -83,6 +83,8 @@ Public Class ViewLog
 
             LabelDSTDesc.Content = Application.InteractionLayer.getResource("20080")
             LabelSWCDesc.Content = Application.InteractionLayer.getResource("20081")
+            ButtonSetDaylightSavingTime.Content = Application.InteractionLayer.getResource("451")
+            ButtonSetSyncWithClock.Content = Application.InteractionLayer.getResource("451")
 
             ' Uses And rather than AndAlso, so both fields are always read. This only collapses
             ' the panels; ComboBoxDevices_Changed shows them again for other devices.
