@@ -512,7 +512,7 @@ Label2:
             Application.InteractionLayer.SerialPort = _serialPort
             Application.InteractionLayer.Socket = _socket
             Application.InteractionLayer.HIDDevice = _hidDevice
-            Application.InteractionLayer.Device.EsitoUltimaLettura = COMMUNICATION_STATUS.CONNECTED
+            Application.InteractionLayer.Device.EsitoUltimaLettura = If(esito, COMMUNICATION_STATUS.CONNECTED, COMMUNICATION_STATUS.COMMUNICATION_ERROR)
             Application.InteractionLayer.Device.IsChannelOpen = _isConnected
         End Try
 
