@@ -305,11 +305,9 @@ Partial Public Class ChannelClass
                                     _answerQueueItem.NumMeasures = _requestQueueItem.NumMeasures
                                 Case QueueItem.ITEM_TYPE.EVENT_SNIFFER
                                 Case QueueItem.ITEM_TYPE.MODEL_READ
-                                Case QueueItem.ITEM_TYPE.PARAMETER_READ
-                                Case QueueItem.ITEM_TYPE.PARAMETER_CHECK_MODIFICATIONS
-                                Case QueueItem.ITEM_TYPE.PARAMETER_WRITE
+                                Case QueueItem.ITEM_TYPE.PARAMETER_READ, QueueItem.ITEM_TYPE.PARAMETER_CHECK_MODIFICATIONS, QueueItem.ITEM_TYPE.PARAMETER_WRITE
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
-                                Case QueueItem.ITEM_TYPE.ALARM_SETPOINT_WRITE
+                                Case QueueItem.ITEM_TYPE.ALARM_SETPOINT_WRITE, QueueItem.ITEM_TYPE.PARAMETER_READ_ALL
                                     _answerQueueItem.ActionType = _requestQueueItem.ActionType
                                 Case QueueItem.ITEM_TYPE.PARAMETER_SETUP_TO_DEFAULT
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
