@@ -105,11 +105,15 @@ Partial Public Class BaseViewModel
         Set(value As Device)
             _device = value
             Application.InteractionLayer.Device = value
-            _projectMainFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Repository", "Projects")
-            If value IsNot Nothing Then _projectFolder = IO.Path.Combine(_projectMainFolder, value.IdDispositivo.ToString())
+            setProjectFolders()
             RaisePropertyChanged("Device")
         End Set
     End Property
+
+    Private Sub setProjectFolders()
+        _projectMainFolder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Repository", "Projects")
+        If _device IsNot Nothing Then _projectFolder = IO.Path.Combine(_projectMainFolder, _device.IdDispositivo.ToString())
+    End Sub
 
     Public Property Devices As ObservableCollection(Of Device)
         Get

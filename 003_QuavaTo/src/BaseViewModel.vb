@@ -371,6 +371,7 @@ Partial Public Class BaseViewModel
                 _device = New Device
                 Application.InteractionLayer.Device = _device
             End If
+            setProjectFolders()
             'indico che è cambiato il device
             RaisePropertyChanged("Device")
         Catch ex As Exception
