@@ -1,5 +1,3 @@
-Imports System.Windows.Input
-
 ''' <summary>
 ''' ICommand behind the view models' commands. Execute and canExecute take no argument, or the
 ''' binding's CommandParameter; a canExecute left Nothing always allows the command. WPF asks
