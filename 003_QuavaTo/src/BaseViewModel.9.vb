@@ -115,6 +115,18 @@ Partial Public Class BaseViewModel
         If _device IsNot Nothing Then _projectFolder = IO.Path.Combine(_projectMainFolder, _device.IdDispositivo.ToString())
     End Sub
 
+    ''' <summary>
+    ''' The chart of the chart views: the one selected in the list, or the one being edited.
+    ''' </summary>
+    Public Property Chart As Chart
+        Get
+            Return _chart
+        End Get
+        Set(value As Chart)
+            SetField(_chart, value, "Chart")
+        End Set
+    End Property
+
     Public Property Devices As ObservableCollection(Of Device)
         Get
             Return _devices

@@ -17,19 +17,6 @@ Public Class ViewModelChart
 
 #Region "propietà"
     ''' <summary>
-    ''' The chart being edited: the one handed over through InteractionLayer.Chart, or a new one.
-    ''' </summary>
-    Public Property Chart As Chart
-        Set(value As Chart)
-            _chart = value
-            RaisePropertyChanged("Chart")
-        End Set
-        Get
-            Return _chart
-        End Get
-    End Property
-
-    ''' <summary>
     ''' Setting the device reloads the selectable measures from that device before change
     ''' notification is raised.
     ''' </summary>

@@ -22,16 +22,6 @@ Public Class ViewModelCharts
             Return _charts
         End Get
     End Property
-    ''' <summary>The chart selected in the grid, which Delete and Edit act on.</summary>
-    Public Property Chart As Chart
-        Set(value As Chart)
-            _chart = value
-            RaisePropertyChanged("Chart")
-        End Set
-        Get
-            Return _chart
-        End Get
-    End Property
     Public ReadOnly Property ChartNew As DelegateCommand
         Get
             Return _chartNew
