@@ -355,18 +355,20 @@ Public Class Message
     Public Property TrendTo As Boolean = False
 
     ''' <summary>
-    ''' True only when both messages and both buffers exist, each buffer holds at least two bytes,
-    ''' and those first two bytes match. Bytes from index 2 on are never compared.
+    ''' True only when both messages and both buffers exist and the unit and function of the answer
+    ''' match those of the request: bytes 0-1 on RTU, 6-7 on TCP (after the MBAP header), the four
+    ''' hex characters after ':' on ASCII.
     ''' </summary>
     Public Function isRequestAndAnswerEqual() As Boolean
         Dim result As Boolean = False
         ' Any exception raised while reading these properties is swallowed and reported as False.
         Try
+            Dim start As Integer = If(RequestP.ModbusProtocol = Constants.MODBUS_PROTOCOL.TCP, 6, If(RequestP.ModbusProtocol = Constants.MODBUS_PROTOCOL.ASCII, 1, 0))
+            Dim len As Integer = If(RequestP.ModbusProtocol = Constants.MODBUS_PROTOCOL.ASCII, 4, 2)
             If Not RequestP Is Nothing AndAlso Not AnswerP Is Nothing _
                  AndAlso Not RequestP.Buffer Is Nothing AndAlso Not AnswerP.Buffer Is Nothing _
-                AndAlso RequestP.Buffer.Length >= 2 AndAlso AnswerP.Buffer.Length >= 2 _
-                AndAlso RequestP.Buffer(0) = AnswerP.Buffer(0) _
-                AndAlso RequestP.Buffer(1) = AnswerP.Buffer(1) Then
+                AndAlso RequestP.Buffer.Length >= start + len AndAlso AnswerP.Buffer.Length >= start + len _
+                AndAlso RequestP.Buffer.Skip(start).Take(len).SequenceEqual(AnswerP.Buffer.Skip(start).Take(len)) Then
                 Return True
             Else
                 Return False

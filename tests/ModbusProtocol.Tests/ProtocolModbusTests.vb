@@ -124,4 +124,18 @@ Public Class ProtocolModbusTests
         Dim r = P() : r.create23(1, 75, 0)
         Assert.Equal(309, r.getExpectedLen()) ' 9 + 4 * 75
     End Sub
+
+    <Fact>
+    Public Sub RequestAndAnswerEqual_ComparesUnitAndFunctionInEachFraming()
+        Dim tcp = Constants.MODBUS_PROTOCOL.TCP, ascii = Constants.MODBUS_PROTOCOL.ASCII
+        Dim t = P(tcp) : t.create06(1, 2, 3, 1) : t.TransactionIdentifier = 1
+        Dim tb = t.BufferTCP
+        Assert.True(New Message With {.RequestP = t, .AnswerP = New ProtocolModbus(tb, tcp, "UI")}.isRequestAndAnswerEqual)
+        Assert.False(New Message With {.RequestP = t, .AnswerP = New ProtocolModbus(H("00 01 00 00 00 03 01 86 02"), tcp, "")}.isRequestAndAnswerEqual)
+        Assert.False(New Message With {.RequestP = t, .AnswerP = New ProtocolModbus(H("00 01 00 00 00 06 02 06 00 01 00 03"), tcp, "UI")}.isRequestAndAnswerEqual)
+        Dim r = P(ascii) : r.create06(1, 2, 3, 1)
+        Dim rb = r.BufferASCII
+        Assert.True(New Message With {.RequestP = r, .AnswerP = New ProtocolModbus(rb, ascii, "UI")}.isRequestAndAnswerEqual)
+        Assert.False(New Message With {.RequestP = r, .AnswerP = New ProtocolModbus(A("01860277"), ascii, "")}.isRequestAndAnswerEqual)
+    End Sub
 End Class
