@@ -188,9 +188,11 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                         sqliteConnection.Open()
 
                         ' This ALTER also decides the path. If it throws, for example because
-                        ' SQLite rejects a duplicate column name, the schema changes, the Cultura
-                        ' entry and the English fill are all skipped, and only the sheet rows
-                        ' below are written.
+                        ' SQLite rejects a duplicate column name, the schema changes are skipped;
+                        ' the Cultura entry and the English fill are skipped too when Cultura
+                        ' already offers the language (the shipped schema has columns for
+                        ' languages it does not offer), and then only the sheet rows below are
+                        ' written.
                         Try
                             sqliteCommand = New SQLiteCommand(String.Format(sql, "Comando", culture), sqliteConnection)
                             sqliteCommand.ExecuteNonQuery()
@@ -198,6 +200,7 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                         Catch ex As Exception
                             flag = False
                         End Try
+                        Dim offered As Boolean = Model.selectElenco("en", "Cultura").Any(Function(c) c.Value = culture)
 
                         ' From here a failing statement reaches the outer Catch and the import
                         ' ends as failed. No transaction wraps these statements, so columns and
@@ -230,7 +233,8 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                             sqliteCommand.ExecuteNonQuery()
                             sqliteCommand = New SQLiteCommand(String.Format(sql, "ParametroEnumeratore", culture), sqliteConnection)
                             sqliteCommand.ExecuteNonQuery()
-
+                        End If
+                        If flag OrElse Not offered Then
                             dataSetTableAdapterElenco = New DataSetTableAdapters.Elenco_TableAdapter
                             dataSetTableAdapterElenco.Delete1(culture, "Cultura")
                             ' The language name from C1 is passed for every text argument of the
