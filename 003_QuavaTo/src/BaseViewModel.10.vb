@@ -113,12 +113,12 @@ Partial Public Class BaseViewModel
     ''' <summary>
     ''' The device answered and is the model expected (manageKeepAliveToCheckModel has passed): the
     ''' link is up, which the commands of the views check before they send; the views bound to the
-    ''' device (ViewTrend's Start and saved slots) are told when it comes up.
+    ''' device (ViewTrend's Start and saved slots) read its state again.
     ''' </summary>
     Private Sub manageKeepAlive(item As QueueItem)
         Try
             _log.Info(Common.Utility.whoIAm(MethodBase.GetCurrentMethod()))
-            If _device IsNot Nothing AndAlso item.Messages(0).AnswerP IsNot Nothing AndAlso _device.EsitoUltimaLettura <> Common.Constants.COMMUNICATION_STATUS.CONNECTED Then
+            If _device IsNot Nothing AndAlso item.Messages(0).AnswerP IsNot Nothing Then
                 _device.EsitoUltimaLettura = Common.Constants.COMMUNICATION_STATUS.CONNECTED
                 RaisePropertyChanged("Device")
             End If
