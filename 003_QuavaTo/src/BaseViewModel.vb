@@ -422,6 +422,16 @@ Partial Public Class BaseViewModel
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The channel reads this view's request queue and answers into its answer queue again, after
+    ''' a window opened over this one (createQueues of its view model) had taken them.
+    ''' </summary>
+    Public Sub ownQueues()
+        If _channelClass Is Nothing OrElse _requestQueue Is Nothing Then Return
+        _channelClass.RequestQueue = _requestQueue
+        _channelClass.AnswerQueue = _answerQueue
+    End Sub
+
     Protected Sub CheckDeviceConnectedAndRecognized(Optional ByVal showBusyProgressBar As Boolean = True, Optional ByVal waitForExecution As Boolean = True, Optional ByVal mantainConnection As Boolean = False)
         Dim avoidADisconnectAfterModelRead As Boolean = False
         Const keepAliveInSeconds As Integer = 3

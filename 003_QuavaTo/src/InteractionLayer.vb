@@ -218,7 +218,7 @@ Public Class InteractionLayer
 #Region "Windows"
     ''' <summary>
     ''' Windows that place themselves (CenterOwner, CenterScreen) are dialogs: shown modal over the
-    ''' active window. The others are main windows: shown in the sw mode, they replace every open
+    ''' active window, which owns the channel's queues again when the dialog closes. The others are main windows: shown in the sw mode, they replace every open
     ''' window.
     ''' </summary>
     Public Sub openWindow(windowType As Type)
@@ -230,8 +230,12 @@ Public Class InteractionLayer
             window.Show()
             closeOthersWindows(window)
         Else
-            window.Owner = If(Application.Current.Windows.OfType(Of Window).FirstOrDefault(Function(w) w.IsActive), Application.Current.MainWindow)
+            Dim owner As Window = If(Application.Current.Windows.OfType(Of Window).FirstOrDefault(Function(w) w.IsActive), Application.Current.MainWindow)
+            window.Owner = owner
             window.ShowDialog()
+            ' The window beneath owns the channel's queues again, unless a main window opened from
+            ' the dialog has replaced it.
+            If owner IsNot Nothing AndAlso Application.Current.Windows.OfType(Of Window).Contains(owner) Then TryCast(owner.DataContext, BaseViewModel)?.ownQueues()
         End If
     End Sub
 
