@@ -161,6 +161,7 @@ Public Class ViewModelDevices
                     ' never opens, no password request is queued and PswEnValue keeps whatever
                     ' value it had.
                     While (InteractionLayer.Device.IsChannelOpen = False And DateDiff(DateInterval.Second, dtStart, Now()) < 3)
+                        DoEvents()
                         System.Threading.Thread.Sleep(500)
                     End While
                     If InteractionLayer.Device.IsChannelOpen Then
@@ -171,6 +172,7 @@ Public Class ViewModelDevices
                         ' answered, or after about 5 seconds. On timeout it is neither 0 nor 1, so
                         ' the PswEnValue = 1 password branches below are skipped.
                         While (_device.PswEnValue <> 0 And _device.PswEnValue <> 1) And (DateDiff(DateInterval.Second, dtStart, Now()) < 5)
+                            DoEvents()
                             System.Threading.Thread.Sleep(500)
                         End While
                     End If
@@ -239,6 +241,7 @@ Public Class ViewModelDevices
                     ' Same 5 second wait for the password answer, polled every 100 ms and queued
                     ' right after connect.
                     While (_device.PswEnValue <> 0 And _device.PswEnValue <> 1) And (DateDiff(DateInterval.Second, dtStart, Now()) < 5)
+                        DoEvents()
                         System.Threading.Thread.Sleep(100)
                     End While
                     Exit Try
