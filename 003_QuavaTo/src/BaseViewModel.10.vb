@@ -102,6 +102,11 @@ Partial Public Class BaseViewModel
         Try
             _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {item.CommunicationStatus}")
             If _device IsNot Nothing Then _device.EsitoUltimaLettura = item.CommunicationStatus
+            ' A device check still waiting ends here: the link failed, so the device is not recognized.
+            If item.CommunicationStatus = Common.Constants.COMMUNICATION_STATUS.COMMUNICATION_ERROR AndAlso _CheckDeviceStatus = CHECK_DEVICE_STATUS.CHECK_DEVICE_START Then
+                If _device IsNot Nothing Then _device.IsDeviceRecognized = False
+                _CheckDeviceStatus = CHECK_DEVICE_STATUS.CHECK_DEVICE_COMPLETE
+            End If
             setConnectLabel()
         Catch ex As Exception
             _log.Error($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {ex.Message}{vbNewLine}{ex.StackTrace}")
