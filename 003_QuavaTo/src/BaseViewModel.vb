@@ -296,10 +296,10 @@ Partial Public Class BaseViewModel
             ' A Nothing _device throws here; the exception is only logged and no window opens.
             If _device.IsPswAvailable Then
                 'se non è già connesso tento di connettere
-                CheckDeviceConnectedAndRecognized(, True)
+                CheckDeviceConnectedAndRecognized(, True, True)
 
                 ' Passwords are requested only after recognition. The model read has been waited
-                ' for, because waitForExecution is True.
+                ' for, because waitForExecution is True, and has left the link open for this read.
                 If Me.Device.IsDeviceRecognized Then
                     itemRequest = New QueueItem(QueueItem.ITEM_TYPE.READ_DEVICE_PASSWORDS)
                     _requestQueue.enqueue(itemRequest)
