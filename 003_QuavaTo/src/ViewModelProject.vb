@@ -2082,15 +2082,14 @@ Public Class ViewModelProject
         Try
             _log.Info(String.Format("Device {0}, Model {1}, project folder: {2}", _device.IdDispositivo.ToString, _device.CodiceModello, _projectFolder))
             _log.Info(String.Format("Device {0}, Model {1}, template folder: {2}", _device.IdDispositivo.ToString, _device.CodiceModello, _templateFolder))
-            ' The project folder is created only when the template folder exists. When the
+            ' The project folder is created whether or not the template folder exists. When the
             ' template folder is missing, GetFiles below throws and the exception is only logged.
-            If Directory.Exists(_templateFolder) Then
-                If Not Directory.Exists(_projectFolder) Then
-                    Directory.CreateDirectory(_projectFolder)
-                Else
-                    _log.Info(String.Format("Device {0}, Model {1}, project folder already exists!", _device.IdDispositivo.ToString, _device.CodiceModello))
-                End If
+            If Not Directory.Exists(_projectFolder) Then
+                Directory.CreateDirectory(_projectFolder)
             Else
+                _log.Info(String.Format("Device {0}, Model {1}, project folder already exists!", _device.IdDispositivo.ToString, _device.CodiceModello))
+            End If
+            If Not Directory.Exists(_templateFolder) Then
                 _log.Info(String.Format("Device {0}, Model {1}, template folder does not exist!", _device.IdDispositivo.ToString, _device.CodiceModello))
             End If
 
