@@ -93,9 +93,9 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
 
             If Not queueItem Is Nothing AndAlso queueItem.Messages IsNot Nothing AndAlso queueItem.Messages.Count > 0 Then
                 For Each m As Message In queueItem.Messages
-                    ' Only input-register answers are joined, in message order; other messages are
-                    ' skipped.
-                    If Not m.AnswerP Is Nothing AndAlso m.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
+                    ' Only register-read answers (function 03 or 04) are joined, in message order;
+                    ' other messages are skipped.
+                    If Not m.AnswerP Is Nothing AndAlso (m.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_03 OrElse m.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04) Then
                         'Il primo frammento di risposta letto dalla periferica
                         If readBytes Is Nothing Then
                             offset = 0
@@ -116,7 +116,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 ' Keeps only the second byte of each two-byte register (odd indices). The loop
                 ' stops at Length - 2, so the last register is not copied: 4 bytes read give a
                 ' 2-entry array where only readBytes(1) is copied and pixels(1) stays 0. If no
-                ' input-register answer arrived, readBytes is Nothing and this throws into the
+                ' register-read answer arrived, readBytes is Nothing and this throws into the
                 ' Catch.
                 ReDim pixels(CDbl(readBytes.Length / 2 - 1))
 

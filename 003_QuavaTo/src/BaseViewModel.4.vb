@@ -72,9 +72,9 @@ Partial Public Class BaseViewModel
             If queueItem IsNot Nothing AndAlso queueItem.Messages IsNot Nothing AndAlso queueItem.Messages.Count > 0 Then
 
                 For Each message As Message In queueItem.Messages
-                    ' Only read-input-register answers carry table data. Answers of other
-                    ' functions are ignored, and messages without an answer add nothing.
-                    If message.AnswerP IsNot Nothing AndAlso message.AnswerP.ModbusFunction = MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
+                    ' Only register-read answers (function 03 or 04) carry table data. Answers of
+                    ' other functions are ignored, and messages without an answer add nothing.
+                    If message.AnswerP IsNot Nothing AndAlso (message.AnswerP.ModbusFunction = MODBUS_FUNCTION.READ_INPUT_REGISTER_03 OrElse message.AnswerP.ModbusFunction = MODBUS_FUNCTION.READ_INPUT_REGISTER_04) Then
                         'use read message buffer+ message block buffer 
                         'we copy here the buffers in a bitTransfer
                         If message.Tag Is Nothing Then

@@ -102,7 +102,7 @@ Partial Public Class BaseViewModel
             If currentItem IsNot Nothing Then
                 If currentItem.Messages IsNot Nothing AndAlso currentItem.Messages.Count > 0 Then
                     For Each msg As Message In currentItem.Messages
-                        If msg.AnswerP IsNot Nothing AndAlso msg.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04 Then
+                        If msg.AnswerP IsNot Nothing AndAlso (msg.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_03 OrElse msg.AnswerP.ModbusFunction = ModbusProtocol.Constants.MODBUS_FUNCTION.READ_INPUT_REGISTER_04) Then
 
                             ' Buffers are appended in message order; iPos is the write position
                             ' for the next one.
@@ -118,7 +118,7 @@ Partial Public Class BaseViewModel
                         End If
 
                     Next
-                    ' Requires at least one input-register answer; without one rawData is Nothing,
+                    ' Requires at least one register-read answer; without one rawData is Nothing,
                     ' the Catch logs the failure and nothing is saved.
                     ReDim iRawData(rawData.Length / 4 - 1)
                     For innerLoopCount = 1 To rawData.Length - 4 Step 4
