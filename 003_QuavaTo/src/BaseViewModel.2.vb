@@ -101,7 +101,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                             offset = 0
                             ReDim readBytes(m.AnswerP.Buffer.Length - 1)
                         Else      'Eventuali frammenti successivi
-                            offset += m.AnswerP.Buffer.Length
+                            offset = readBytes.Length
                             ReDim Preserve readBytes(readBytes.Length + m.AnswerP.Buffer.Length - 1)
                         End If
 
@@ -113,15 +113,14 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                 '-----Trasformo in due byte tutte le risposte dei singoli pixel 
                 'Questo passaggio è obbligatorio perchè i pixel sono letti singolarmente e poi riscritti nel file
                 count = 0
-                ' Keeps only the second byte of each two-byte register (odd indices). The loop
-                ' stops at Length - 2, so the last register is not copied: 4 bytes read give a
-                ' 2-entry array where only readBytes(1) is copied and pixels(1) stays 0. If no
+                ' Keeps only the second byte of each two-byte register (odd indices), the last
+                ' register included: 4 bytes read give pixels readBytes(1) and readBytes(3). If no
                 ' register-read answer arrived, readBytes is Nothing and this throws into the
                 ' Catch.
                 ReDim pixels(CDbl(readBytes.Length / 2 - 1))
 
                 'La prima coppia di byte (indice 0 e 1) non viene presa in considerazione, perchè non contiene informazioni sulla codifica dell'immagine
-                For i = 1 To (readBytes.Length - 2) Step 2
+                For i = 1 To (readBytes.Length - 1) Step 2
                     pixels(count) = readBytes(i)
                     count += 1
                 Next

@@ -114,7 +114,7 @@ Partial Public Class BaseViewModel
 
                 'ora leggiamo l'enesimo byte
                 'valido quanto incontriamo 0XFFFFFFFF
-                For pointsindex = 1 To byteArraySens.Length - 4 Step 4
+                For pointsindex = 1 To byteArraySens.Length - 3 Step 4
                     ' Each point takes 4 bytes, that is two registers, and only the two odd bytes
                     ' are used. Bytes 00 12 00 34 give &H12 * 256 + &H34 = 4660. Starting at 1
                     ' with step 4 keeps pointsindex + 2 inside the buffer.

@@ -121,7 +121,7 @@ Partial Public Class BaseViewModel
                     ' Requires at least one register-read answer; without one rawData is Nothing,
                     ' the Catch logs the failure and nothing is saved.
                     ReDim iRawData(rawData.Length / 4 - 1)
-                    For innerLoopCount = 1 To rawData.Length - 4 Step 4
+                    For innerLoopCount = 1 To rawData.Length - 3 Step 4
 
                         ' Takes bytes 1 and 3 of each 4-byte group, the first as the high byte;
                         ' bytes 0 and 2 are not used.
