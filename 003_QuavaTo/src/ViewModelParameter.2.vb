@@ -136,6 +136,29 @@ Partial Public Class ViewModelParameter
     End Property
 
     ''' <summary>
+    ''' The menu chosen in the tree. Its parameters are shown from ParametersAll when already loaded,
+    ''' else read from the device when connected (manageParameterRead shows and keeps them).
+    ''' </summary>
+    Public Property MenuSelected As MenuParameter
+        Get
+            Return _menuSelected
+        End Get
+        Set(value As MenuParameter)
+            _menuSelected = value
+            If ParametersAll.ContainsKey(value.IdMenuParameter) Then
+                Parameters = CType(ParametersAll(value.IdMenuParameter), ObservableCollection(Of Parameter))
+            ElseIf _device IsNot Nothing AndAlso _device.IsConnected Then
+                IsBusy = True
+                Dim item = New QueueItem(QueueItem.ITEM_TYPE.PARAMETER_READ)
+                item.ParameterMenuCode = value.IdMenuParameter
+                _requestQueue.enqueue(item)
+            Else
+                Parameters = Nothing
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Every parameter ParametersAll holds, whatever its menu.
     ''' </summary>
     Private Function loadedParameters() As List(Of Parameter)

@@ -118,11 +118,12 @@ Public Class ViewParameter
 
     ''' <summary>
     ''' Event triggered when the selection change in the Menu TreeView.
-    ''' It set a property in the ViewModel used to refresh the Main ViewModel (main menu)
+    ''' It hands the chosen menu to the ViewModel, which shows or reads its parameters
     ''' </summary>
     Private Sub TreevViewMenu_SelectedItemChanged(sender As Object, e As RoutedPropertyChangedEventArgs(Of Object))
         If e.NewValue IsNot Nothing Then
-            ' A cleared selection (Nothing) leaves the flag unchanged rather than resetting it.
+            ' A cleared selection (Nothing) leaves the menu and the flag unchanged.
+            _viewModel.MenuSelected = CType(e.NewValue, MenuParameter)
             _viewModel.IsMenuParametersSelected = True
         End If
 
