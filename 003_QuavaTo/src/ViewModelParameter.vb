@@ -1158,7 +1158,7 @@ Partial Public Class ViewModelParameter
                         Else
                             'Added in case of OFFLONH function
                             'ParameterSelected also with OFFLONH function can have more decimals of Scala depending on PP of measure
-                            _parameterSelected.Value = Convert.ToDouble(Math.Round(Decimal.Parse(_parameterSelected.Value), _parameterSelected.Scala.ToString.Length - 1))
+                            _parameterSelected.Value = Convert.ToDouble(Math.Round(Decimal.Parse(_parameterSelected.Value), If(_parameterSelected.Scala, 1).ToString.Length - 1))
                         End If
 
                     ' These types need no check here. They fall through and are marked changed as
