@@ -1376,14 +1376,14 @@ Partial Public Class ViewModelParameter
 
             'Aggiorno i max di TUTTI i parameters in memoria
             For Each parameterCurrent In parameterList
-                If Not String.IsNullOrEmpty(parameterCurrent.ValoreMax) AndAlso IsNumeric(parameterCurrent.ValoreMax) Then
+                If parameterCurrent.ValoreMax.HasValue Then
                     ' For example, ValoreMax "2000" with Scala 10 gives 200.
                     parameterCurrent.Value = parameterCurrent.ValoreMax / If(parameterCurrent.Scala, 1)
 
                 End If
 
                 If parameterCurrent.Formato = "STR" Or parameterCurrent.Formato = "STROFF" Then
-                    parameterCurrent.ValueStr = If(Not String.IsNullOrEmpty(parameterCurrent.ValoreMax), parameterCurrent.ValoreMax, "")
+                    parameterCurrent.ValueStr = If(parameterCurrent.ValoreMax.HasValue, CStr(parameterCurrent.ValoreMax), "")
                 End If
             Next
 
@@ -1442,12 +1442,12 @@ Partial Public Class ViewModelParameter
 
                 'Aggiorno i max di TUTTI i parameters in memoria
                 For Each parameterCurrent In parameterListDb
-                    If Not String.IsNullOrEmpty(parameterCurrent.ValoreMax) AndAlso IsNumeric(parameterCurrent.ValoreMax) Then
+                    If parameterCurrent.ValoreMax.HasValue Then
                         parameterCurrent.Value = parameterCurrent.ValoreMax / If(parameterCurrent.Scala, 1)
                     End If
 
                     If parameterCurrent.Formato = "STR" Or parameterCurrent.Formato = "STROFF" Then
-                        parameterCurrent.ValueStr = If(Not String.IsNullOrEmpty(parameterCurrent.ValoreMax), parameterCurrent.ValoreMax, "")
+                        parameterCurrent.ValueStr = If(parameterCurrent.ValoreMax.HasValue, CStr(parameterCurrent.ValoreMax), "")
                     End If
                 Next
 

@@ -63,6 +63,8 @@ Public Class ViewParameter
             ButtonCompare.Content = Application.InteractionLayer.getResource("20000")
             ButtonSaveToPrint.Content = Application.InteractionLayer.getResource("20037")
             ButtonResetToDefault.Content = Application.InteractionLayer.getResource("20033")
+            ButtonSetToMax.Content = Application.InteractionLayer.getResource("20110")
+            ButtonSetToMaxSingle.Content = Application.InteractionLayer.getResource("20111")
 
             BusyIndicator.BusyContent = Application.InteractionLayer.getResource("189")
 

@@ -451,4 +451,6 @@ INSERT INTO Dizionario2 (IdDizionario, Classe, en) VALUES
 ('20106', 'Risorsa', 'Parameters changed and not sent will be lost. Continue?'),
 ('20107', 'Risorsa', 'Display'),
 ('20108', 'Risorsa', 'Display'),
-('20109', 'Risorsa', 'More than one CX01 adapter found: the first one is used.');
+('20109', 'Risorsa', 'More than one CX01 adapter found: the first one is used.'),
+('20110', 'Risorsa', 'Set all to max'),
+('20111', 'Risorsa', 'Set menu to max');
