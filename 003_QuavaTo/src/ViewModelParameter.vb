@@ -860,6 +860,11 @@ Partial Public Class ViewModelParameter
                     'get Menus for Device     
                     MenusParameters = Model.selectMenuParametroByIdModello(_device.IdModello, User.Culture)
                     loadParameterToDefault(_device.IdModello)
+                    ' As Import does, the values the defaults set are marked changed, so Send All
+                    ' writes them.
+                    For Each p As Parameter In loadedParameters().Where(Function(x) x.Value.HasValue OrElse x.Formato = "STR" OrElse x.Formato = "STROFF")
+                        p.IsChanged = True
+                    Next
 
                     'load current max to Max SubMenu
                     appMenuParameter = New ObservableCollection(Of MenuParameter)
@@ -1379,6 +1384,8 @@ Partial Public Class ViewModelParameter
                 If parameterCurrent.ValoreMax.HasValue Then
                     ' For example, ValoreMax "2000" with Scala 10 gives 200.
                     parameterCurrent.Value = parameterCurrent.ValoreMax / If(parameterCurrent.Scala, 1)
+                    ' As Import does, a value set here is marked changed, so Send All writes it.
+                    parameterCurrent.IsChanged = True
 
                 End If
 
@@ -1462,12 +1469,15 @@ Partial Public Class ViewModelParameter
                 'Modify the parameters displayed modifying the max with the data stored in database
                 If Not String.IsNullOrEmpty(currentSWRev) Then
                     For Each _paramDb In parameterListDb
-                        If currentSWRev = _paramDb.CodiceParametro.Substring(1, _paramDb.CodiceParametro.Length - 4) Then
+                        ' A parameter with no maximum keeps its value.
+                        If currentSWRev = _paramDb.CodiceParametro.Substring(1, _paramDb.CodiceParametro.Length - 4) AndAlso _paramDb.ValoreMax.HasValue Then
                             ' Every database code in the group must also be in Parameters. A
                             ' missing one makes FirstOrDefault return Nothing and the assignment
                             ' throws, which stops the remaining updates.
                             Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).Value = _paramDb.Value
                             Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).ValueStr = _paramDb.ValueStr
+                            ' As Import does, a value set here is marked changed, so Send writes it.
+                            Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).IsChanged = True
                         End If
                     Next
                 End If
