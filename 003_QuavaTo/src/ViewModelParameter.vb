@@ -860,6 +860,11 @@ Partial Public Class ViewModelParameter
                     'get Menus for Device     
                     MenusParameters = Model.selectMenuParametroByIdModello(_device.IdModello, User.Culture)
                     loadParameterToDefault(_device.IdModello)
+                    ' As Import does, the values the defaults set are marked changed, so Send All
+                    ' writes them.
+                    For Each p As Parameter In loadedParameters().Where(Function(x) x.Value.HasValue OrElse x.Formato = "STR" OrElse x.Formato = "STROFF")
+                        p.IsChanged = True
+                    Next
 
                     'load current max to Max SubMenu
                     appMenuParameter = New ObservableCollection(Of MenuParameter)
@@ -1158,7 +1163,7 @@ Partial Public Class ViewModelParameter
                         Else
                             'Added in case of OFFLONH function
                             'ParameterSelected also with OFFLONH function can have more decimals of Scala depending on PP of measure
-                            _parameterSelected.Value = Convert.ToDouble(Math.Round(Decimal.Parse(_parameterSelected.Value), _parameterSelected.Scala.ToString.Length - 1))
+                            _parameterSelected.Value = Convert.ToDouble(Math.Round(Decimal.Parse(_parameterSelected.Value), If(_parameterSelected.Scala, 1).ToString.Length - 1))
                         End If
 
                     ' These types need no check here. They fall through and are marked changed as
@@ -1376,14 +1381,16 @@ Partial Public Class ViewModelParameter
 
             'Aggiorno i max di TUTTI i parameters in memoria
             For Each parameterCurrent In parameterList
-                If Not String.IsNullOrEmpty(parameterCurrent.ValoreMax) AndAlso IsNumeric(parameterCurrent.ValoreMax) Then
+                If parameterCurrent.ValoreMax.HasValue Then
                     ' For example, ValoreMax "2000" with Scala 10 gives 200.
                     parameterCurrent.Value = parameterCurrent.ValoreMax / If(parameterCurrent.Scala, 1)
+                    ' As Import does, a value set here is marked changed, so Send All writes it.
+                    parameterCurrent.IsChanged = True
 
                 End If
 
                 If parameterCurrent.Formato = "STR" Or parameterCurrent.Formato = "STROFF" Then
-                    parameterCurrent.ValueStr = If(Not String.IsNullOrEmpty(parameterCurrent.ValoreMax), parameterCurrent.ValoreMax, "")
+                    parameterCurrent.ValueStr = If(parameterCurrent.ValoreMax.HasValue, CStr(parameterCurrent.ValoreMax), "")
                 End If
             Next
 
@@ -1442,12 +1449,12 @@ Partial Public Class ViewModelParameter
 
                 'Aggiorno i max di TUTTI i parameters in memoria
                 For Each parameterCurrent In parameterListDb
-                    If Not String.IsNullOrEmpty(parameterCurrent.ValoreMax) AndAlso IsNumeric(parameterCurrent.ValoreMax) Then
+                    If parameterCurrent.ValoreMax.HasValue Then
                         parameterCurrent.Value = parameterCurrent.ValoreMax / If(parameterCurrent.Scala, 1)
                     End If
 
                     If parameterCurrent.Formato = "STR" Or parameterCurrent.Formato = "STROFF" Then
-                        parameterCurrent.ValueStr = If(Not String.IsNullOrEmpty(parameterCurrent.ValoreMax), parameterCurrent.ValoreMax, "")
+                        parameterCurrent.ValueStr = If(parameterCurrent.ValoreMax.HasValue, CStr(parameterCurrent.ValoreMax), "")
                     End If
                 Next
 
@@ -1462,12 +1469,15 @@ Partial Public Class ViewModelParameter
                 'Modify the parameters displayed modifying the max with the data stored in database
                 If Not String.IsNullOrEmpty(currentSWRev) Then
                     For Each _paramDb In parameterListDb
-                        If currentSWRev = _paramDb.CodiceParametro.Substring(1, _paramDb.CodiceParametro.Length - 4) Then
+                        ' A parameter with no maximum keeps its value.
+                        If currentSWRev = _paramDb.CodiceParametro.Substring(1, _paramDb.CodiceParametro.Length - 4) AndAlso _paramDb.ValoreMax.HasValue Then
                             ' Every database code in the group must also be in Parameters. A
                             ' missing one makes FirstOrDefault return Nothing and the assignment
                             ' throws, which stops the remaining updates.
                             Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).Value = _paramDb.Value
                             Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).ValueStr = _paramDb.ValueStr
+                            ' As Import does, a value set here is marked changed, so Send writes it.
+                            Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).IsChanged = True
                         End If
                     Next
                 End If
