@@ -125,7 +125,7 @@ Public Class Downloader
                 ' removing from it during the loop would throw.
                 tempDt = dt.Copy
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' Only columns that match a measure marked not visible are dropped.
                     ' Columns with no matching measure are kept.
                     If currColumnOrig IsNot Nothing AndAlso Not currColumnOrig.Visibile Then
@@ -140,7 +140,7 @@ Public Class Downloader
                 For Each col As DataColumn In tempDt.Columns
                     ' Each name is prefixed with ";", so the header line starts with an empty
                     ' field, while the data rows joined below do not.
-                    columns += ";" + col.ColumnName
+                    columns += ";" + col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                 Next
 
                 tw.WriteLine(columns)
@@ -185,12 +185,12 @@ Public Class Downloader
                 tempDt = dt.Copy
 
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' The first column is always kept, since numColumn is 1 only before any
                     ' header is written. Other columns are kept only when they match a visible
                     ' measure, unlike the text export, which keeps unmatched columns.
                     If numColumn = 1 OrElse (currColumnOrig IsNot Nothing AndAlso currColumnOrig.Visibile) Then
-                        w.Cells(numRow, numColumn).Value = col.ColumnName
+                        w.Cells(numRow, numColumn).Value = col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                         w.Cells(numRow, numColumn).Style.Font.Name = "Tahoma"
                         w.Cells(numRow, numColumn).Style.Fill.PatternType = Style.ExcelFillStyle.Solid
                         w.Cells(numRow, numColumn).Style.Fill.BackgroundColor.SetColor(Color.Silver)
@@ -290,11 +290,11 @@ Public Class Downloader
                 tempDt = dt.Copy
 
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = mos.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = mos.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' Unlike the dated export, no column is forced: the first column is kept
                     ' only if it also matches a visible measure.
                     If currColumnOrig IsNot Nothing AndAlso currColumnOrig.Visibile Then
-                        w.Cells(numRow, numColumn).Value = col.ColumnName
+                        w.Cells(numRow, numColumn).Value = col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                         w.Cells(numRow, numColumn).Style.Font.Name = "Tahoma"
                         w.Cells(numRow, numColumn).Style.Fill.PatternType = Style.ExcelFillStyle.Solid
                         w.Cells(numRow, numColumn).Style.Fill.BackgroundColor.SetColor(Color.Silver)

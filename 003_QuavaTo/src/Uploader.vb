@@ -15,8 +15,9 @@ Public Class Uploader
     ''' Reads back a workbook written by Downloader.downloadLogOfflineXls. Its first sheet holds the
     ''' column names in row 1 and one record per row; the hidden "Definition" sheet holds the device
     ''' id in A1 and the exported range in A2 and A3 (yyyyMMddHHmmss). ds receives the table
-    ''' DataLogTable with one text column per header, each column that matches a measure of
-    ''' measuresOffline by description tagged with its idMisura; dateFrom and dateTo receive the
+    ''' DataLogTable with one text column per header, named as the log table names it (a dot as
+    ''' REPLACE_WITH_DOT), each column that matches a measure of measuresOffline by description
+    ''' tagged with its idMisura; dateFrom and dateTo receive the
     ''' range. A file exported for another device is refused and leaves ds Nothing. Errors are
     ''' logged.
     ''' </summary>
@@ -39,8 +40,8 @@ Public Class Uploader
                 Dim dt As New DataTable(Constants.DATA_TABLE_LOG_NAME)
                 If w.Dimension IsNot Nothing Then
                     For c As Integer = 1 To w.Dimension.End.Column
-                        Dim col As DataColumn = dt.Columns.Add(w.Cells(1, c).Text, GetType(String))
-                        Dim mo As MeasureOffline = measuresOffline?.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                        Dim col As DataColumn = dt.Columns.Add(w.Cells(1, c).Text.Replace(".", "REPLACE_WITH_DOT"), GetType(String))
+                        Dim mo As MeasureOffline = measuresOffline?.FirstOrDefault(Function(x) x.Descrizione = w.Cells(1, c).Text)
                         If mo IsNot Nothing Then col.ExtendedProperties("idMisura") = mo.IdMisura
                     Next
                     For r As Integer = 2 To w.Dimension.End.Row

@@ -1,0 +1,28 @@
+''' <summary>
+''' The files Downloader writes from the data logger's table and the trend's series, written to a
+''' temporary folder and read back.
+''' </summary>
+Public Class DownloaderTests
+
+    <Fact>
+    Public Sub LogOfflineTxt_MeasuresNamedWithADot_AVisibleOneUnderItsOwnName_AHiddenOneLeftOut()
+        Dim measures As New System.Collections.ObjectModel.ObservableCollection(Of QuavaTo.MeasureOffline) From {
+            New QuavaTo.MeasureOffline(5, 1, "P tot. (AVG)", 0, 1) With {.Formato = "UL"},
+            New QuavaTo.MeasureOffline(5, 2, "I tot.", 1, 0) With {.Formato = "UL", .Visibile = False}}
+        Dim data As Byte() = {&H2E, &H4A, &H6B, &H5, 0, 0, 0, 123, 0, 0, 0, 5}
+        Dim frame As New List(Of Byte) From {1, &H17, CByte(data.Length)}
+        frame.AddRange(data)
+        frame.AddRange({0, 0})
+        Dim answer As New ModbusProtocol.Message With {.MeasureId = 7, .AnswerP = New ModbusProtocol.ProtocolModbus(frame.ToArray(), ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU, Nothing)}
+        Dim dt = QuavaTo.AnswerDecoder.logRecords(New List(Of ModbusProtocol.Message) From {answer}, measures, "Date")
+        Dim file As String = Path.GetTempFileName()
+
+        QuavaTo.Downloader.downloadLogOfflineTxt(measures, dt, file)
+
+        Dim lines As String() = System.IO.File.ReadAllLines(file)
+        System.IO.File.Delete(file)
+        Assert.Equal(";Date;P tot. (AVG)", lines(0))
+        Assert.Equal(2, lines(1).Split(";"c).Length)
+    End Sub
+
+End Class
