@@ -207,11 +207,10 @@ Public Class Downloader
                 For Each row As DataRow In tempDt.Rows
                     numColumn = 1
                     For i As Integer = 0 To row.ItemArray.Count - 1
-                        ' CStr throws on DBNull, so one empty cell ends the whole export, and
-                        ' the exception is only logged. Double.TryParse uses the current
-                        ' culture, so the decimal separator it accepts follows the user's
-                        ' settings.
-                        Dim o As String = CStr(row(i))
+                        ' An empty cell (DBNull) gives "" and is written as empty text.
+                        ' Double.TryParse uses the current culture, so the decimal separator it
+                        ' accepts follows the user's settings.
+                        Dim o As String = row(i).ToString
                         Dim res As Double = 0
                         If Double.TryParse(o, res) Then
                             w.Cells(numRow, numColumn).Value = CDbl(row(i))
@@ -221,7 +220,7 @@ Public Class Downloader
                             ' Dates in this exact pattern are written as text with a date
                             ' format attached. Other non-numeric values are forced to text
                             ' with "@".
-                            If Date.TryParseExact(CStr(row(i)), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
+                            If Date.TryParseExact(o, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
                                 w.Cells(numRow, numColumn).Value = row(i).ToString
                                 w.Cells(numRow, numColumn).Style.Numberformat.Format = "dd/MM/yyyy HH:mm:ss"
                             Else
@@ -311,14 +310,14 @@ Public Class Downloader
                 For Each row As DataRow In tempDt.Rows
                     numColumn = 1
                     For i As Integer = 0 To row.ItemArray.Count - 1
-                        Dim o As String = CStr(row(i))
+                        Dim o As String = row(i).ToString
                         Dim res As Double = 0
                         If Double.TryParse(o, res) Then
                             w.Cells(numRow, numColumn).Value = CDbl(row(i))
                             w.Cells(numRow, numColumn).Style.Numberformat.Format = GetNumberFormat(Convert.ToDecimal(CDbl(row(i))))
                         Else
                             Dim resDate As Date = Nothing
-                            If Date.TryParseExact(CStr(row(i)), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
+                            If Date.TryParseExact(o, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
                                 w.Cells(numRow, numColumn).Value = row(i).ToString
                                 w.Cells(numRow, numColumn).Style.Numberformat.Format = "dd/MM/yyyy HH:mm:ss"
                             Else
