@@ -12,13 +12,14 @@ Public Class Uploader
     Private Shared _log As ILog = LogManager.GetLogger(MethodBase.GetCurrentMethod().DeclaringType)
 
     ''' <summary>
-    ''' Reads back a workbook written by Downloader.downloadLogOfflineXls. Its first sheet holds the
-    ''' column names in row 1 and one record per row; the hidden "Definition" sheet holds the device
-    ''' id in A1 and the exported range in A2 and A3 (yyyyMMddHHmmss). ds receives the table
-    ''' DataLogTable with one text column per header, named as the log table names it (a dot as
+    ''' Reads back a workbook written by Downloader.downloadLogOfflineXls or
+    ''' downloadLogOfflineBuiltInMemXls. Its first sheet holds the column names in row 1 and one
+    ''' record per row; the hidden "Definition" sheet holds the device id in A1 and the exported range
+    ''' in A2 and A3 (yyyyMMddHHmmss), or "BUILTINLOG" in A2 for the built-in memory. ds receives the
+    ''' table DataLogTable with one text column per header, named as the log table names it (a dot as
     ''' REPLACE_WITH_DOT), each column that matches a measure of measuresOffline by description
-    ''' tagged with its idMisura; dateFrom and dateTo receive the
-    ''' range. A file exported for another device is refused and leaves ds Nothing. Errors are
+    ''' tagged with its idMisura; dateFrom and dateTo receive the range, Nothing for the built-in
+    ''' memory. A file exported for another device is refused and leaves ds Nothing. Errors are
     ''' logged.
     ''' </summary>
     Public Shared Sub uploadLogOfflineXls(fileName As String, culture As String, device As Device, ByRef dateFrom As Date?, ByRef dateTo As Date?, measuresOffline As ObservableCollection(Of MeasureOffline), ByRef ds As DataSet)
@@ -33,8 +34,13 @@ Public Class Uploader
                         _log.Warn($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())} {fileName} belongs to device {def.Cells(1, 1).Value}, not {device.IdDispositivo}")
                         Exit Sub
                     End If
-                    dateFrom = Date.ParseExact(def.Cells(2, 1).Text, "yyyyMMddHHmmss", CultureInfo.InvariantCulture)
-                    dateTo = Date.ParseExact(def.Cells(3, 1).Text, "yyyyMMddHHmmss", CultureInfo.InvariantCulture)
+                    If def.Cells(2, 1).Text = "BUILTINLOG" Then
+                        dateFrom = Nothing
+                        dateTo = Nothing
+                    Else
+                        dateFrom = Date.ParseExact(def.Cells(2, 1).Text, "yyyyMMddHHmmss", CultureInfo.InvariantCulture)
+                        dateTo = Date.ParseExact(def.Cells(3, 1).Text, "yyyyMMddHHmmss", CultureInfo.InvariantCulture)
+                    End If
                 End If
 
                 Dim dt As New DataTable(Constants.DATA_TABLE_LOG_NAME)
