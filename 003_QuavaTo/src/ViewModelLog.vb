@@ -433,6 +433,13 @@ Public Class ViewModelLog : Inherits BaseViewModel
           ' The import result must contain a table named DataLogTable. Without it, an exception is
           ' logged and DataLog stays Nothing.
           Me.DataLog = dataSetTemp.Tables.Item("DataLogTable").DefaultView
+          ' Shared with the chart and export windows as a table read from the device is; a built-in
+          ' memory export comes back with no date range.
+          _lastMemoryReadingType = If(Me.DateTo Is Nothing, LAST_READING_TYPE.READ_BUILTIN_MEM, LAST_READING_TYPE.READ_EXP_MEM)
+          Application.InteractionLayer.DataLog = Me.DataLog
+          Application.InteractionLayer.DateFrom = Me.DateFrom
+          Application.InteractionLayer.DateTo = Me.DateTo
+          Application.InteractionLayer.MeasureOfflineLastReadingType = _lastMemoryReadingType
           ' After a successful import the view switches to tab index 1.
           DataLogSelectedTabIndex = 1
         End If
