@@ -172,7 +172,8 @@ Public Class QueueItem
 
     ''' <summary>
     ''' Stored as a nullable Long rather than a Boolean. Nothing means the option was not supplied
-    ''' for this item.
+    ''' for this item. A flag set True (-1 as a Long) is kept as 1, the value the device takes for
+    ''' on; 0 is off.
     ''' </summary>
     Private _dayLightSavingTime As Nullable(Of Long) = Nothing
     Public Property DayLightSavingTime() As Nullable(Of Long)
@@ -180,7 +181,7 @@ Public Class QueueItem
             Return _dayLightSavingTime
         End Get
         Set(ByVal value As Nullable(Of Long))
-            _dayLightSavingTime = value
+            _dayLightSavingTime = If(value <> 0, 1, value)
         End Set
     End Property
 
@@ -190,7 +191,7 @@ Public Class QueueItem
             Return _syncWithClock
         End Get
         Set(ByVal value As Nullable(Of Long))
-            _syncWithClock = value
+            _syncWithClock = If(value <> 0, 1, value)
         End Set
     End Property
 
