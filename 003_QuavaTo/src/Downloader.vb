@@ -613,10 +613,11 @@ Public Class Downloader
                 tw.WriteLine(String.Format("#TREND GRAPH SERIES EXPORT (MODEL CODE <{0}>) (ID MODEL <{1}>) DATE/TIME {2}{3}SN {4}", codiceModello, idModello, DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss"), ";", pointSeries.Count))
 
                 For Each series As OxyPlot.Series.LineSeries In pointSeries
-                    ' Each series block starts with "@", the title, ";" and the axis title,
+                    ' Each series block starts with "@", the title, ";" and the axis title
+                    ' (empty for a series hidden before it was drawn, which has no axis yet),
                     ' followed by one "time;value" line per point. The header line ends with
                     ' "SN" and the series count.
-                    tw.WriteLine(String.Format("@{0}{1}{2}", series.Title, ";", series.YAxis.Title))
+                    tw.WriteLine(String.Format("@{0}{1}{2}", series.Title, ";", series.YAxis?.Title))
                     For Each point In series.Points
                         ' X is an OLE Automation date, turned back into a date and time with
                         ' milliseconds. Using ";" as the separator keeps a comma decimal

@@ -25,4 +25,21 @@ Public Class DownloaderTests
         Assert.Equal(2, lines(1).Split(";"c).Length)
     End Sub
 
+    <Fact>
+    Public Sub TrendSeriesCsv_ASeriesHiddenBeforeItWasDrawn_IsSavedWithTheOthers()
+        Dim model As New OxyPlot.PlotModel()
+        model.Series.Add(New OxyPlot.Series.LineSeries With {.Title = "P tot.", .IsVisible = False})
+        model.Series.Add(New OxyPlot.Series.LineSeries With {.Title = "V1"})
+        DirectCast(model.Series(1), OxyPlot.Series.LineSeries).Points.Add(New OxyPlot.DataPoint(45000.5, 230))
+        DirectCast(model, OxyPlot.IPlotModel).Update(True)
+        Dim file As String = Path.GetTempFileName()
+
+        QuavaTo.Downloader.downloadTrendSeriesCsv(model.Series, "M1", 1, file)
+
+        Dim lines As String() = System.IO.File.ReadAllLines(file)
+        System.IO.File.Delete(file)
+        Assert.Equal({"@P tot.", "@V1"}, lines.Where(Function(l) l.StartsWith("@")).Select(Function(l) l.Split(";"c)(0)).ToArray())
+        Assert.Equal(4, lines.Length)
+    End Sub
+
 End Class
