@@ -620,9 +620,10 @@ Public Class Downloader
                     tw.WriteLine(String.Format("@{0}{1}{2}", series.Title, ";", series.YAxis?.Title))
                     For Each point In series.Points
                         ' X is an OLE Automation date, turned back into a date and time with
-                        ' milliseconds. Using ";" as the separator keeps a comma decimal
+                        ' milliseconds, with "/" and ":" whatever the culture, as the trend's
+                        ' loader reads it. Using ";" as the separator keeps a comma decimal
                         ' separator from the current culture inside one field.
-                        tw.WriteLine(String.Format("{0}{1}{2}", DateTime.FromOADate(point.X).ToString("yyyy/MM/dd HH:mm:ss.fff"), ";", point.Y.ToString))
+                        tw.WriteLine(String.Format("{0}{1}{2}", DateTime.FromOADate(point.X).ToString("yyyy/MM/dd HH:mm:ss.fff", CultureInfo.InvariantCulture), ";", point.Y.ToString))
                     Next
                 Next
 

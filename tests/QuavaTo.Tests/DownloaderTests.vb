@@ -42,4 +42,27 @@ Public Class DownloaderTests
         Assert.Equal(4, lines.Length)
     End Sub
 
+    <Fact>
+    Public Sub TrendSeriesCsv_SavedWhereTheDateSeparatorIsNotASlash_ReadsBackAsTheTrendLoadsIt()
+        Dim model As New OxyPlot.PlotModel()
+        Dim series As New OxyPlot.Series.LineSeries With {.Title = "V1"}
+        series.Points.Add(New OxyPlot.DataPoint(New DateTime(2026, 12, 14, 10, 20, 30, 400).ToOADate(), 230))
+        model.Series.Add(series)
+        DirectCast(model, OxyPlot.IPlotModel).Update(True)
+        Dim file As String = Path.GetTempFileName()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            QuavaTo.Downloader.downloadTrendSeriesCsv(model.Series, "M1", 1, file)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+
+        Dim lines As String() = System.IO.File.ReadAllLines(file)
+        System.IO.File.Delete(file)
+        ' ViewModelTrend's .dat loader reads each point's time so.
+        Assert.Equal(New DateTime(2026, 12, 14, 10, 20, 30, 400), Date.ParseExact(lines(2).Split(";"c)(0), "yyyy/MM/dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
 End Class
