@@ -259,8 +259,10 @@ Partial Public Class ViewModelChartBoard
     End Sub
 
     ''' <summary>
-    ''' A row's time in ms from 1970: its date column (the built-in memory's "time" measure) or the
-    ''' time text of the expansion memory's first column; empty when it has neither.
+    ''' A row's time in ms from 1970: its date column (the built-in memory's "time" measure), the
+    ''' time text of the expansion memory's first column, or the "time" measure's text as an Excel
+    ''' import of the built-in memory holds it (written in the current culture); empty when it has
+    ''' none.
     ''' </summary>
     Private Function rowTime(row As System.Data.DataRow) As String
         Dim t As Date
@@ -268,6 +270,10 @@ Partial Public Class ViewModelChartBoard
             If TypeOf value Is Date Then Return ModbusProtocol.Utility.getMsFrom1970(CDate(value)).ToString("0", Globalization.CultureInfo.InvariantCulture)
         Next
         If Date.TryParseExact(row(0).ToString(), AnswerDecoder.DATE_FORMAT, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, t) Then
+            Return ModbusProtocol.Utility.getMsFrom1970(t).ToString("0", Globalization.CultureInfo.InvariantCulture)
+        End If
+        Dim timeColumn As String = MeasuresOffline.Where(Function(m) String.Equals(m.UM, TIME_KEYWORD, StringComparison.OrdinalIgnoreCase)).Select(Function(m) m.Descrizione.Replace(".", "REPLACE_WITH_DOT")).FirstOrDefault()
+        If timeColumn IsNot Nothing AndAlso row.Table.Columns.Contains(timeColumn) AndAlso Date.TryParse(row(timeColumn).ToString(), t) Then
             Return ModbusProtocol.Utility.getMsFrom1970(t).ToString("0", Globalization.CultureInfo.InvariantCulture)
         End If
         Return String.Empty
