@@ -125,7 +125,7 @@ Public Class Downloader
                 ' removing from it during the loop would throw.
                 tempDt = dt.Copy
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' Only columns that match a measure marked not visible are dropped.
                     ' Columns with no matching measure are kept.
                     If currColumnOrig IsNot Nothing AndAlso Not currColumnOrig.Visibile Then
@@ -140,7 +140,7 @@ Public Class Downloader
                 For Each col As DataColumn In tempDt.Columns
                     ' Each name is prefixed with ";", so the header line starts with an empty
                     ' field, while the data rows joined below do not.
-                    columns += ";" + col.ColumnName
+                    columns += ";" + col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                 Next
 
                 tw.WriteLine(columns)
@@ -185,12 +185,12 @@ Public Class Downloader
                 tempDt = dt.Copy
 
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = measuresOffline.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' The first column is always kept, since numColumn is 1 only before any
                     ' header is written. Other columns are kept only when they match a visible
                     ' measure, unlike the text export, which keeps unmatched columns.
                     If numColumn = 1 OrElse (currColumnOrig IsNot Nothing AndAlso currColumnOrig.Visibile) Then
-                        w.Cells(numRow, numColumn).Value = col.ColumnName
+                        w.Cells(numRow, numColumn).Value = col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                         w.Cells(numRow, numColumn).Style.Font.Name = "Tahoma"
                         w.Cells(numRow, numColumn).Style.Fill.PatternType = Style.ExcelFillStyle.Solid
                         w.Cells(numRow, numColumn).Style.Fill.BackgroundColor.SetColor(Color.Silver)
@@ -207,11 +207,10 @@ Public Class Downloader
                 For Each row As DataRow In tempDt.Rows
                     numColumn = 1
                     For i As Integer = 0 To row.ItemArray.Count - 1
-                        ' CStr throws on DBNull, so one empty cell ends the whole export, and
-                        ' the exception is only logged. Double.TryParse uses the current
-                        ' culture, so the decimal separator it accepts follows the user's
-                        ' settings.
-                        Dim o As String = CStr(row(i))
+                        ' An empty cell (DBNull) gives "" and is written as empty text.
+                        ' Double.TryParse uses the current culture, so the decimal separator it
+                        ' accepts follows the user's settings.
+                        Dim o As String = row(i).ToString
                         Dim res As Double = 0
                         If Double.TryParse(o, res) Then
                             w.Cells(numRow, numColumn).Value = CDbl(row(i))
@@ -221,7 +220,7 @@ Public Class Downloader
                             ' Dates in this exact pattern are written as text with a date
                             ' format attached. Other non-numeric values are forced to text
                             ' with "@".
-                            If Date.TryParseExact(CStr(row(i)), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
+                            If Date.TryParseExact(o, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
                                 w.Cells(numRow, numColumn).Value = row(i).ToString
                                 w.Cells(numRow, numColumn).Style.Numberformat.Format = "dd/MM/yyyy HH:mm:ss"
                             Else
@@ -290,11 +289,11 @@ Public Class Downloader
                 tempDt = dt.Copy
 
                 For Each col As DataColumn In dt.Columns
-                    currColumnOrig = mos.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName)
+                    currColumnOrig = mos.FirstOrDefault(Function(x) x.Descrizione = col.ColumnName.Replace("REPLACE_WITH_DOT", "."))
                     ' Unlike the dated export, no column is forced: the first column is kept
                     ' only if it also matches a visible measure.
                     If currColumnOrig IsNot Nothing AndAlso currColumnOrig.Visibile Then
-                        w.Cells(numRow, numColumn).Value = col.ColumnName
+                        w.Cells(numRow, numColumn).Value = col.ColumnName.Replace("REPLACE_WITH_DOT", ".")
                         w.Cells(numRow, numColumn).Style.Font.Name = "Tahoma"
                         w.Cells(numRow, numColumn).Style.Fill.PatternType = Style.ExcelFillStyle.Solid
                         w.Cells(numRow, numColumn).Style.Fill.BackgroundColor.SetColor(Color.Silver)
@@ -311,14 +310,14 @@ Public Class Downloader
                 For Each row As DataRow In tempDt.Rows
                     numColumn = 1
                     For i As Integer = 0 To row.ItemArray.Count - 1
-                        Dim o As String = CStr(row(i))
+                        Dim o As String = row(i).ToString
                         Dim res As Double = 0
                         If Double.TryParse(o, res) Then
                             w.Cells(numRow, numColumn).Value = CDbl(row(i))
                             w.Cells(numRow, numColumn).Style.Numberformat.Format = GetNumberFormat(Convert.ToDecimal(CDbl(row(i))))
                         Else
                             Dim resDate As Date = Nothing
-                            If Date.TryParseExact(CStr(row(i)), "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
+                            If Date.TryParseExact(o, "dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, resDate) Then
                                 w.Cells(numRow, numColumn).Value = row(i).ToString
                                 w.Cells(numRow, numColumn).Style.Numberformat.Format = "dd/MM/yyyy HH:mm:ss"
                             Else
@@ -614,15 +613,17 @@ Public Class Downloader
                 tw.WriteLine(String.Format("#TREND GRAPH SERIES EXPORT (MODEL CODE <{0}>) (ID MODEL <{1}>) DATE/TIME {2}{3}SN {4}", codiceModello, idModello, DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss"), ";", pointSeries.Count))
 
                 For Each series As OxyPlot.Series.LineSeries In pointSeries
-                    ' Each series block starts with "@", the title, ";" and the axis title,
+                    ' Each series block starts with "@", the title, ";" and the axis title
+                    ' (empty for a series hidden before it was drawn, which has no axis yet),
                     ' followed by one "time;value" line per point. The header line ends with
                     ' "SN" and the series count.
-                    tw.WriteLine(String.Format("@{0}{1}{2}", series.Title, ";", series.YAxis.Title))
+                    tw.WriteLine(String.Format("@{0}{1}{2}", series.Title, ";", series.YAxis?.Title))
                     For Each point In series.Points
                         ' X is an OLE Automation date, turned back into a date and time with
-                        ' milliseconds. Using ";" as the separator keeps a comma decimal
+                        ' milliseconds, with "/" and ":" whatever the culture, as the trend's
+                        ' loader reads it. Using ";" as the separator keeps a comma decimal
                         ' separator from the current culture inside one field.
-                        tw.WriteLine(String.Format("{0}{1}{2}", DateTime.FromOADate(point.X).ToString("yyyy/MM/dd HH:mm:ss.fff"), ";", point.Y.ToString))
+                        tw.WriteLine(String.Format("{0}{1}{2}", DateTime.FromOADate(point.X).ToString("yyyy/MM/dd HH:mm:ss.fff", CultureInfo.InvariantCulture), ";", point.Y.ToString))
                     Next
                 Next
 
