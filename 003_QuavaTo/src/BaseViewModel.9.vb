@@ -47,8 +47,8 @@ Partial Public Class BaseViewModel
             _hidDevice = il.HIDDevice
             _chart = il.Chart
             loadUser()
-            If il.Channel IsNot Nothing Then loadChannel()
-            If il.Device IsNot Nothing Then loadDevice()
+            loadChannel()
+            loadDevice()
             createQueues()
             ' Answers arrive on the ChannelClass thread: they are handled on the thread of the view.
             If _answerQueue IsNot Nothing Then AddHandler _answerQueue.QueueItemEnqueued, Sub() onViewThread(AddressOf _answerQueue_QueueItemEnqueued)
