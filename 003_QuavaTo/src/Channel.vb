@@ -25,7 +25,8 @@ Public Class Channel
     End Enum
 
     Public Property IdCanale As Long
-    Public Property Stato As Long
+    ' 1 (Active): the channel lists read Stato = 1 only.
+    Public Property Stato As Long = 1
     Public Property StatoDescrizione As String
     Public Property Descrizione As String = String.Empty
     Public Property IndirizzoIp As String

@@ -62,6 +62,23 @@ Public Class ModelDatabaseTests
     End Sub
 
     ''' <summary>
+    ''' New channels as ViewChannel leaves them (Stato as the class sets it; a modem's keep-alive may
+    ''' stay unset): both are in the channel list, the device form's list and read back by id.
+    ''' </summary>
+    <Fact>
+    Public Sub Channel_NewOnes_ListedWithKeepAliveUnset()
+        ShippedDatabase.Exec(_db.MainPath, "DELETE FROM Canale")
+        saveCanale(New Channel With {.Descrizione = "Bench", .IndirizzoIp = "127.0.0.1", .Porta = 502, .ProtocolloModbus = 3, .KeepAlive = 0})
+        saveCanale(New Channel With {.Descrizione = "Modem", .Seriale = "COM1", .Velocita = 9600, .Formato = 8, .Parita = 0, .StopBit = 1, .ProtocolloModbus = 2, .NumeroTelefono = "123"})
+
+        Assert.Equal({"Modem", "Bench"}, Model.selectAllCanale().Select(Function(c) c.Descrizione).ToArray())
+        Assert.Equal({"Modem", "Bench"}, Model.selectCanale().Select(Function(c) c.Description).ToArray())
+        Dim modem As Channel = Model.selectCanaleByIdCanale(CLng(Model.selectCanale()(0).Value))
+        Assert.Equal(Channel.CHANNEL_TYPE.MODEM, modem.Type)
+        Assert.Null(modem.KeepAlive)
+    End Sub
+
+    ''' <summary>
     ''' Device is a WPF-bound class (its Visibility fields), so saveDispositivo and
     ''' selectDispositivoByIdDispositivo, which build one, can't run under Mono: their adapter calls in
     ''' their order, their configuration look-up (selectCfg), and the project files and delete as
