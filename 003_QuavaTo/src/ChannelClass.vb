@@ -305,6 +305,7 @@ Partial Public Class ChannelClass
                                     _answerQueueItem.NumMeasures = _requestQueueItem.NumMeasures
                                 Case QueueItem.ITEM_TYPE.EVENT_SNIFFER
                                 Case QueueItem.ITEM_TYPE.MODEL_READ
+                                    _answerQueueItem.Measure = _requestQueueItem.Measure
                                 Case QueueItem.ITEM_TYPE.PARAMETER_READ, QueueItem.ITEM_TYPE.PARAMETER_CHECK_MODIFICATIONS, QueueItem.ITEM_TYPE.PARAMETER_WRITE
                                     _answerQueueItem.ParameterMenuCode = _requestQueueItem.ParameterMenuCode
                                 Case QueueItem.ITEM_TYPE.ALARM_SETPOINT_WRITE, QueueItem.ITEM_TYPE.PARAMETER_READ_ALL
