@@ -334,9 +334,11 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
             'della chiusura della pagina.
             If Device.IsResetDeviceModel Then
                 DeviceModelRead = revision
+                ' Read model (ViewDevice): the form's model becomes the one the device reports.
+                If revision.HasValue Then Device.IdModello = revision.Value
             End If
 
-            ' DeviceModelRead changes only when a reset was requested. The flag is cleared right
+            ' DeviceModelRead and the model change only when a reset was requested. The flag is cleared right
             ' after, so each reset covers one read.
             Device.IsResetDeviceModel = False
 

@@ -140,8 +140,10 @@ Partial Public Class Model
                 ' Update1 returns the number of rows affected. Zero means no record has this
                 ' IdCanale, so the channel is inserted as new. Insert1 takes no IdCanale, so the
                 ' stored id may differ from the one held by the view model.
-                If daCanale_CRUD_TableAdapter.Update1(.Channel.Stato, .Channel.Descrizione, .Channel.IndirizzoIp, .Channel.Porta, .Channel.Seriale, .Channel.Velocita, .Channel.Formato, .Channel.Parita, .Channel.StopBit, .Channel.ProtocolloModbus, .Channel.NumeroTelefono, .Channel.UltimoIndirizzoIpIn, .Channel.KeepAlive, .Channel.StringaInitModem, .Channel.IdCanale) = 0 Then
-                    daCanale_CRUD_TableAdapter.Insert1(.Channel.Stato, .Channel.Descrizione, .Channel.IndirizzoIp, .Channel.Porta, .Channel.Seriale, .Channel.Velocita, .Channel.Formato, .Channel.Parita, .Channel.StopBit, .Channel.ProtocolloModbus, .Channel.NumeroTelefono, .Channel.UltimoIndirizzoIpIn, .Channel.KeepAlive, .Channel.StringaInitModem)
+                ' A keep-alive left unset (a modem's) is stored as 0 (No): the channel lists join it
+                ' to the Boolean list.
+                If daCanale_CRUD_TableAdapter.Update1(.Channel.Stato, .Channel.Descrizione, .Channel.IndirizzoIp, .Channel.Porta, .Channel.Seriale, .Channel.Velocita, .Channel.Formato, .Channel.Parita, .Channel.StopBit, .Channel.ProtocolloModbus, .Channel.NumeroTelefono, .Channel.UltimoIndirizzoIpIn, If(.Channel.KeepAlive, 0), .Channel.StringaInitModem, .Channel.IdCanale) = 0 Then
+                    daCanale_CRUD_TableAdapter.Insert1(.Channel.Stato, .Channel.Descrizione, .Channel.IndirizzoIp, .Channel.Porta, .Channel.Seriale, .Channel.Velocita, .Channel.Formato, .Channel.Parita, .Channel.StopBit, .Channel.ProtocolloModbus, .Channel.NumeroTelefono, .Channel.UltimoIndirizzoIpIn, If(.Channel.KeepAlive, 0), .Channel.StringaInitModem)
                 End If
             End With
         Catch ex As Exception

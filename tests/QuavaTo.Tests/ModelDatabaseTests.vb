@@ -32,8 +32,8 @@ Public Class ModelDatabaseTests
     ''' </summary>
     Private Shared Sub saveCanale(c As Channel)
         Using da As New DataSetTableAdapters.Canale_CRUD_TableAdapter
-            If da.Update1(c.Stato, c.Descrizione, c.IndirizzoIp, c.Porta, c.Seriale, c.Velocita, c.Formato, c.Parita, c.StopBit, c.ProtocolloModbus, c.NumeroTelefono, c.UltimoIndirizzoIpIn, c.KeepAlive, c.StringaInitModem, c.IdCanale) = 0 Then
-                da.Insert1(c.Stato, c.Descrizione, c.IndirizzoIp, c.Porta, c.Seriale, c.Velocita, c.Formato, c.Parita, c.StopBit, c.ProtocolloModbus, c.NumeroTelefono, c.UltimoIndirizzoIpIn, c.KeepAlive, c.StringaInitModem)
+            If da.Update1(c.Stato, c.Descrizione, c.IndirizzoIp, c.Porta, c.Seriale, c.Velocita, c.Formato, c.Parita, c.StopBit, c.ProtocolloModbus, c.NumeroTelefono, c.UltimoIndirizzoIpIn, If(c.KeepAlive, 0), c.StringaInitModem, c.IdCanale) = 0 Then
+                da.Insert1(c.Stato, c.Descrizione, c.IndirizzoIp, c.Porta, c.Seriale, c.Velocita, c.Formato, c.Parita, c.StopBit, c.ProtocolloModbus, c.NumeroTelefono, c.UltimoIndirizzoIpIn, If(c.KeepAlive, 0), c.StringaInitModem)
             End If
         End Using
     End Sub
@@ -75,7 +75,7 @@ Public Class ModelDatabaseTests
         Assert.Equal({"Modem", "Bench"}, Model.selectCanale().Select(Function(c) c.Description).ToArray())
         Dim modem As Channel = Model.selectCanaleByIdCanale(CLng(Model.selectCanale()(0).Value))
         Assert.Equal(Channel.CHANNEL_TYPE.MODEM, modem.Type)
-        Assert.Null(modem.KeepAlive)
+        Assert.Equal(0L, modem.KeepAlive)
     End Sub
 
     ''' <summary>

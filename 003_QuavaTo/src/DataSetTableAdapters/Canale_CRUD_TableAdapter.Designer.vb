@@ -183,7 +183,7 @@ Namespace DataSetTableAdapters
                 "nco WHERE Classe='DataSeriale') AS E3 ON C.Formato=E3.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe="& _ 
                 "'Parita') AS E4 ON C.Parita=E4.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='StopSer"& _ 
                 "iale') AS E5 ON C.StopBit=E5.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					INNER JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Modbus"& _ 
-                "Protocol') AS E6 ON C.ProtocolloModbus=E6.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Boolea"& _ 
+                "Protocol') AS E6 ON C.ProtocolloModbus=E6.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					INNER JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Boolea"& _ 
                 "n') AS E7 ON C.KeepAlive=E7.IDElenco"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE C.Stato=1"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY C.IdCanale "& _ 
                 " DESC"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
@@ -217,7 +217,7 @@ Namespace DataSetTableAdapters
                 "nco WHERE Classe='DataSeriale') AS E3 ON C.Formato=E3.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe="& _ 
                 "'Parita') AS E4 ON C.Parita=E4.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='StopSer"& _ 
                 "iale') AS E5 ON C.StopBit=E5.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					INNER JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Modbus"& _ 
-                "Protocol') AS E6 ON C.ProtocolloModbus=E6.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					LEFT JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Boolea"& _ 
+                "Protocol') AS E6 ON C.ProtocolloModbus=E6.IDElenco "&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"					INNER JOIN (SELECT IDElenco,en AS D FROM Elenco WHERE Classe='Boolea"& _ 
                 "n') AS E7 ON C.KeepAlive=E7.IDElenco"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WHERE C.IdCanale = @IdCanale"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY C.Descri"& _ 
                 "zione"
             Me._commandCollection(2).CommandType = Global.System.Data.CommandType.Text
