@@ -1474,10 +1474,11 @@ Partial Public Class ViewModelParameter
                             ' Every database code in the group must also be in Parameters. A
                             ' missing one makes FirstOrDefault return Nothing and the assignment
                             ' throws, which stops the remaining updates.
-                            Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).Value = _paramDb.Value
-                            Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).ValueStr = _paramDb.ValueStr
+                            Dim shown As Parameter = Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro)
+                            shown.Value = _paramDb.Value
+                            shown.ValueStr = _paramDb.ValueStr
                             ' As Import does, a value set here is marked changed, so Send writes it.
-                            Parameters.FirstOrDefault(Function(p) p.CodiceParametro = _paramDb.CodiceParametro).IsChanged = True
+                            shown.IsChanged = True
                         End If
                     Next
                 End If
