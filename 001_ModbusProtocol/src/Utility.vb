@@ -410,9 +410,9 @@ Public Class Utility
     Public Shared Function getParameterLength(ByVal format As String, ByVal len As Short) As Integer
         Dim length As Integer = 0
         If format = "STR" Or format = "STROFF" Then
-            ' Two characters per register. VB division rounds halves to even, so len 5 gives 2 and
+            ' Two characters per register, rounding up, so len 5 gives 3 and
             ' len 7 gives 4.
-            length = len / 2
+            length = (len + 1) \ 2
         ElseIf format = "UI" Then
             length = 1
         ElseIf format = "UL" Then
