@@ -158,10 +158,10 @@ Public Class Utility
 
     Public Shared Sub saveTxtFile(ByVal fileName As String, ByVal text As String)
         Try
-            ' Overwrites an existing file; every write error is swallowed.
+            ' Overwrites an existing file; a write error is passed on to the caller.
             File.WriteAllText(fileName, text)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
