@@ -15,6 +15,7 @@ Public Class Application
 
   Private Shared _log As ILog = LogManager.GetLogger(MethodInfo.GetCurrentMethod().DeclaringType)
   Private Shared _interactionLayer As InteractionLayer
+  Private Shared _alreadyRunning As Boolean
 
   Public Shared ReadOnly Property InteractionLayer As InteractionLayer
     Get
@@ -56,6 +57,9 @@ Public Class Application
       ' launched the restart may still be alive and would otherwise match.
       If check Then    'check variables assignament, effective start application only if not restart after change PalcType
         IsAppAlreadyRunning()
+        If _alreadyRunning Then
+          Return
+        End If
       End If
 
       ' Init Log4Net
@@ -194,9 +198,9 @@ Public Class Application
       _interactionLayer.startChannelClass()
 
     Catch ex As Exception
-      ' Any failure is only logged. The application keeps running with whatever was set up
-      ' before it.
+      ' Any failure is logged and the application is shut down.
       _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodInfo.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
+      Current.Shutdown()
     End Try
   End Sub
 
@@ -227,6 +231,7 @@ Public Class Application
       ' maximized (3 is SW_SHOWMAXIMIZED). A missing or zero window handle only lands in the
       ' empty catch.
       Application.Current.Shutdown()
+      _alreadyRunning = True
       Try
         ShowWindow(other.MainWindowHandle, 3)
       Catch ex As Exception
