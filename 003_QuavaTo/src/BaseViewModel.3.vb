@@ -98,6 +98,7 @@ Partial Public Class BaseViewModel
 
 
         Catch ex As Exception
+            IsBusy = False
             _log.Error(String.Format("{0} {1}{2}{3}", whoIAm(MethodInfo.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
         End Try
 
