@@ -98,9 +98,8 @@ Partial Public Class BaseViewModel
             If um.ToLower().Contains("W".ToLower()) Then
                 If _device.W_NV IsNot Nothing Then Return _device.W_NV
             End If
-            ' A unit containing "var" also passes this test, so KVA_NV wins when it is set, and
-            ' the KVAR branch is reached only if it is Nothing.
-            If um.ToLower().Contains("VA".ToLower()) Then
+            ' A unit containing "var" is excluded from this test, so it reaches the KVAR branch.
+            If um.ToLower().Contains("VA".ToLower()) AndAlso Not um.ToLower().Contains("VAR".ToLower()) Then
                 If _device.KVA_NV IsNot Nothing Then Return _device.KVA_NV
             End If
             If um.ToLower().Contains("VAR".ToLower()) Then
@@ -124,7 +123,7 @@ Partial Public Class BaseViewModel
             If um.ToLower().Contains("W".ToLower()) Then
                 If _device.W_Max IsNot Nothing Then Return _device.W_Max
             End If
-            If um.ToLower().Contains("VA".ToLower()) Then
+            If um.ToLower().Contains("VA".ToLower()) AndAlso Not um.ToLower().Contains("VAR".ToLower()) Then
                 If _device.KVA_Max IsNot Nothing Then Return _device.KVA_Max
             End If
             If um.ToLower().Contains("VAR".ToLower()) Then
