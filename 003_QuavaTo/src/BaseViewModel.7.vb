@@ -141,10 +141,10 @@ Partial Public Class BaseViewModel
                                             ' characters starting at offset 7, so a 1-based
                                             ' position p is read from offsets 7+(p-1)*2 and the
                                             ' one after it. For example, FCPosPayload 3 reads
-                                            ' offsets 11 and 12. The pair is parsed as decimal,
-                                            ' unlike the hex revision.
-                                            fc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2) + 1)))
-                                            cc = Long.Parse(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2) + 1)))
+                                            ' offsets 11 and 12. The pair is parsed as hex,
+                                            ' like the revision.
+                                            fc = Convert.ToInt64(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.FCPosPayload - 1) * 2) + 1)), 16)
+                                            cc = Convert.ToInt64(Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2))) & Chr(message.AnswerP.Buffer(7 + ((tempDeviceModel.CCPosPayload - 1) * 2) + 1)), 16)
                                         Case ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP
                                             ' In TCP the payload starts at offset 9, so
                                             ' position 1 is Buffer(9).
