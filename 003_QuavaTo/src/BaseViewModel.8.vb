@@ -153,7 +153,11 @@ Public Class BrowserBehavior
                         Dim cmd = cmdStr.Split("@"c)
                         Dim params(cmd.Length - 2) As Object
                         Array.ConstrainedCopy(cmd, 1, params, 0, cmd.Length - 1)
-                        wb.InvokeScript(cmd(0), params)
+                        Try
+                            wb.InvokeScript(cmd(0), params)
+                        Catch exCmd As Exception
+                            _log.Error($"{Common.Utility.whoIAm(Reflection.MethodBase.GetCurrentMethod())} {exCmd.Message}{vbCrLf}{exCmd.StackTrace}")
+                        End Try
                     Next
                 Else
                     wb.Width = 0
