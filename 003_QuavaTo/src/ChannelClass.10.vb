@@ -499,7 +499,6 @@ Partial Public Class ChannelClass
                             End If
                             _numAttempts = 1
                         End If
-                    End If
 
                     msg.RequestP = requestP
                     msg.IdDevice = _device.IdDispositivo
@@ -514,6 +513,7 @@ Partial Public Class ChannelClass
                         msg.MaskEnd = Short.Parse(param.Mask.Split(","c)(1))
                     End If
                     _messages.Add(msg)
+                    End If
                 Next
             End If
         Catch ex As Exception
