@@ -68,7 +68,7 @@ Partial Public Class ChannelClass
 #Region "WAIT"
 
     ''' <summary>
-    ''' Blocks the calling thread for up to secToSleep seconds while a 15 ms timer posts progress to
+    ''' Blocks the calling thread for up to secToSleep seconds while a 25 ms timer posts progress to
     ''' the answer queue. The wait also ends early once the checker has counted all its ticks.
     ''' </summary>
     Private Sub DoingAThreadSleep(ByVal secToSleep As Decimal)
@@ -83,9 +83,9 @@ Partial Public Class ChannelClass
             checker = New StatusChecker(Convert.ToInt32(secToSleep), _answerQueue)
             timerDelegate = New TimerCallback(AddressOf checker.CheckStatus)
             _log.Info(String.Format("{0} Waiting {1} seconds for CX01 connection", Common.Utility.whoIAm(Reflection.MethodBase.GetCurrentMethod()), secToSleep))
-            ' The checker expects 40 ticks per second, and 40 ticks of 15 ms each take 600 ms. For
-            ' 5 seconds it sets the event after 200 ticks, about 3 s, before the 5000 ms timeout.
-            stateTimer = New Timer(timerDelegate, autoEvent, 15, 15)
+            ' The checker expects 40 ticks per second, and 40 ticks of 25 ms each take 1000 ms. For
+            ' 5 seconds it sets the event after 200 ticks, about 5 s, matching the 5000 ms timeout.
+            stateTimer = New Timer(timerDelegate, autoEvent, 25, 25)
             autoEvent.WaitOne(Convert.ToInt32(secToSleep * 1000), False)
             stateTimer.Dispose()
             checker = Nothing
