@@ -50,8 +50,11 @@ Partial Public Class ChannelClass
                         If _socket IsNot Nothing Then
                             ' The socket is shut down in both directions before it is closed. A
                             ' failure is only logged, and the reference is cleared anyway.
-                            _socket.Shutdown(SocketShutdown.Both)
-                            _socket.Close()
+                            Try
+                                _socket.Shutdown(SocketShutdown.Both)
+                            Finally
+                                _socket.Close()
+                            End Try
                         End If
                     Catch ex As Exception
                         _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
@@ -61,8 +64,11 @@ Partial Public Class ChannelClass
                 ElseIf _channel.Type = Channel.CHANNEL_TYPE.ETHERNET_SERVER Then
                     Try
                         If _socket IsNot Nothing Then
-                            _socket.Shutdown(SocketShutdown.Both)
-                            _socket.Close()
+                            Try
+                                _socket.Shutdown(SocketShutdown.Both)
+                            Finally
+                                _socket.Close()
+                            End Try
                         End If
                     Catch ex As Exception
                         _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
