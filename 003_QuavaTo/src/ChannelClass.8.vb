@@ -220,6 +220,7 @@ Partial Public Class ChannelClass
             n = 0
             i = 1
             bmp = New Bitmap(queueItem.FileName)
+            Using bmp
             ' Starts at 1 and steps by 2, so it fills indexes 1, 3, ... 2559. That is 1280 bytes:
             ' 10 bands of 8 rows times 128 columns. The bitmap must be at least 128 x 80, or
             ' GetPixel throws and the catch drops the whole queue.
@@ -244,6 +245,7 @@ Partial Public Class ChannelClass
                     j += 1
                 End If
             End While
+            End Using
 
             ' This replaces _messages instead of appending to it, unlike the offline-log and model
             ' loaders.
