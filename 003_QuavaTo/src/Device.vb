@@ -1350,7 +1350,7 @@ Public Class Device
         Me.IdDispositivo <> dtemp.IdDispositivo OrElse
         Me.CodiceModello <> dtemp.CodiceModello OrElse
         Me.Descrizione <> dtemp.Descrizione OrElse
-        Me.Nodo <> dtemp.Nodo OrElse
+        Not Nullable.Equals(Me.Nodo, dtemp.Nodo) OrElse
         Me.NumeroRevisione <> dtemp.NumeroRevisione)
 
     End Function
