@@ -111,11 +111,13 @@ Public Class DeviceLanguages
         Dim langObj As DeviceLanguage = Nothing
         Dim result As Boolean = False
         Dim listSpecialProperties As List(Of String) = Nothing
+        Dim pck As ExcelPackage = Nothing
 
         Try
             ' This counter is rebuilt from the LANG rows on every load.
             _maxDeviceLanguages = 0
-            Dim pck As ExcelPackage = New ExcelPackage(New IO.FileInfo(filename))
+            _defaultEngLanguage = Nothing
+            pck = New ExcelPackage(New IO.FileInfo(filename))
             ds = New DataSet
             dt = New DataTable("XlsTableLanguages")
             Dim worksheet As ExcelWorksheet = pck.Workbook.Worksheets(1)
@@ -212,6 +214,10 @@ Public Class DeviceLanguages
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
             result = False
+        Finally
+            If pck IsNot Nothing Then
+                pck.Dispose()
+            End If
         End Try
 
         Return result
