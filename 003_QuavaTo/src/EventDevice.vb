@@ -74,7 +74,7 @@ Public Class EventDevice
     Public Sub AddMainElement(id As String, eventText As String)
         Try
             Dim list As String() = eventText.Split(";"c)
-            Dim info As String() = list(2).Split(","c)
+            Dim info As String() = list(2).Split(New Char() {","c}, 2)
 
             _id = CLng(id)
             _date = [String].Format("{0} {1}", list(0), list(1))
@@ -97,6 +97,6 @@ Public Class EventDevice
         Dim extEveString As String = If(String.IsNullOrEmpty(_extendedEvent), "", ";" + _extendedEvent)
         ' Field order differs from the parsed input: "d;t;AL,Text" with id 5 becomes "5;AL;d
         ' t;Text".
-        Return [String].Format("{0};{1};{2};{3}{4}", Id.ToString(), _code, _date.ToString(), _description, extEveString)
+        Return [String].Format("{0};{1};{2};{3}{4}", Id.ToString(), _code, _date, _description, extEveString)
     End Function
 End Class
