@@ -118,8 +118,9 @@ Public Class Indicator
                 If u.Contains(K) Then Return u.Replace(K, M)
                 Return K & u
             ElseIf Math.Abs(v) < 1000000000 Then
-                ' When this branch is taken, the whole unit is returned upper-cased.
-                If u.ToUpper.Contains(M) Then Return u.ToUpper.Replace(M, G)
+                ' A unit that already carries "M" is moved up to "G" rather than given a second
+                ' prefix.
+                If u.Contains(M) Then Return u.Replace(M, G)
                 Return M & u
             Else
                 Return G & u
@@ -161,22 +162,22 @@ Public Class Indicator
     End Function
     Friend Function getValue(scalable As Boolean, v As Double) As String
         If scalable Then
-            ' The tests are on v itself, not its absolute value, so any negative value gets three
-            ' decimals. The thresholds match getUnit, which adds its prefix from 10000 on: 2500000
+            ' The tests are on the absolute value of v, as in getUnit. The thresholds match getUnit,
+            ' which adds its prefix from 10000 on: 2500000
             ' becomes "2.500" here and "MW" there for "W".
-            If v < 10 Then
+            If Math.Abs(v) < 10 Then
                 Return String.Format("{0:f3}", v).Replace(",", ".")
-            ElseIf v < 100 Then
+            ElseIf Math.Abs(v) < 100 Then
                 Return String.Format("{0:f2}", v).Replace(",", ".")
-            ElseIf v < 1000 Then
+            ElseIf Math.Abs(v) < 1000 Then
                 Return String.Format("{0:f1}", v).Replace(",", ".")
-            ElseIf v < 10000 Then
+            ElseIf Math.Abs(v) < 10000 Then
                 Return String.Format("{0:f0}", v).Replace(",", ".")
-            ElseIf v < 1000000 Then
+            ElseIf Math.Abs(v) < 1000000 Then
                 Return getValue(scalable, v / 1000)
-            ElseIf v < 1000000000 Then
+            ElseIf Math.Abs(v) < 1000000000 Then
                 Return getValue(scalable, v / 1000000)
-            ElseIf v < 1000000000000 Then
+            ElseIf Math.Abs(v) < 1000000000000 Then
                 Return getValue(scalable, v / 1000000000)
             End If
         Else
