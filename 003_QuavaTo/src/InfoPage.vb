@@ -122,6 +122,7 @@ Public Class InfoPage
             ' Example: A, B, CR, LF, C, D gives Row1 "AB" and Row2 "CD", with the rest empty. A CR
             ' LF pair makes one break because the LF index is skipped.
             For c = 0 To value.Length - 1
+                If (i > 7) Then Exit For
                 ' A lone LF matches no branch, so it is dropped but still counts toward the row's
                 ' 20 characters.
                 If (value(c) <> vbCr) AndAlso (value(c) <> vbLf) AndAlso (rowcount < 20) Then
@@ -134,7 +135,7 @@ Public Class InfoPage
                     rowcount = -1
                 ElseIf (rowcount = 20) Then
                     If (value(c) <> vbCr) Then
-                        line(i) += value(c)
+                        c -= 1
                         i += 1
                     Else
                         If (((c + 1) < value.Length) AndAlso (value(c + 1) = vbLf)) Then
