@@ -188,7 +188,7 @@ Partial Public Class Model
         ' position falls outside the list.
         Dim color As String = New [string]("#F15A22")
         Try
-            color = colors(index Mod colors.Count - 1)
+            color = colors(index Mod colors.Count)
         Catch ex As Exception
 
         End Try
