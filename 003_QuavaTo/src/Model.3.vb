@@ -408,6 +408,8 @@ Partial Public Class Model
                 dtDispositivo = daDispositivo.GetDataByConMemInt
             ElseIf devType = DEVICE_TYPE_READ.WITH_LOG_AND_BUILTIN_MEM Then
                 dtDispositivo = daDispositivo.GetDataByConLogEMemInt
+            ElseIf devType = DEVICE_TYPE_READ.ALL Then
+                dtDispositivo = daDispositivo.GetData
             End If
             If (dtDispositivo IsNot Nothing) AndAlso (dtDispositivo.Count > 0) Then
                 For Each drDispositivo In dtDispositivo.Rows
