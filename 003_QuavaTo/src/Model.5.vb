@@ -103,25 +103,36 @@ Partial Public Class Model
     End Sub
 
     ''' <summary>
-    ''' Rows are inserted one by one with no enclosing transaction. If one insert fails, the earlier
-    ''' rows stay and the later ones are skipped. A Nothing collection fails at the For Each and is
-    ''' only logged.
+    ''' Rows are inserted one by one inside a single transaction. If one insert fails, none of the
+    ''' rows are kept and the error is only logged. A Nothing collection fails at the For Each and
+    ''' is only logged.
     ''' </summary>
     Public Shared Sub insertGraficoMisura(ByVal idGrafico As Long, ByVal chartMeasures As ObservableCollection(Of ChartMeasure))
         Dim tAdapter As DataSetTableAdapters.GraficoMisura_CRUD_TableAdapter = Nothing
+        Dim tr As SQLiteTransaction = Nothing
 
         Try
             tAdapter = New DataSetTableAdapters.GraficoMisura_CRUD_TableAdapter
+            ' The connection stays open across the inserts so that they all share one transaction.
+            tAdapter.Connection.Open()
+            tr = tAdapter.Connection.BeginTransaction()
 
             For Each chartMeasure As ChartMeasure In chartMeasures
                 With chartMeasure
                     tAdapter.Insert1(idGrafico, .IdMisura, .Min, .Max, .Zorder, .Colore)
                 End With
             Next
+            tr.Commit()
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
         Finally
+            ' Disposing an uncommitted transaction rolls back the rows inserted by this call.
+            If Not tr Is Nothing Then
+                tr.Dispose()
+            End If
+            tr = Nothing
             If Not tAdapter Is Nothing Then
+                tAdapter.Connection.Close()
                 tAdapter.Dispose()
             End If
             tAdapter = Nothing
