@@ -451,6 +451,7 @@ Partial Public Class Model
         Dim nodeAddress As Nullable(Of Long) = Nothing
         Dim modbusProtocol As Nullable(Of Long) = Nothing
         Dim idAddress As Nullable(Of Long) = Nothing
+        Dim idMeasure As Nullable(Of Long) = Nothing
         Dim idMeasureMin As Nullable(Of Long) = Nothing
         Dim idMeasureMax As Nullable(Of Long) = Nothing
         Dim idMeasureAvg As Nullable(Of Long) = Nothing
@@ -660,9 +661,9 @@ Partial Public Class Model
                         End If
                         ' IdMisura
                         If Not .IsDBNull(4) Then
-                            idMisura = .GetInt64(4)
+                            idMeasure = .GetInt64(4)
                         Else
-                            idMisura = Nothing
+                            idMeasure = Nothing
                         End If
                         ' IdMisuraMin
                         If Not .IsDBNull(5) Then
@@ -779,7 +780,7 @@ Partial Public Class Model
                                         nodeAddress,
                                         modbusProtocol,
                                         idAddress,
-                                        idMisura,
+                                        idMeasure,
                                         idMeasureMin,
                                         idMeasureMax,
                                         idMeasureAvg,
