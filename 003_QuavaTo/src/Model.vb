@@ -76,10 +76,12 @@ Partial Public Class Model
             If salecanaleTable IsNot Nothing Then
                 If salecanaleTable.Count > 0 Then
                     For Each dataRow As Canale_CRUDRow In salecanaleTable.Rows()
-                        ' If getChannel fails on a row, it returns Nothing, and that Nothing is
-                        ' added to the collection like any other entry.
+                        ' If getChannel fails on a row, it returns Nothing, and that row is
+                        ' skipped rather than added to the collection.
                         channel = getChannel(dataRow)
-                        result.Add(channel)
+                        If channel IsNot Nothing Then
+                            result.Add(channel)
+                        End If
                     Next
                 End If
             End If
