@@ -479,9 +479,13 @@ Namespace My
                     ' The type is recorded before the constructor runs. That order is what lets
                     ' the check above catch a re-entry coming from inside that constructor.
                     s_WindowBeingCreated.Add(GetType(T), Nothing)
-                    ' The new window is returned rather than stored here. The calling property
-                    ' assigns it to its own backing field.
-                    Return New T()
+                    Try
+                        ' The new window is returned rather than stored here. The calling property
+                        ' assigns it to its own backing field.
+                        Return New T()
+                    Finally
+                        s_WindowBeingCreated.Remove(GetType(T))
+                    End Try
                 End If
                 Return Instance
             End Function
