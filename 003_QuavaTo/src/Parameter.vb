@@ -256,7 +256,7 @@ Public Class Parameter
             ' The value counts as the default when Value equals ValoreDefault divided by Scala, or
             ' when the text equals ValoreDefault. A blank default never counts. Example: default
             ' "95", Scala 100 and Value 0.95 give black.
-            Dim isDefaultValue As Boolean? = If(String.IsNullOrWhiteSpace(ValoreDefault) OrElse String.IsNullOrEmpty(ValoreDefault), False, If(_value.HasValue, _value.Value = Double.Parse(ValoreDefault) / Scala, False) Or _valueStr = ValoreDefault)
+            Dim isDefaultValue As Boolean? = If(String.IsNullOrWhiteSpace(ValoreDefault) OrElse String.IsNullOrEmpty(ValoreDefault), False, If(_value.HasValue, _value.Value = ValoreDefaultDouble, False) Or _valueStr = ValoreDefault)
             If isDefaultValue Then
                 Return Brushes.Black
             End If
@@ -464,7 +464,7 @@ Public Class Parameter
                     '4) newValue = Round(Parse(z), 2 o 3 dipende da numero di decimali del val Min)
                     Dim newValue As Double = Math.Round(Decimal.Parse(z), CLng(Scala).ToString().Length - 1)
                     'val minimo
-                    If newValue >= Me.ValoreMinDouble Then
+                    If Not Me.ValoreMinDouble.HasValue OrElse newValue >= Me.ValoreMinDouble Then
                         Value = newValue
                     Else
                         Value = ValoreMinDouble
@@ -499,7 +499,7 @@ Public Class Parameter
                         Dim z As Double = y / Scala
                         '4) newValue = Round(Parse(z), 2 o 3 dipende da numero di decimali del val Min)
                         Dim newValue As Double = Math.Round(Decimal.Parse(z), CLng(Scala).ToString().Length - 1)
-                        If newValue <= Me.ValoreMaxDouble Then
+                        If Not Me.ValoreMaxDouble.HasValue OrElse newValue <= Me.ValoreMaxDouble Then
                             Value = newValue
                         Else
                             Value = ValoreMaxDouble
@@ -563,9 +563,9 @@ Public Class Parameter
                 Dim y As Double = valueToCompare - x
                 '3) z = y / Scala
                 Dim z As Double = y / Scala
-                ' A larger request raises the stored Value by one step. If the raised value would
+                ' A smaller request raises the stored Value by one step. If the raised value would
                 ' pass ValoreMaxDouble, the change is dropped rather than clamped.
-                If cosValue > z Then
+                If cosValue < z Then
                     Dim valueToCompareForSum As Double? = Value
                     If valueToCompareForSum IsNot Nothing Then
                         Dim factor As Double = 1.0
@@ -578,7 +578,7 @@ Public Class Parameter
                         End If
                     End If
                 Else
-                    ' A smaller or equal request lowers the stored Value by one step, with no
+                    ' A larger or equal request lowers the stored Value by one step, with no
                     ' check against a lower limit.
                     Dim valueToCompareForSum As Double? = Value
                     If valueToCompareForSum IsNot Nothing Then
@@ -622,9 +622,10 @@ Public Class Parameter
                 Case "IP"
                     Return Common.Utility.fromLongToIp(CType(Value, Long))
                 Case "AUTL"
-                    ' The AUT marker appears when Value equals ValoreMin taken as it is, with no
-                    ' division by Scala.
-                    If (Value = ValoreMin) Then
+                    ' The AUT marker appears when Value equals ValoreMin brought to display
+                    ' units. With Scala Nothing or not positive, the raw limit is used.
+                    Dim valoreMinValue As Double? = If(ValoreMin IsNot Nothing AndAlso Scala IsNot Nothing AndAlso Scala.Value > 0, ValoreMin / Scala, ValoreMin)
+                    If (Value = valoreMinValue) Then
                         UMDescription = String.Empty
                         Return "AUT"
                     Else
@@ -761,7 +762,10 @@ Public Class Parameter
             ' COS flags nor the check boxes.
             Select Case Me.Tipo
                 Case "NUM"
-                    Double.TryParse(newValue, Me._value)
+                    Dim parsedNum As Double
+                    If Double.TryParse(newValue, parsedNum) Then
+                        Me._value = parsedNum
+                    End If
                 Case "STR"
                     Me._valueStr = newValue
                 Case "STROFF"
@@ -774,9 +778,9 @@ Public Class Parameter
                     End If
                 Case "AUTL"
                     If (newValue = "AUT") Then
-                        ' "AUT" stores ValoreMin as it is, which matches the unscaled comparison
-                        ' in the getter.
-                        Me._value = ValoreMin
+                        ' "AUT" stores ValoreMin in display units, which matches the scaled
+                        ' comparison in the getter.
+                        Me._value = If(ValoreMin IsNot Nothing AndAlso Scala IsNot Nothing AndAlso Scala.Value > 0, ValoreMin / Scala, ValoreMin)
                     Else
                         Double.TryParse(newValue, Me._value)
                     End If
