@@ -10,7 +10,7 @@ Imports Common
 ''' </summary>
 Public Class Protection
     Public Property TableId As String = String.Empty
-    Public Property NumSamples As Integer = 100
+    Public Property NumSamples As Integer = 32
     Public Property XLabels() As Integer()
     Public Property RowId1 As String = String.Empty
     Public Property RowId2 As String = String.Empty
@@ -297,18 +297,18 @@ Public Class Protection
             writer = New StreamWriter(fileName, False, System.Text.Encoding.UTF8)
             ' The header carries NumSamples together with all 32 labels from XLabels, while load
             ' reads back only the first NumSamples labels.
-            writer.WriteLine($"{TableId.PadRight(14, Space(1))}{NumSamples.ToString.PadRight(5, Space(1))}{XLabelsToString}")           'intestazione
+            writer.WriteLine($"{TableId.PadRight(13, Space(1))} {NumSamples.ToString.PadRight(5, Space(1))}{XLabelsToString}")           'intestazione
             '
-            writer.WriteLine($"{RowId1.PadRight(19, Space(1))}{RowLabel1}")           'riga-1
+            writer.WriteLine($"{RowId1.PadRight(18, Space(1))} {RowLabel1}")           'riga-1
             writer.WriteLine(Row1ToString)
             '
-            writer.WriteLine($"{RowId2.PadRight(19, Space(1))}{RowLabel2}")           'riga-2
+            writer.WriteLine($"{RowId2.PadRight(18, Space(1))} {RowLabel2}")           'riga-2
             writer.WriteLine(Row2ToString)
             '
-            writer.WriteLine($"{RowId3.PadRight(19, Space(1))}{RowLabel3}")           'riga-3
+            writer.WriteLine($"{RowId3.PadRight(18, Space(1))} {RowLabel3}")           'riga-3
             writer.WriteLine(Row3ToString)
             '
-            writer.WriteLine($"{RowId4.PadRight(19, Space(1))}{RowLabel4}")           'riga-4
+            writer.WriteLine($"{RowId4.PadRight(18, Space(1))} {RowLabel4}")           'riga-4
             writer.WriteLine(Row4ToString)
             '
             writer.WriteLine(";")
