@@ -345,25 +345,24 @@ Public Class ViewChannel
         ComboBoxSerial.Visibility = Visibility.Visible
 
         ComboBoxSpeed.Visibility = Visibility.Visible
-        ' Defaults apply only when IsNew is set. On a stored channel, switching from Serial to
-        ' Ethernet client and back leaves speed, format, parity and stop bit at Nothing. The other
-        ' types clear them and nothing restores them.
-        If _viewModel.Channel.IsNew Then
+        ' Defaults apply when IsNew is set, or when another type has cleared the value to Nothing
+        ' on a stored channel, so speed, format, parity and stop bit are never left empty.
+        If _viewModel.Channel.IsNew OrElse IsNothing(_viewModel.Channel.Velocita) Then
             _viewModel.Channel.Velocita = 9600
         End If
 
         ComboBoxFormat.Visibility = Visibility.Visible
-        If _viewModel.Channel.IsNew Then
+        If _viewModel.Channel.IsNew OrElse IsNothing(_viewModel.Channel.Formato) Then
             _viewModel.Channel.Formato = 8
         End If
 
         ComboBoxParity.Visibility = Visibility.Visible
-        If _viewModel.Channel.IsNew Then
+        If _viewModel.Channel.IsNew OrElse IsNothing(_viewModel.Channel.Parita) Then
             _viewModel.Channel.Parita = 0
         End If
 
         ComboBoxStopBit.Visibility = Visibility.Visible
-        If _viewModel.Channel.IsNew Then
+        If _viewModel.Channel.IsNew OrElse IsNothing(_viewModel.Channel.StopBit) Then
             _viewModel.Channel.StopBit = 1
         End If
 
