@@ -228,7 +228,10 @@ Public Class ViewLog
             ' the data.
             If TypeOf sender Is ComboBox AndAlso e.RemovedItems.Count > 0 Then
                 cmb = DirectCast(sender, ComboBox)
-                mo = _viewModel.MeasuresOffline.FirstOrDefault(Function(m) m.Descrizione = cmb.Tag)
+                Dim tagColumn As DataColumn = _viewModel.DataLog.Table.Columns(cmb.Tag.ToString())
+                If tagColumn IsNot Nothing AndAlso tagColumn.ExtendedProperties("idMisura") IsNot Nothing Then
+                    mo = _viewModel.MeasuresOffline.FirstOrDefault(Function(m) m.IdMisura = tagColumn.ExtendedProperties("idMisura"))
+                End If
 
                 If mo IsNot Nothing Then
                     ' Store the index before converting. The rebuilt header reads
@@ -258,9 +261,12 @@ Public Class ViewLog
             ' before DataLog is reassigned, so the shown data stays unchanged.
             dt = _viewModel.DataLog.ToTable
             For Each dr In dt.Rows
-                ' Double.Parse uses the current culture. A DBNull or non-numeric cell throws,
-                ' which aborts the whole conversion.
-                dr.SetField(Of Double)(columnName, _viewModel.ApplyConversion(Double.Parse(dr(columnName)), unit))
+                ' Double.TryParse uses the current culture. A DBNull or non-numeric cell is
+                ' left as it is.
+                Dim cellValue As Double
+                If Double.TryParse(dr(columnName).ToString(), cellValue) Then
+                    dr.SetField(Of Double)(columnName, _viewModel.ApplyConversion(cellValue, unit))
+                End If
             Next
             ' Reset before reassigning DataLog so the regenerated columns are matched starting
             ' from the first table column.
