@@ -149,8 +149,9 @@ Partial Public Class Model
                 End If
             End With
         Catch ex As Exception
-            ' Failures are only logged. The caller gets no signal that the channel was not saved.
+            ' Failures are logged and passed on, so the caller can tell the channel was not saved.
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
+            Throw
         Finally
             If daCanale_CRUD_TableAdapter IsNot Nothing Then
                 daCanale_CRUD_TableAdapter.Dispose()

@@ -288,7 +288,7 @@ Public Class ViewModelChannel
                 ' Reached only after validation passed.
                 dialogResult = MessageBox.Show(Application.InteractionLayer.getResource("207"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.YesNo, MessageBoxImage.Question)
                 ' Saving and closing happen only on Yes. If saveCanale throws, the close is
-                ' skipped, the window stays open, and the failure is only logged.
+                ' skipped, the window stays open, and the failure is logged and shown to the user.
                 If (dialogResult = MessageBoxResult.Yes) Then
                     'save
                     Model.saveCanale(Me)
@@ -298,6 +298,7 @@ Public Class ViewModelChannel
                 End If
             Catch ex As Exception
                 _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
+                MessageBox.Show(Application.InteractionLayer.getResource("952"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
             End Try
         End If
 
@@ -343,8 +344,8 @@ Public Class ViewModelChannel
                 ' 1078. Change them together.
                 dictExtraMinMax_number = New Dictionary(Of ValidationItemSingleValue.eExtraParam, Object)
                 dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MIN_VALUE, 1)
-                dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MAX_VALUE, 65536)
-                vitArray(2) = New ValidationItemSingleValue(Me.Channel.Porta, ValidationItemSingleValue.eValidationType.NUMERIC_RANGE, dictExtraMinMax_number, String.Format(Application.InteractionLayer.getResource("1078"), 1, 65536), Application.InteractionLayer.getResource("178"))
+                dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MAX_VALUE, 65535)
+                vitArray(2) = New ValidationItemSingleValue(Me.Channel.Porta, ValidationItemSingleValue.eValidationType.NUMERIC_RANGE, dictExtraMinMax_number, String.Format(Application.InteractionLayer.getResource("1078"), 1, 65535), Application.InteractionLayer.getResource("178"))
 
                 vitArray(3) = New ValidationItemSingleValue(Me.Channel.ProtocolloModbus, ValidationItemSingleValue.eValidationType.STRING_NOT_NULL, Nothing, Application.InteractionLayer.getResource("1081"), Application.InteractionLayer.getResource("185"))
 
@@ -365,8 +366,8 @@ Public Class ViewModelChannel
                 ' Same port bounds as the client branch, again repeated in the message arguments.
                 dictExtraMinMax_number = New Dictionary(Of ValidationItemSingleValue.eExtraParam, Object)
                 dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MIN_VALUE, 1)
-                dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MAX_VALUE, 65536)
-                vitArray(1) = New ValidationItemSingleValue(Me.Channel.Porta, ValidationItemSingleValue.eValidationType.NUMERIC_RANGE, dictExtraMinMax_number, String.Format(Application.InteractionLayer.getResource("1078"), 1, 65536), Application.InteractionLayer.getResource("178"))
+                dictExtraMinMax_number.Add(ValidationItemSingleValue.eExtraParam.MAX_VALUE, 65535)
+                vitArray(1) = New ValidationItemSingleValue(Me.Channel.Porta, ValidationItemSingleValue.eValidationType.NUMERIC_RANGE, dictExtraMinMax_number, String.Format(Application.InteractionLayer.getResource("1078"), 1, 65535), Application.InteractionLayer.getResource("178"))
 
                 vitArray(2) = New ValidationItemSingleValue(Me.Channel.ProtocolloModbus, ValidationItemSingleValue.eValidationType.STRING_NOT_NULL, Nothing, Application.InteractionLayer.getResource("1081"), Application.InteractionLayer.getResource("185"))
 
