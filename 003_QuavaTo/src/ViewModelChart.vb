@@ -24,6 +24,7 @@ Public Class ViewModelChart
         Set(value As Long)
             _chart.IdDispositivo = value
             loadMeasures()
+            RaisePropertyChanged("Measures")
             RaisePropertyChanged("Chart_IdDispositivo")
         End Set
         Get
@@ -149,8 +150,9 @@ Public Class ViewModelChart
         Return True
     End Function
     Public Sub MeasureAdd_Execute()
-        ' Requires at least one entry in _measures. With an empty list, Item(0) throws here and
-        ' nothing catches it. New rows start on the device's first measure with colour #F15A22.
+        ' Requires at least one entry in _measures. With no list or an empty list, nothing is
+        ' added. New rows start on the device's first measure with colour #F15A22.
+        If _measures Is Nothing OrElse _measures.Count = 0 OrElse ChartMeasures Is Nothing Then Return
         ChartMeasures.Add(New ChartMeasure(_chart.IdGrafico, _chart.IdDispositivo, _measures.Item(0).IdMisura, 0, 1, 0, "#F15A22", String.Empty, String.Empty))
     End Sub
     Public Function MeasureDelete_CanExecute(sender As Object) As Boolean
