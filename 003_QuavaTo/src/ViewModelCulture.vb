@@ -206,32 +206,32 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                         ' ends as failed. No transaction wraps these statements, so columns and
                         ' rows already written remain.
                         If flag Then
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Dizionario2", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Dizionario2", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Elenco", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Elenco", culture)
                             sqliteCommand.ExecuteNonQuery()
 
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "MenuMisura", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "MenuMisura", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "MenuParametro", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "MenuParametro", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "MenuParametroCkb", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "MenuParametroCkb", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "MenuParametroSottomenu", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "MenuParametroSottomenu", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Misura", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Misura", culture)
                             sqliteCommand.ExecuteNonQuery()
                             ' Misura also carries a short text column, for example "frBreve",
                             ' which is filled from enBreve further down.
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Misura", culture & "Breve"), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Misura", culture & "Breve")
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "MisuraEnumeratore", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "MisuraEnumeratore", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Modello", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Modello", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "Parametro", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "Parametro", culture)
                             sqliteCommand.ExecuteNonQuery()
-                            sqliteCommand = New SQLiteCommand(String.Format(sql, "ParametroEnumeratore", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sql, "ParametroEnumeratore", culture)
                             sqliteCommand.ExecuteNonQuery()
                         End If
                         If flag OrElse Not offered Then
@@ -244,7 +244,7 @@ Public Class ViewModelCulture : Inherits BaseViewModel
 
                             ' Progress here is a fixed step per table (10 to 90), not a measure of
                             ' the rows changed.
-                            sqliteCommand = New SQLiteCommand(String.Format(sqlUpdate, "Comando", culture), sqliteConnection)
+                            sqliteCommand.CommandText = String.Format(sqlUpdate, "Comando", culture)
                             sqliteCommand.ExecuteNonQuery()
                             _backgroundWorker.ReportProgress(10)
 
@@ -297,8 +297,7 @@ Public Class ViewModelCulture : Inherits BaseViewModel
 
                         _backgroundWorker.ReportProgress(0)
                         Dim index As Integer = 3
-                        sqliteCommand = New SQLiteCommand
-                        ' Reading stops at the first row whose column A is empty. A blank B or C
+                        ' Reading stops at the first row whose column A is empty. A blank B
                         ' cell in a row that has an id makes ToString throw, which fails the
                         ' import after the earlier rows were already written.
                         While excelWorksheet.Cells(index, 1).Value IsNot Nothing AndAlso excelWorksheet.Cells(index, 1).Value.ToString <> String.Empty
@@ -309,12 +308,12 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                             sqliteCommand.Connection = sqliteConnection
                             sqliteCommand.CommandText = sql
                             sqliteCommand.Parameters.Clear()
-                            sqliteCommand.Parameters.AddWithValue("@valore", excelWorksheet.Cells(index, 3).Value.ToString)
+                            sqliteCommand.Parameters.AddWithValue("@valore", If(excelWorksheet.Cells(index, 3).Value, String.Empty).ToString)
                             sqliteCommand.Parameters.AddWithValue("@id", excelWorksheet.Cells(index, 1).Value.ToString)
                             sqliteCommand.Parameters.AddWithValue("@classe", excelWorksheet.Cells(index, 2).Value.ToString)
                             ' An id and class pair with no matching row changes nothing and raises
-                            ' no error.
-                            sqliteCommand.ExecuteNonQuery()
+                            ' no error. A row with an empty text cell keeps the text it has.
+                            If excelWorksheet.Cells(index, 3).Value IsNot Nothing Then sqliteCommand.ExecuteNonQuery()
                             index += 1
                             ' The value wraps instead of tracking the total; after row 150, for
                             ' example, the bar shows 51.
@@ -323,7 +322,6 @@ Public Class ViewModelCulture : Inherits BaseViewModel
 
                         _backgroundWorker.ReportProgress(0)
                         index = 3
-                        sqliteCommand = New SQLiteCommand
                         ' This loop is independent of the first one and stops at the first empty
                         ' column D, so the two lists may differ in length.
                         While excelWorksheet.Cells(index, 4).Value IsNot Nothing AndAlso excelWorksheet.Cells(index, 4).Value.ToString <> String.Empty
@@ -332,10 +330,10 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                             sqliteCommand.Connection = sqliteConnection
                             sqliteCommand.CommandText = sql
                             sqliteCommand.Parameters.Clear()
-                            sqliteCommand.Parameters.AddWithValue("@valore", excelWorksheet.Cells(index, 6).Value.ToString)
+                            sqliteCommand.Parameters.AddWithValue("@valore", If(excelWorksheet.Cells(index, 6).Value, String.Empty).ToString)
                             sqliteCommand.Parameters.AddWithValue("@id", excelWorksheet.Cells(index, 4).Value.ToString)
                             sqliteCommand.Parameters.AddWithValue("@classe", excelWorksheet.Cells(index, 5).Value.ToString)
-                            sqliteCommand.ExecuteNonQuery()
+                            If excelWorksheet.Cells(index, 6).Value IsNot Nothing Then sqliteCommand.ExecuteNonQuery()
                             index += 1
                             _backgroundWorker.ReportProgress(index Mod 100)
                         End While
@@ -375,6 +373,10 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                 sqliteConnection.Dispose()
             End If
             sqliteConnection = Nothing
+            If excelPackageFile IsNot Nothing Then
+                excelPackageFile.Dispose()
+            End If
+            excelPackageFile = Nothing
         End Try
     End Sub
 
