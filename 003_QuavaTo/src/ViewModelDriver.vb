@@ -219,11 +219,14 @@ Public Class ViewModelDriver
             Me._webClient = New Net.WebClient()
 
             ' The download runs in the background, and completion starts the import. On this
-            ' path the buttons are enabled again only in RunWorkerCompleted.
+            ' path the buttons are enabled again when the download fails or the import ends.
             Me._webClient.DownloadFileAsync(New Uri(Constants.UrlDriver), Me._zipFileName)
 
         Catch ex As Exception
             Me._log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} {ex.Message}{vbCrLf}{ex.StackTrace}")
+            ButtonDownloadEnabled = True
+            ButtonImportEnabled = True
+            ButtonCancelEnabled = True
         End Try
     End Sub
 
@@ -303,12 +306,15 @@ Public Class ViewModelDriver
                 Me._log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} {ex.Message}{vbCrLf}{ex.StackTrace}")
             End Try
         Finally
-            ' RunWorkerAsync returns at once, so these lines run while the import may still be
-            ' in progress. Starting another import while the worker is busy throws
+            ' RunWorkerAsync returns at once, so the import may still be in progress here; the
+            ' buttons then stay disabled until RunWorkerCompleted. Starting another import while
+            ' the worker is busy throws
             ' InvalidOperationException, which the inner Catch logs.
-            ButtonDownloadEnabled = True
-            ButtonImportEnabled = True
-            ButtonCancelEnabled = True
+            If Not Me._backgroundWorker.IsBusy Then
+                ButtonDownloadEnabled = True
+                ButtonImportEnabled = True
+                ButtonCancelEnabled = True
+            End If
         End Try
 
     End Sub
@@ -1552,6 +1558,7 @@ Public Class ViewModelDriver
                             tr.Rollback()
 
                             Me._log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} {ex.Message}{vbCrLf}{ex.StackTrace}")
+                            Throw
                         End Try
                     Next
                     tr.Commit()
@@ -1594,7 +1601,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Comando IsNot Nothing Then adp_DRVEXPR_Comando.Dispose()
             adp_DRVEXPR_Comando = Nothing
 
-            If taComando IsNot Nothing Then taComando.Dispose()
+            If taComando IsNot Nothing Then taComando.Connection.Close() : taComando.Dispose()
             taComando = Nothing
 
             If dt_DRVEXPR_Dizionario2 IsNot Nothing Then dt_DRVEXPR_Dizionario2.Dispose()
@@ -1603,7 +1610,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Dizionario2 IsNot Nothing Then adp_DRVEXPR_Dizionario2.Dispose()
             adp_DRVEXPR_Dizionario2 = Nothing
 
-            If taDizionario2 IsNot Nothing Then taDizionario2.Dispose()
+            If taDizionario2 IsNot Nothing Then taDizionario2.Connection.Close() : taDizionario2.Dispose()
             taDizionario2 = Nothing
 
             If dt_DRVEXPR_Elenco IsNot Nothing Then dt_DRVEXPR_Elenco.Dispose()
@@ -1612,7 +1619,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Elenco IsNot Nothing Then adp_DRVEXPR_Elenco.Dispose()
             adp_DRVEXPR_Elenco = Nothing
 
-            If taElenco IsNot Nothing Then taElenco.Dispose()
+            If taElenco IsNot Nothing Then taElenco.Connection.Close() : taElenco.Dispose()
             taElenco = Nothing
 
             If dt_DRVEXPR_MenuMisura IsNot Nothing Then dt_DRVEXPR_MenuMisura.Dispose()
@@ -1621,7 +1628,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_MenuMisura IsNot Nothing Then adp_DRVEXPR_MenuMisura.Dispose()
             adp_DRVEXPR_MenuMisura = Nothing
 
-            If taMenuMisura IsNot Nothing Then taMenuMisura.Dispose()
+            If taMenuMisura IsNot Nothing Then taMenuMisura.Connection.Close() : taMenuMisura.Dispose()
             taMenuMisura = Nothing
 
             If dt_DRVEXPR_MenuParametro IsNot Nothing Then dt_DRVEXPR_MenuParametro.Dispose()
@@ -1630,7 +1637,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_MenuParametro IsNot Nothing Then adp_DRVEXPR_MenuParametro.Dispose()
             adp_DRVEXPR_MenuParametro = Nothing
 
-            If taMenuParametro IsNot Nothing Then taMenuParametro.Dispose()
+            If taMenuParametro IsNot Nothing Then taMenuParametro.Connection.Close() : taMenuParametro.Dispose()
             taMenuParametro = Nothing
 
             If dt_DRVEXPR_MenuParametroCkb IsNot Nothing Then dt_DRVEXPR_MenuParametroCkb.Dispose()
@@ -1639,7 +1646,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_MenuParametroCkb IsNot Nothing Then adp_DRVEXPR_MenuParametroCkb.Dispose()
             adp_DRVEXPR_MenuParametroCkb = Nothing
 
-            If taMenuParametroCkb IsNot Nothing Then taMenuParametroCkb.Dispose()
+            If taMenuParametroCkb IsNot Nothing Then taMenuParametroCkb.Connection.Close() : taMenuParametroCkb.Dispose()
             taMenuParametroCkb = Nothing
 
             If dt_DRVEXPR_MenuParametroSottomenu IsNot Nothing Then dt_DRVEXPR_MenuParametroSottomenu.Dispose()
@@ -1648,7 +1655,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_MenuParametroSottomenu IsNot Nothing Then adp_DRVEXPR_MenuParametroSottomenu.Dispose()
             adp_DRVEXPR_MenuParametroSottomenu = Nothing
 
-            If taMenuParametroSottomenu IsNot Nothing Then taMenuParametroSottomenu.Dispose()
+            If taMenuParametroSottomenu IsNot Nothing Then taMenuParametroSottomenu.Connection.Close() : taMenuParametroSottomenu.Dispose()
             taMenuParametroSottomenu = Nothing
 
             If dt_DRVEXPR_Misura IsNot Nothing Then dt_DRVEXPR_Misura.Dispose()
@@ -1657,7 +1664,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Misura IsNot Nothing Then adp_DRVEXPR_Misura.Dispose()
             adp_DRVEXPR_Misura = Nothing
 
-            If taMisura IsNot Nothing Then taMisura.Dispose()
+            If taMisura IsNot Nothing Then taMisura.Connection.Close() : taMisura.Dispose()
             taMisura = Nothing
 
             If dt_DRVEXPR_MisuraEnumeratore IsNot Nothing Then dt_DRVEXPR_MisuraEnumeratore.Dispose()
@@ -1666,7 +1673,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_MisuraEnumeratore IsNot Nothing Then adp_DRVEXPR_MisuraEnumeratore.Dispose()
             adp_DRVEXPR_MisuraEnumeratore = Nothing
 
-            If taMisuraEnumeratore IsNot Nothing Then taMisuraEnumeratore.Dispose()
+            If taMisuraEnumeratore IsNot Nothing Then taMisuraEnumeratore.Connection.Close() : taMisuraEnumeratore.Dispose()
             taMisuraEnumeratore = Nothing
 
             If dt_DRVEXPR_Modello IsNot Nothing Then dt_DRVEXPR_Modello.Dispose()
@@ -1675,7 +1682,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Modello IsNot Nothing Then adp_DRVEXPR_Modello.Dispose()
             adp_DRVEXPR_Modello = Nothing
 
-            If taModello IsNot Nothing Then taModello.Dispose()
+            If taModello IsNot Nothing Then taModello.Connection.Close() : taModello.Dispose()
             taModello = Nothing
 
             If dt_DRVEXPR_ModelloMisuraOffline IsNot Nothing Then dt_DRVEXPR_ModelloMisuraOffline.Dispose()
@@ -1684,7 +1691,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_ModelloMisuraOffline IsNot Nothing Then adp_DRVEXPR_ModelloMisuraOffline.Dispose()
             adp_DRVEXPR_ModelloMisuraOffline = Nothing
 
-            If taModelloMisuraOffline IsNot Nothing Then taModelloMisuraOffline.Dispose()
+            If taModelloMisuraOffline IsNot Nothing Then taModelloMisuraOffline.Connection.Close() : taModelloMisuraOffline.Dispose()
             taModelloMisuraOffline = Nothing
 
             If dt_DRVEXPR_Parametro IsNot Nothing Then dt_DRVEXPR_Parametro.Dispose()
@@ -1693,7 +1700,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_Parametro IsNot Nothing Then adp_DRVEXPR_Parametro.Dispose()
             adp_DRVEXPR_Parametro = Nothing
 
-            If taParametro IsNot Nothing Then taParametro.Dispose()
+            If taParametro IsNot Nothing Then taParametro.Connection.Close() : taParametro.Dispose()
             taParametro = Nothing
 
             If dt_DRVEXPR_ParametroEnumeratore IsNot Nothing Then dt_DRVEXPR_ParametroEnumeratore.Dispose()
@@ -1702,7 +1709,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_ParametroEnumeratore IsNot Nothing Then adp_DRVEXPR_ParametroEnumeratore.Dispose()
             adp_DRVEXPR_ParametroEnumeratore = Nothing
 
-            If taParametroEnumeratore IsNot Nothing Then taParametroEnumeratore.Dispose()
+            If taParametroEnumeratore IsNot Nothing Then taParametroEnumeratore.Connection.Close() : taParametroEnumeratore.Dispose()
             taParametroEnumeratore = Nothing
 
             If dt_DRVEXPR_PaginaIndicatore IsNot Nothing Then dt_DRVEXPR_PaginaIndicatore.Dispose()
@@ -1711,7 +1718,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_PaginaIndicatore IsNot Nothing Then adp_DRVEXPR_PaginaIndicatore.Dispose()
             adp_DRVEXPR_PaginaIndicatore = Nothing
 
-            If taPaginaIndicatore IsNot Nothing Then taPaginaIndicatore.Dispose()
+            If taPaginaIndicatore IsNot Nothing Then taPaginaIndicatore.Connection.Close() : taPaginaIndicatore.Dispose()
             taPaginaIndicatore = Nothing
 
             If dt_DRVEXPR_EnumeratoreImmagine IsNot Nothing Then dt_DRVEXPR_EnumeratoreImmagine.Dispose()
@@ -1720,7 +1727,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_EnumeratoreImmagine IsNot Nothing Then adp_DRVEXPR_EnumeratoreImmagine.Dispose()
             adp_DRVEXPR_EnumeratoreImmagine = Nothing
 
-            If taEnumeratoreImmagine IsNot Nothing Then taEnumeratoreImmagine.Dispose()
+            If taEnumeratoreImmagine IsNot Nothing Then taEnumeratoreImmagine.Connection.Close() : taEnumeratoreImmagine.Dispose()
             taEnumeratoreImmagine = Nothing
 
             If dt_DRVEXPR_TabellaConfigurazione IsNot Nothing Then dt_DRVEXPR_TabellaConfigurazione.Dispose()
@@ -1729,7 +1736,7 @@ Public Class ViewModelDriver
             If adp_DRVEXPR_TabellaConfigurazione IsNot Nothing Then adp_DRVEXPR_TabellaConfigurazione.Dispose()
             adp_DRVEXPR_TabellaConfigurazione = Nothing
 
-            If taTabellaConfigurazione IsNot Nothing Then taTabellaConfigurazione.Dispose()
+            If taTabellaConfigurazione IsNot Nothing Then taTabellaConfigurazione.Connection.Close() : taTabellaConfigurazione.Dispose()
             taTabellaConfigurazione = Nothing
 
             If dtElencoLingue IsNot Nothing Then dtElencoLingue.Dispose()
@@ -1801,6 +1808,15 @@ Public Class ViewModelDriver
         Try
             Me._log.Info($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} Download finished...")
 
+            If e.Error IsNot Nothing OrElse e.Cancelled Then
+                Me._log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} Download not completed: {If(e.Error IsNot Nothing, e.Error.Message, "cancelled")}")
+                StatusDescription = Application.InteractionLayer.getResource("1088")
+                ButtonDownloadEnabled = True
+                ButtonImportEnabled = True
+                ButtonCancelEnabled = True
+                Return
+            End If
+
             ' The downloaded archive at _zipFileName is imported on the worker. RunWorkerAsync
             ' throws InvalidOperationException if the worker is still busy; that exception is
             ' caught and logged here.
@@ -1814,7 +1830,7 @@ Public Class ViewModelDriver
         Try
             ' Bytes received as a percentage of the total. For example, 512000 of 2048000
             ' bytes gives 25. Floor keeps the bar below 100 until the last byte has arrived.
-            ProgressPercentage = Math.Floor(e.BytesReceived / e.TotalBytesToReceive * 100)
+            If e.TotalBytesToReceive > 0 Then ProgressPercentage = Math.Floor(e.BytesReceived / e.TotalBytesToReceive * 100)
         Catch ex As Exception
             Me._log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} {ex.Message}{vbCrLf}{ex.StackTrace}")
         End Try
