@@ -131,10 +131,6 @@ Public Class ViewModelLogConfiguration
             _cancel = New DelegateCommand(AddressOf CancelCommand_Execute, AddressOf CancelCommand_CanExecute)
             _ok = New DelegateCommand(AddressOf Ok_Execute, AddressOf Ok_CanExecute)
 
-            ' This must run after the commands are built. Its setter cascades into a device query
-            ' through _device.
-            LogMenusMeasures = Model.selectMenuOffline(_device.IdDispositivo, Me.User.Culture)
-
             MeasuresOffline = Application.InteractionLayer.MeasuresOffline
 
             ' When nothing is stored, the interval falls back to 0 h 0 m 60 s, which is one
@@ -148,6 +144,10 @@ Public Class ViewModelLogConfiguration
 
             LogDaylightSavingTimeEnabled = Application.InteractionLayer.LogDaylightSavingTimeEnabled
             LogSyncWithClockEnabled = Application.InteractionLayer.LogSyncWithClockEnabled
+
+            ' This must run after the commands are built. Its setter cascades into a device query
+            ' through _device.
+            LogMenusMeasures = Model.selectMenuOffline(_device.IdDispositivo, Me.User.Culture)
 
 
         Catch ex As Exception
