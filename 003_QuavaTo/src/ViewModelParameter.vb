@@ -364,6 +364,7 @@ Partial Public Class ViewModelParameter
 
                         If measure Is Nothing Then
                             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm([MethodBase].GetCurrentMethod), "Error: no measure found with ModelMeasureID: ", _device.IdMMParAuth, " for checking parameter write authorization"))
+                            IsBusy = False
                         Else
                             Dim item = New QueueItem(QueueItem.ITEM_TYPE.READ_PAR_AUTH)
                             ' True marks an item that carries only the selected menu's Parameters.
@@ -429,6 +430,7 @@ Partial Public Class ViewModelParameter
 
                         If measure Is Nothing Then
                             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm([MethodBase].GetCurrentMethod), "Error: no measure found with ModelMeasureID: ", _device.IdMMParAuth, " for checking parameter write authorization"))
+                            IsBusy = False
                         Else
                             Dim item = New QueueItem(QueueItem.ITEM_TYPE.READ_PAR_AUTH)
                             item.IsSingleMenuParameterSent = False
@@ -665,7 +667,12 @@ Partial Public Class ViewModelParameter
                                 If list(1) <> String.Empty Then
                                     ' A non-numeric second field throws here. The import then ends
                                     ' in the outer handler.
-                                    oldFileSWRev = Long.Parse(list(1))
+                                    Try
+                                        oldFileSWRev = Long.Parse(list(1))
+                                    Catch
+                                        reader.Close()
+                                        Throw
+                                    End Try
                                 End If
 
                                 If list(0) <> String.Empty Then
@@ -749,6 +756,7 @@ Partial Public Class ViewModelParameter
                 'update ui elements
                 IsBusy = True
             Else
+                _comparingRequest = False
                 MessageBox.Show(InteractionLayer.getResource("20002"), InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Information)
             End If
 
