@@ -844,11 +844,12 @@ Public Class ViewModelProject
             If File.Exists(logoPath) Then
                 ImageLogoSource = loadSourceImage(logoPath)
 
-                Dim logoImage = System.Drawing.Image.FromFile(logoPath)
-                ' The logo is displayed at twice its pixel size. Example: 128 x 64 is shown as 256
-                ' x 128.
-                ImageLogoWidth = logoImage.Width * 2
-                ImageLogoHeight = logoImage.Height * 2
+                Using logoImage = System.Drawing.Image.FromFile(logoPath)
+                    ' The logo is displayed at twice its pixel size. Example: 128 x 64 is shown as 256
+                    ' x 128.
+                    ImageLogoWidth = logoImage.Width * 2
+                    ImageLogoHeight = logoImage.Height * 2
+                End Using
             End If
 
         Catch ex As Exception
@@ -1126,9 +1127,8 @@ Public Class ViewModelProject
                 End If
             End If
 
-            ' The flash loader gets fileNameTrd, which is still empty when the save dialog was
-            ' cancelled.
-            If confirmed Then
+            ' The flash loader runs only when the save dialog produced a TRD file name.
+            If confirmed AndAlso fileNameTrd.Length > 0 Then
                 _log.Info(String.Format("Launch flash loader to write new translations file"))
                 RunFlashLoaderToWriteLanguages(fileNameTrd)
             End If
@@ -1475,9 +1475,10 @@ Public Class ViewModelProject
                 If File.Exists(fileName) Then
                     ImageLogoSource = loadSourceImage(fileName)
 
-                    Dim logoImage = System.Drawing.Image.FromFile(fileName)
-                    ImageLogoWidth = logoImage.Width * 2
-                    ImageLogoHeight = logoImage.Height * 2
+                    Using logoImage = System.Drawing.Image.FromFile(fileName)
+                        ImageLogoWidth = logoImage.Width * 2
+                        ImageLogoHeight = logoImage.Height * 2
+                    End Using
 
                     'save project path in DB
                     Model.saveProjectFilesByDeviceAndPrjItem(_device.IdDispositivo, PROJECT_ITEM.LOGO, Path.GetFileName(fileName))
@@ -1489,7 +1490,6 @@ Public Class ViewModelProject
                 End If
             End If
         Catch ex As Exception
-            ThermProtection = Nothing
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         End Try
     End Sub
@@ -1956,8 +1956,8 @@ Public Class ViewModelProject
             connect(QuavaTo.ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)
             Return
         End If
+        Thread.Sleep(5000)
         guiDispatcher.BeginInvoke(New Action(Sub()
-                                                 Thread.Sleep(5000)
                                                  connect(QuavaTo.ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)
                                              End Sub))
     End Sub
