@@ -17,7 +17,7 @@ Partial Public Class ViewModelTrend
     Public Sub LoadChartsData_Execute()
 
         Dim file As String = String.Empty
-        Dim sr As IO.StreamReader
+        Dim sr As IO.StreamReader = Nothing
         Dim fields() As String
         Dim line As String = ""
         Dim counter As Integer = 0, serieCounter As Integer = 0
@@ -239,6 +239,8 @@ Partial Public Class ViewModelTrend
             ' A failure stops the load midway: series already added stay in the model, but
             ' InvalidatePlot is not called.
             _log.Error($"{Utility.whoIAm(MethodBase.GetCurrentMethod)} {ex.Message}{vbCrLf}{ex.StackTrace}")
+        Finally
+            If sr IsNot Nothing Then sr.Dispose()
         End Try
 
     End Sub
@@ -277,6 +279,7 @@ Partial Public Class ViewModelTrend
             ' a reset always rescales.
             _currentYDataMin = Double.MaxValue
             _currentYDataMax = Double.MinValue
+            RemoveHandler _yAxis.TransformChanged, AddressOf AdjustYExtent
             AddHandler _yAxis.TransformChanged, AddressOf AdjustYExtent
         ElseIf _useAutoScale AndAlso (e.ChangeType = AxisChangeTypes.Zoom Or e.ChangeType = AxisChangeTypes.Pan) Then
             ' A Zoom raised by AdjustYExtent only consumes the flag; any other zoom or pan
