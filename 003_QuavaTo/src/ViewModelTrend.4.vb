@@ -257,7 +257,7 @@ Partial Public Class ViewModelTrend
                                     _yAxis.AxislineColor = OxyColor.FromRgb(lineSerieColor.R, lineSerieColor.G, lineSerieColor.B)
 
                                     Dim measures = From m In TrendingMeasuresShown
-                                                    Where m.IdMisura = elem.Value(i).Split(";")(3)
+                                                    Where elem.Value(i).Split(";")(3).Split("@"c).Contains(m.IdMisura.ToString())
 
                                     For Each measure In measures
                                         ' The axis stays visible only if the computed
@@ -328,7 +328,8 @@ Partial Public Class ViewModelTrend
                     If _mDictScale.Count > 0 Then
                         ' This looks up the axis whose key contains the measure id, so every
                         ' measure grouped in a shared key finds the same axis.
-                        yAxisName = PlotModel.Axes.ToList().FirstOrDefault(Function(p) p.Key.Contains(m.IdMisura.ToString())).Key
+                        Dim scaleAxis = PlotModel.Axes.ToList().FirstOrDefault(Function(p) p.Key IsNot Nothing AndAlso p.Key.StartsWith("yAxis_") AndAlso p.Key.Substring(6).Split("@"c).Contains(m.IdMisura.ToString()))
+                        yAxisName = If(scaleAxis Is Nothing, _yAxis.Key, scaleAxis.Key)
                     End If
                     Dim xMl = New Color()
                     lineSerieColor = xMl
