@@ -121,7 +121,7 @@ Partial Public Class ViewModelTrend
                     Dim puntoMinimo As DataPoint = New DataPoint(Double.MaxValue, Double.MaxValue)
                     Dim puntoMassimo As DataPoint = New DataPoint(Double.MinValue, Double.MinValue)
 
-                    If ls.Points IsNot Nothing Then
+                    If ls.Points IsNot Nothing AndAlso ls.Points.Count > 0 Then
                         For Each p In ls.Points
                             If p.Y > puntoMassimo.Y Then
                                 puntoMassimo = New DataPoint(p.X, p.Y)
