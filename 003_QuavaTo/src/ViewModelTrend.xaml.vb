@@ -169,6 +169,17 @@ Partial Public Class ViewModelTrend
 
         MyBase.New("ViewModelTrend", Application.InteractionLayer.getResource("20021"))
 
+        ' Commands are built first, outside the Try, so the bound buttons always get a command
+        ' even if a later setup step throws.
+        _deviceSelect = New DelegateCommand(AddressOf DeviceSelect_Execute, AddressOf DeviceSelect_CanExecute)
+        _startPlot = New DelegateCommand(AddressOf StartPlot_Execute, AddressOf StartPlot_CanExecute)
+        _stopPlot = New DelegateCommand(AddressOf StopPlot_Execute, AddressOf StopPlot_CanExecute)
+        _saveGraph = New DelegateCommand(AddressOf SaveGraph_Execute, AddressOf SaveGraph_CanExecute)
+        _resetYAxe = New DelegateCommand(AddressOf ResetYAxe_Execute, AddressOf ResetYAxe_CanExecute)
+        _exportGraphDataToXls = New DelegateCommand(AddressOf ExportGraphDataToXls_Execute, AddressOf ExportGraphDataToXls_CanExecute)
+        _saveChartsData = New DelegateCommand(AddressOf SaveChartsData_Execute, AddressOf SaveChartsData_CanExecute)
+        _loadChartsData = New DelegateCommand(AddressOf LoadChartsData_Execute, AddressOf LoadChartsData_CanExecute)
+
         Try
             _devices = Application.InteractionLayer.Devices
 
@@ -214,17 +225,6 @@ Partial Public Class ViewModelTrend
 
                 LoadComboBoxSelectedValues()
             End If
-
-            ' Commands are built last, inside the Try. If any earlier step throws, these fields
-            ' stay Nothing and the bound buttons get no command.
-            _deviceSelect = New DelegateCommand(AddressOf DeviceSelect_Execute, AddressOf DeviceSelect_CanExecute)
-            _startPlot = New DelegateCommand(AddressOf StartPlot_Execute, AddressOf StartPlot_CanExecute)
-            _stopPlot = New DelegateCommand(AddressOf StopPlot_Execute, AddressOf StopPlot_CanExecute)
-            _saveGraph = New DelegateCommand(AddressOf SaveGraph_Execute, AddressOf SaveGraph_CanExecute)
-            _resetYAxe = New DelegateCommand(AddressOf ResetYAxe_Execute, AddressOf ResetYAxe_CanExecute)
-            _exportGraphDataToXls = New DelegateCommand(AddressOf ExportGraphDataToXls_Execute, AddressOf ExportGraphDataToXls_CanExecute)
-            _saveChartsData = New DelegateCommand(AddressOf SaveChartsData_Execute, AddressOf SaveChartsData_CanExecute)
-            _loadChartsData = New DelegateCommand(AddressOf LoadChartsData_Execute, AddressOf LoadChartsData_CanExecute)
 
         Catch ex As Exception
             ' The exception is logged and swallowed, so the view model is still created.
