@@ -50,9 +50,11 @@ Public Class ViewParameter
         ' One try block covers every label. If one resource lookup throws, the labels after it
         ' keep their XAML content.
         Try
-            ' Loaded can fire again when the view is re-added to the visual tree, and each time a
-            ' new view model replaces the old one along with its state.
-            _viewModel = New ViewModelParameter()
+            ' Loaded can fire again when the view is re-added to the visual tree; the existing
+            ' view model is kept then, along with its state.
+            If _viewModel Is Nothing Then
+                _viewModel = New ViewModelParameter()
+            End If
             Me.DataContext = _viewModel
 
             LabelDevice.Content = Application.InteractionLayer.getResource("159")
