@@ -135,7 +135,7 @@ Public Class ViewProject
                         NotMeaningTextBox = CType(elm, TextBox)
                         ' Boxes named "Label..." hold the description and are skipped. A value
                         ' above zero marks the row in light green.
-                        If Not NotMeaningTextBox.Name.StartsWith("Label") AndAlso CInt(NotMeaningTextBox.Text) > 0 Then
+                        If Not NotMeaningTextBox.Name.StartsWith("Label") AndAlso IsNumeric(NotMeaningTextBox.Text) AndAlso CInt(NotMeaningTextBox.Text) > 0 Then
                             NotMeaningTextBox.Background = Brushes.LightGreen
                         End If
                     End If
@@ -237,7 +237,7 @@ Public Class ViewProject
         ' caret.
         e.CancelCommand()
 
-        Me.TextBoxInfoPage.Text = String.Join("", split)
+        Me.TextBoxInfoPage.Text = String.Join("", split, 0, max + 1)
 
     End Sub
 
