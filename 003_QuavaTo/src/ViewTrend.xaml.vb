@@ -19,11 +19,17 @@ Public Class ViewTrend
         InitializeComponent()
     End Sub
 
+    Private Sub ViewTrend_Unloaded(sender As Object, e As RoutedEventArgs) Handles Me.Unloaded
+        RemoveHandler CompositionTarget.Rendering, AddressOf CompositionTargetRendering
+    End Sub
+
     ''' <summary>
     ''' The view model is created here rather than in the constructor, so it and DataContext exist
     ''' only once the window has loaded.
     ''' </summary>
     Private Sub ViewTrend_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
+        RemoveHandler CompositionTarget.Rendering, AddressOf CompositionTargetRendering
+        AddHandler CompositionTarget.Rendering, AddressOf CompositionTargetRendering
         Try
             _viewModel = New ViewModelTrend
             DataContext = _viewModel
