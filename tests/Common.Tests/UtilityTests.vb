@@ -45,4 +45,10 @@ Public Class UtilityTests
             IO.Directory.Delete(dir, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SaveTxtFile_ReportsAFailedWrite()
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), "CommonTests" & Guid.NewGuid().ToString("N"), "menu.txt")
+        Assert.ThrowsAny(Of IO.IOException)(Sub() Utility.saveTxtFile(f, "riga 1"))
+    End Sub
 End Class

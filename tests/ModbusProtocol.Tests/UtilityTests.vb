@@ -41,6 +41,11 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
+    Public Sub ParameterLength_OddStringTakesAWholeLastRegister()
+        Assert.Equal(3, Utility.getParameterLength("STR", 5))
+    End Sub
+
+    <Fact>
     Public Sub Cx01_Packets()
         Dim payload = Enumerable.Range(0, 130).Select(Function(i) CByte(i)).ToArray()
         Dim p = UtilityCX01.build_Send_Message(7, payload)
