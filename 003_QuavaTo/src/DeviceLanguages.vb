@@ -335,6 +335,7 @@ Public Class DeviceLanguages
             File.WriteAllText(filename, sbTrd.ToString(), System.Text.Encoding.GetEncoding(CType("1252", Integer)))
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
+            Throw
         End Try
 
     End Sub
