@@ -64,6 +64,15 @@ Public Class AnswerDecoderTests
     End Sub
 
     <Fact>
+    Public Sub Event_ADescriptionWithAComma_IsKeptWhole()
+        ' manageEventRead builds each EventDevice from the id and text that events gives.
+        Dim e As New QuavaTo.EventDevice("2", "01/02/24;10:00:00;AL,Overvoltage, phase L1")
+
+        Assert.Equal("AL", e.Code)
+        Assert.Equal("Overvoltage, phase L1", e.Description)
+    End Sub
+
+    <Fact>
     Public Sub LogConfiguration_SlotsGiveIndexAndType_EmptySlotsSkipped()
         ' 0x2162: the measure index of each slot; 0x21A2: its type (0 instantaneous, 2 maximum).
         Dim indexes As ModbusProtocol.Message = answer(4, words(300, 1, 0, 0), ModbusProtocol.Constants.BUFFER)

@@ -93,4 +93,24 @@ Public Class ProjectFilesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InfoPage_AllRowsWithALineOver20Characters_WrapsTheRestToTheNextRow()
+        Dim page As New QuavaTo.InfoPage()
+        page.AllRows = "ABCDEFGHIJKLMNOPQRSTUVWXY" & vbCrLf & "Next"
+
+        Assert.Equal("ABCDEFGHIJKLMNOPQRST", page.Row1)
+        Assert.Equal("UVWXY", page.Row2)
+        Assert.Equal("Next", page.Row3)
+        Assert.NotNull(page.Buffer)
+    End Sub
+
+    <Fact>
+    Public Sub InfoPage_AllRowsWithMoreThanEightLines_KeepsTheFirstEight()
+        Dim page As New QuavaTo.InfoPage()
+        page.AllRows = String.Join(vbCrLf, {"1", "2", "3", "4", "5", "6", "7", "8", "9"})
+
+        Assert.Equal("1", page.Row1)
+        Assert.Equal("8", page.Row8)
+    End Sub
+
 End Class
