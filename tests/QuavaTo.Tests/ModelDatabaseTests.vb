@@ -172,6 +172,30 @@ Public Class ModelDatabaseTests
         Assert.Empty(Model.selectAllGrafico())
     End Sub
 
+    ''' <summary>A measure that fails to insert leaves none of the chart's measures stored, not those before it.</summary>
+    <Fact>
+    Public Sub Chart_MeasureInsertFails_NoneOfItsMeasuresKept()
+        addModelAndChannel()
+        ShippedDatabase.Exec(_db.MainPath,
+            "INSERT INTO Misura (IdModelloMisura, IdModello, IdMisura, en, UM) VALUES (1, 1, 101, 'Voltage', 'V')",
+            "CREATE TRIGGER Refuse102 BEFORE INSERT ON GraficoMisura WHEN NEW.IdMisura = 102 BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Try
+            Model.insertGraficoMisura(1, New ObservableCollection(Of ChartMeasure) From {
+                New ChartMeasure(1, 3, 101, 0, 500, 1, "#FF0000", Nothing, Nothing),
+                New ChartMeasure(1, 3, 102, 0, 50, 2, "#0000FF", Nothing, Nothing)})
+            Assert.Empty(Model.selectGraficoMisuraByIdGrafico(1, 3, "en"))
+        Finally
+            ShippedDatabase.Exec(_db.MainPath, "DROP TRIGGER Refuse102", "DELETE FROM GraficoMisura")
+        End Try
+    End Sub
+
+    ''' <summary>Index i takes the palette's colour i, wrapping past the end (ViewModelLog picks Colors(i) directly too).</summary>
+    <Fact>
+    Public Sub GetColor_TakesThePaletteEntryAtTheIndex()
+        Dim palette As New List(Of String) From {"#000001", "#000002", "#000003"}
+        Assert.Equal({"#000001", "#000002", "#000003", "#000001"}, {0, 1, 2, 3}.Select(Function(i) Model.getColor(palette, i)).ToArray())
+    End Sub
+
     <Fact>
     Public Sub User_SavedAndItsCultureReadBack()
         ' Model.saveUtente takes a view model (WPF-bound base class): its adapter calls, as it makes them.
