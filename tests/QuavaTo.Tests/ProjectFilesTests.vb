@@ -59,6 +59,42 @@ Public Class ProjectFilesTests
         End Try
     End Sub
 
+    ' A table built in code with 32 labels and four rows of 32 values, saved and loaded again.
+    Private Shared Function protectionRoundTrip(p As QuavaTo.Protection) As QuavaTo.Protection
+        p.XLabels = Enumerable.Range(1, 32).Select(Function(i) i * 50).ToArray()
+        p.Row1 = Enumerable.Repeat(200, 32).ToArray() : p.Row2 = p.Row1 : p.Row3 = p.Row1 : p.Row4 = p.Row1
+        Dim f As String = tempFile(".pro")
+        Try
+            p.save(f)
+            Dim q As New QuavaTo.Protection()
+            q.load(f)
+            Return q
+        Finally
+            File.Delete(f)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Protection_NewTableWithDefaultSampleCountReloads()
+        Dim q = protectionRoundTrip(New QuavaTo.Protection With {.TableId = "[THERM_PROT]"})
+        Assert.Equal(1600, q.XLabels(31))
+        Assert.Equal(32, q.Row4.Length)
+    End Sub
+
+    <Fact>
+    Public Sub Protection_LongTableIdReloads()
+        Dim q = protectionRoundTrip(New QuavaTo.Protection With {.TableId = "[THERM_PROT_01]", .NumSamples = 32})
+        Assert.Equal("[THERM_PROT_01]", q.TableId)
+        Assert.Equal(32, q.NumSamples)
+    End Sub
+
+    <Fact>
+    Public Sub Protection_LongRowIdReloads()
+        Dim q = protectionRoundTrip(New QuavaTo.Protection With {.NumSamples = 32, .RowId2 = "[MOTOR_PROTECTION_2]", .RowLabel2 = "Curve2"})
+        Assert.Equal("[MOTOR_PROTECTION_2]", q.RowId2)
+        Assert.Equal("Curve2", q.RowLabel2)
+    End Sub
+
     <Fact>
     Public Sub InfoPage_LoadSaveAndBuffer()
         Dim src As String = tempFile(".ipg")

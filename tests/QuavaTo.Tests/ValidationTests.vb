@@ -53,6 +53,14 @@ Public Class ValidationTests
     End Sub
 
     <Fact>
+    Public Sub EmailAddress_UserEditor()
+        Dim msg As String = Nothing
+        Assert.True(check("service@example.com", V.eValidationType.VALID_EMAIL_ADDRESS, 0, 0, msg))
+        Assert.True(check("service@example.travel", V.eValidationType.VALID_EMAIL_ADDRESS, 0, 0, msg))
+        Assert.False(check("service.example.com", V.eValidationType.VALID_EMAIL_ADDRESS, 0, 0, msg))
+    End Sub
+
+    <Fact>
     Public Sub Handler_ItemAddedLaterIsChecked()
         ' ViewModelDevice adds the Modbus node rule after building the handler.
         Dim handler As New QuavaTo.ValidationHandler(New QuavaTo.IValidationItem() {New V(3, V.eValidationType.NOT_ZERO, Nothing, "zero", "Channel")})
