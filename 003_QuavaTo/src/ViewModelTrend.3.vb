@@ -310,6 +310,7 @@ Partial Public Class ViewModelTrend
             If points IsNot Nothing AndAlso points.Count > 0 Then If points.First.Y < newMin Then newMin = points.First.Y
             If points IsNot Nothing AndAlso points.Count > 0 Then If points.Last.Y > newMax Then newMax = points.Last.Y
         Next
+        If newMin > newMax Then Exit Sub
         Dim delta As Double = newMax - newMin
         Dim margins As Double = If(delta = 0, If(newMax <> 0, newMax * 0.2, 20), delta * 0.25)
         ' The cached extents are stored before Zoom because Zoom changes the transform and raises
