@@ -16,20 +16,20 @@ Partial Public Class Model
         Dim dr As SQLiteDataReader = Nothing
         Dim filter As String = String.Empty
         Dim response As ObservableCollection(Of Parameter) = Nothing
-        Dim IdDispositivoCol As Nullable(Of Long)
-        Dim CodiceParametroCol As Nullable(Of Long)
-        Dim ProtocolloModbusCol As String = Nothing
+        Dim IndirizzoNodoCol As Nullable(Of Long)
+        Dim ProtocolloModbusCol As Nullable(Of Long)
         Dim DescrizioneParametroCol As String = Nothing
-        Dim PswCol As Integer = 0
         Dim TipoCol As String = Nothing
-        Dim UMCol As Nullable(Of Short)
-        Dim FunzioneLetturaCol As String = Nothing
+        Dim PswCol As Integer = 0
+        Dim UMCol As String = Nothing
+        Dim FunzioneLetturaCol As Nullable(Of Short)
         Dim IndirizzoModbusParametroCol As String = Nothing
-        Dim IndirizzoAbilitazioneAreaMemoriaModemCol As Nullable(Of Long)
-        Dim ValoreAbilitazioneAreaMemoriaModemCol As String = Nothing
-        Dim IndirizzoSelezioneAreaMemoriaModemCol As Nullable(Of Long)
+        Dim IndirizzoAbilitazioneAreaMemoriaModemCol As String = Nothing
+        Dim ValoreAbilitazioneAreaMemoriaModemCol As Nullable(Of Long)
+        Dim IndirizzoSelezioneAreaMemoriaModemCol As String = Nothing
+        Dim ValoreSelezioneAreaMemoriaModemCol As Nullable(Of Long)
         Dim IdParametroCol As Nullable(Of Long)
-        Dim CodiceParametroCol2 As String = Nothing
+        Dim CodiceParametroCol As String = Nothing
         Dim IndirizzoModbusCol As String = Nothing
         Dim LunghezzaCol As Nullable(Of Long)
         Dim FormatoCol As String = Nothing
@@ -41,7 +41,7 @@ Partial Public Class Model
         Dim LivelloAccessoCol As String = Nothing
         Dim IndirizzoCol As String = Nothing
         Dim FunzioneScritturaCol As Nullable(Of Long)
-        Dim PlcWmRegOffset As Nullable(Of Double)
+        Dim InitialValue As Nullable(Of Double)
         Dim MaskCol As String = Nothing
         Dim IdMenuParametroCkbCol As Nullable(Of Long)
         Dim newParameter As Parameter = Nothing
@@ -241,61 +241,61 @@ Partial Public Class Model
                     ' becomes 0.
                     With dr
                         If Not .IsDBNull(1) Then
-                            IdDispositivoCol = .GetInt64(1)
+                            IndirizzoNodoCol = .GetInt64(1)
                         Else
-                            IdDispositivoCol = Nothing
+                            IndirizzoNodoCol = Nothing
                         End If
                         If Not .IsDBNull(2) Then
-                            CodiceParametroCol = .GetInt64(2)
-                        Else
-                            CodiceParametroCol = Nothing
-                        End If
-                        If Not .IsDBNull(3) Then
-                            ProtocolloModbusCol = .GetString(3)
+                            ProtocolloModbusCol = .GetInt64(2)
                         Else
                             ProtocolloModbusCol = Nothing
                         End If
-                        If Not .IsDBNull(4) Then
-                            DescrizioneParametroCol = .GetString(4)
+                        If Not .IsDBNull(3) Then
+                            DescrizioneParametroCol = .GetString(3)
                         Else
                             DescrizioneParametroCol = Nothing
                         End If
-                        If Not .IsDBNull(5) Then
-                            TipoCol = .GetString(5)
+                        If Not .IsDBNull(4) Then
+                            TipoCol = .GetString(4)
                         Else
                             TipoCol = Nothing
                         End If
-                        If Not .IsDBNull(6) Then
-                            ' UM is read with GetInt16, so a stored value outside the Short range
-                            ' fails the whole call.
-                            UMCol = .GetInt16(6)
+                        If Not .IsDBNull(5) Then
+                            UMCol = .GetString(5)
                         Else
                             UMCol = Nothing
                         End If
-                        If Not .IsDBNull(7) Then
-                            FunzioneLetturaCol = .GetString(7)
+                        If Not .IsDBNull(6) Then
+                            ' FunzioneLettura is read with GetInt16, so a stored value outside the
+                            ' Short range fails the whole call.
+                            FunzioneLetturaCol = .GetInt16(6)
                         Else
                             FunzioneLetturaCol = Nothing
                         End If
-                        If Not .IsDBNull(8) Then
-                            IndirizzoModbusParametroCol = .GetString(8)
+                        If Not .IsDBNull(7) Then
+                            IndirizzoModbusParametroCol = .GetString(7)
                         Else
                             IndirizzoModbusParametroCol = Nothing
                         End If
-                        If Not .IsDBNull(9) Then
-                            IndirizzoAbilitazioneAreaMemoriaModemCol = .GetInt64(9)
+                        If Not .IsDBNull(8) Then
+                            IndirizzoAbilitazioneAreaMemoriaModemCol = .GetString(8)
                         Else
                             IndirizzoAbilitazioneAreaMemoriaModemCol = Nothing
                         End If
-                        If Not .IsDBNull(10) Then
-                            ValoreAbilitazioneAreaMemoriaModemCol = .GetString(10)
+                        If Not .IsDBNull(9) Then
+                            ValoreAbilitazioneAreaMemoriaModemCol = .GetInt64(9)
                         Else
                             ValoreAbilitazioneAreaMemoriaModemCol = Nothing
                         End If
-                        If Not .IsDBNull(11) Then
-                            IndirizzoSelezioneAreaMemoriaModemCol = .GetInt64(11)
+                        If Not .IsDBNull(10) Then
+                            IndirizzoSelezioneAreaMemoriaModemCol = .GetString(10)
                         Else
                             IndirizzoSelezioneAreaMemoriaModemCol = Nothing
+                        End If
+                        If Not .IsDBNull(11) Then
+                            ValoreSelezioneAreaMemoriaModemCol = .GetInt64(11)
+                        Else
+                            ValoreSelezioneAreaMemoriaModemCol = Nothing
                         End If
                         If Not .IsDBNull(12) Then
                             IdParametroCol = .GetInt64(12)
@@ -303,9 +303,9 @@ Partial Public Class Model
                             IdParametroCol = Nothing
                         End If
                         If Not .IsDBNull(13) Then
-                            CodiceParametroCol2 = .GetString(13)
+                            CodiceParametroCol = .GetString(13)
                         Else
-                            CodiceParametroCol2 = Nothing
+                            CodiceParametroCol = Nothing
                         End If
                         If Not .IsDBNull(14) Then
                             IndirizzoModbusCol = .GetString(14)
@@ -393,8 +393,7 @@ Partial Public Class Model
                         ' order exactly. Several neighbours share types (Long?, String), so a swap
                         ' still compiles.
                         newParameter = New Parameter(idDispositivo,
-                                                     IdDispositivoCol,
-                            CodiceParametroCol,
+                                                     IndirizzoNodoCol,
                             ProtocolloModbusCol,
                             DescrizioneParametroCol,
                             TipoCol,
@@ -404,8 +403,9 @@ Partial Public Class Model
                             IndirizzoAbilitazioneAreaMemoriaModemCol,
                             ValoreAbilitazioneAreaMemoriaModemCol,
                             IndirizzoSelezioneAreaMemoriaModemCol,
+                            ValoreSelezioneAreaMemoriaModemCol,
                             IdParametroCol,
-                            CodiceParametroCol2,
+                            CodiceParametroCol,
                             IndirizzoModbusCol,
                             LunghezzaCol,
                             FormatoCol,
@@ -420,7 +420,7 @@ Partial Public Class Model
                             MaskCol,
                             idGruppo,
                             Nothing,
-                            PlcWmRegOffset,
+                            InitialValue,
                             IdMenuParametroCkbCol,
                             PswCol)
                         response.Add(newParameter)

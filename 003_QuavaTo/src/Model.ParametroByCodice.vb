@@ -207,32 +207,32 @@ Partial Public Class Model
 
             r = cmd.ExecuteReader()
             If r IsNot Nothing Then
-                Dim idDisposivitoR As Nullable(Of Long) = Nothing
                 Dim indirizzoNodo As Nullable(Of Long) = Nothing
-                Dim protocolloModbus As String = Nothing
+                Dim protocolloModbus As Nullable(Of Long) = Nothing
                 Dim descrizioneParametro As String = Nothing
                 Dim tipo As String = Nothing
-                Dim um As Nullable(Of Short) = Nothing
-                Dim funzioneLettura As String = Nothing
+                Dim um As String = Nothing
+                Dim funzioneLettura As Nullable(Of Short) = Nothing
                 Dim indirizzoModbusParametro As String = Nothing
-                Dim indirizzoAbilitazioneAreaMemoriaModem As Nullable(Of Long) = Nothing
-                Dim valoreAbilitazioneAreaMemoriaModem As String = Nothing
-                Dim indirizzoSelezioneAreaMemoriaModem As Nullable(Of Long) = Nothing
+                Dim indirizzoAbilitazioneAreaMemoriaModem As String = Nothing
+                Dim valoreAbilitazioneAreaMemoriaModem As Nullable(Of Long) = Nothing
+                Dim indirizzoSelezioneAreaMemoriaModem As String = Nothing
                 Dim valoreSelezioneAreaMemoriaModem As Nullable(Of Long) = Nothing
-                Dim codParametro As String = Nothing
-                Dim indirizzoModbus As Nullable(Of Long) = Nothing
+                Dim idParametro As Nullable(Of Long) = Nothing
+                Dim indirizzoModbus As String = Nothing
                 Dim lunghezza As Nullable(Of Long) = Nothing
+                Dim idParametroEnumeratore As Nullable(Of Long) = Nothing
                 Dim formato As String = Nothing
-                Dim idEnumeratore As Nullable(Of Long) = Nothing
                 Dim scala As Nullable(Of Long) = Nothing
-                Dim minValue As Nullable(Of Long) = Nothing
-                Dim maxValue As String = Nothing
+                Dim valoreMin As Nullable(Of Long) = Nothing
+                Dim valoreMax As Nullable(Of Long) = Nothing
                 Dim valoreDefault As String = Nothing
-                Dim levelloAccesso As String = Nothing
-                Dim indirizzo As Nullable(Of Long) = Nothing
-                Dim funzioneScrittura As String = Nothing
+                Dim livelloAccesso As String = Nothing
+                Dim indirizzo As String = Nothing
+                Dim funzioneScrittura As Nullable(Of Long) = Nothing
+                Dim mask As String = Nothing
                 Dim idMenuParametroCkb As Nullable(Of Long) = Nothing
-                Dim idComando As Nullable(Of Long) = Nothing
+                Dim gruppo As Nullable(Of Long) = Nothing
                 Dim valore As Nullable(Of Double) = Nothing
                 ' psw is a plain Integer that defaults to 0 rather than Nothing, matching the
                 ' ELSE 0 in the query.
@@ -244,75 +244,75 @@ Partial Public Class Model
                 While r.Read()
                     With r
                         If Not .IsDBNull(1) Then
-                            idDisposivitoR = .GetInt64(1)
-                        Else
-                            idDisposivitoR = Nothing
-                        End If
-                        If Not .IsDBNull(2) Then
-                            indirizzoNodo = .GetInt64(2)
+                            indirizzoNodo = .GetInt64(1)
                         Else
                             indirizzoNodo = Nothing
                         End If
-
-                        If Not .IsDBNull(3) Then
-                            protocolloModbus = .GetString(3)
+                        If Not .IsDBNull(2) Then
+                            protocolloModbus = .GetInt64(2)
                         Else
                             protocolloModbus = Nothing
                         End If
-                        If Not .IsDBNull(4) Then
-                            descrizioneParametro = .GetString(4)
+
+                        If Not .IsDBNull(3) Then
+                            descrizioneParametro = .GetString(3)
                         Else
                             descrizioneParametro = Nothing
                         End If
-                        If Not .IsDBNull(5) Then
-                            tipo = .GetString(5)
+                        If Not .IsDBNull(4) Then
+                            tipo = .GetString(4)
                         Else
                             tipo = Nothing
                         End If
-                        If Not .IsDBNull(6) Then
-                            um = .GetInt16(6)
+                        If Not .IsDBNull(5) Then
+                            um = .GetString(5)
                         Else
                             um = Nothing
                         End If
-                        If Not .IsDBNull(7) Then
-                            funzioneLettura = .GetString(7)
+                        If Not .IsDBNull(6) Then
+                            funzioneLettura = .GetInt16(6)
                         Else
                             funzioneLettura = Nothing
                         End If
-                        If Not .IsDBNull(8) Then
-                            indirizzoModbusParametro = .GetString(8)
+                        If Not .IsDBNull(7) Then
+                            indirizzoModbusParametro = .GetString(7)
                         Else
                             indirizzoModbusParametro = Nothing
                         End If
-                        If Not .IsDBNull(9) Then
-                            indirizzoAbilitazioneAreaMemoriaModem = .GetInt64(9)
+                        If Not .IsDBNull(8) Then
+                            indirizzoAbilitazioneAreaMemoriaModem = .GetString(8)
                         Else
                             indirizzoAbilitazioneAreaMemoriaModem = Nothing
                         End If
-                        If Not .IsDBNull(10) Then
-                            valoreAbilitazioneAreaMemoriaModem = .GetString(10)
+                        If Not .IsDBNull(9) Then
+                            valoreAbilitazioneAreaMemoriaModem = .GetInt64(9)
                         Else
                             valoreAbilitazioneAreaMemoriaModem = Nothing
                         End If
-                        If Not .IsDBNull(11) Then
-                            indirizzoSelezioneAreaMemoriaModem = .GetInt64(11)
+                        If Not .IsDBNull(10) Then
+                            indirizzoSelezioneAreaMemoriaModem = .GetString(10)
                         Else
                             indirizzoSelezioneAreaMemoriaModem = Nothing
                         End If
-                        If Not .IsDBNull(12) Then
-                            valoreSelezioneAreaMemoriaModem = .GetInt64(12)
+                        If Not .IsDBNull(11) Then
+                            valoreSelezioneAreaMemoriaModem = .GetInt64(11)
                         Else
                             valoreSelezioneAreaMemoriaModem = Nothing
                         End If
-                        If Not .IsDBNull(14) Then
-                            codParametro = .GetString(14)
+                        If Not .IsDBNull(12) Then
+                            idParametro = .GetInt64(12)
                         Else
-                            codParametro = Nothing
+                            idParametro = Nothing
                         End If
-                        If Not .IsDBNull(15) Then
-                            indirizzoModbus = .GetInt64(15)
+                        If Not .IsDBNull(14) Then
+                            indirizzoModbus = .GetString(14)
                         Else
                             indirizzoModbus = Nothing
+                        End If
+                        If Not .IsDBNull(15) Then
+                            lunghezza = .GetInt64(15)
+                        Else
+                            lunghezza = Nothing
                         End If
                         If Not .IsDBNull(16) Then
                             formato = .GetString(16)
@@ -320,49 +320,49 @@ Partial Public Class Model
                             formato = Nothing
                         End If
                         If Not .IsDBNull(17) Then
-                            lunghezza = .GetInt64(17)
+                            idParametroEnumeratore = .GetInt64(17)
                         Else
-                            lunghezza = Nothing
+                            idParametroEnumeratore = Nothing
                         End If
                         If Not .IsDBNull(18) Then
-                            idEnumeratore = .GetInt64(18)
-                        Else
-                            idEnumeratore = Nothing
-                        End If
-                        If Not .IsDBNull(19) Then
-                            scala = .GetInt64(19)
+                            scala = .GetInt64(18)
                         Else
                             scala = Nothing
                         End If
-                        If Not .IsDBNull(20) Then
-                            minValue = .GetInt64(20)
+                        If Not .IsDBNull(19) Then
+                            valoreMin = .GetInt64(19)
                         Else
-                            minValue = Nothing
+                            valoreMin = Nothing
+                        End If
+                        If Not .IsDBNull(20) Then
+                            valoreMax = .GetInt64(20)
+                        Else
+                            valoreMax = Nothing
                         End If
                         If Not .IsDBNull(21) Then
-                            maxValue = .GetString(21)
-                        Else
-                            maxValue = Nothing
-                        End If
-                        If Not .IsDBNull(22) Then
-                            valoreDefault = .GetString(22)
+                            valoreDefault = .GetString(21)
                         Else
                             valoreDefault = Nothing
                         End If
-                        If Not .IsDBNull(23) Then
-                            levelloAccesso = .GetString(23)
+                        If Not .IsDBNull(22) Then
+                            livelloAccesso = .GetString(22)
                         Else
-                            levelloAccesso = Nothing
+                            livelloAccesso = Nothing
                         End If
-                        If Not .IsDBNull(24) Then
-                            indirizzo = .GetInt64(24)
+                        If Not .IsDBNull(23) Then
+                            indirizzo = .GetString(23)
                         Else
                             indirizzo = Nothing
                         End If
-                        If Not .IsDBNull(25) Then
-                            funzioneScrittura = .GetString(25)
+                        If Not .IsDBNull(24) Then
+                            funzioneScrittura = .GetInt64(24)
                         Else
                             funzioneScrittura = Nothing
+                        End If
+                        If Not .IsDBNull(25) Then
+                            mask = .GetString(25)
+                        Else
+                            mask = Nothing
                         End If
                         If Not .IsDBNull(26) Then
                             idMenuParametroCkb = .GetInt64(26)
@@ -378,10 +378,10 @@ Partial Public Class Model
                             psw = 0
                         End If
 
-                        ' Both the requested code and the code read back are passed. idComando
-                        ' and valore are never assigned here and reach the constructor as
-                        ' Nothing.
-                        res = New Parameter(idDispositivo, idDisposivitoR, indirizzoNodo, protocolloModbus, descrizioneParametro, tipo, um, funzioneLettura, indirizzoModbusParametro, indirizzoAbilitazioneAreaMemoriaModem, valoreAbilitazioneAreaMemoriaModem, indirizzoSelezioneAreaMemoriaModem, valoreSelezioneAreaMemoriaModem, codiceParametro, codParametro, indirizzoModbus, formato, lunghezza, idEnumeratore, scala, minValue, maxValue, valoreDefault, levelloAccesso, indirizzo, funzioneScrittura, idComando, Nothing, valore, idMenuParametroCkb, psw)
+                        ' The requested code is passed as CodiceParametro; column 13 is not
+                        ' read. gruppo and valore are never assigned here and reach the
+                        ' constructor as Nothing.
+                        res = New Parameter(idDispositivo, indirizzoNodo, protocolloModbus, descrizioneParametro, tipo, um, funzioneLettura, indirizzoModbusParametro, indirizzoAbilitazioneAreaMemoriaModem, valoreAbilitazioneAreaMemoriaModem, indirizzoSelezioneAreaMemoriaModem, valoreSelezioneAreaMemoriaModem, idParametro, codiceParametro, indirizzoModbus, lunghezza, formato, idParametroEnumeratore, scala, valoreMin, valoreMax, valoreDefault, livelloAccesso, indirizzo, funzioneScrittura, mask, gruppo, Nothing, valore, idMenuParametroCkb, psw)
 
 
                     End With

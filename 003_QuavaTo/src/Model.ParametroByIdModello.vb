@@ -14,11 +14,11 @@ Partial Public Class Model
         Dim _conn As SQLiteConnection = Nothing
         Dim _cmd As SQLiteCommand = Nothing
         Dim result As ObservableCollection(Of Parameter) = Nothing
-        Dim IdDispositivo As Long?
         Dim IndirizzoNodo As Long?
-        Dim ProtocolloModbus As String
-        Dim DescrizioneParametro As String = Nothing
+        Dim ProtocolloModbus As Long?
+        Dim DescrizioneParametro As String
         Dim Tipo As String = Nothing
+        Dim UM As String = Nothing
         Dim FunzioneLettura As Short?
         Dim IndirizzoModbusParametro As String = Nothing
         Dim IndirizzoAbilitazioneAreaMemoriaModem As String = Nothing
@@ -48,9 +48,9 @@ Partial Public Class Model
 
         Dim _par As Parameter
 
-        IdDispositivo = Nothing
         IndirizzoNodo = Nothing
         ProtocolloModbus = Nothing
+        DescrizioneParametro = Nothing
 
         Try
             ' The same filter is spliced into all three UNION branches through {2}, but its value
@@ -237,11 +237,11 @@ Partial Public Class Model
                         ' Every field is assigned on both branches for every row, so no value
                         ' carries over from the previous row even though the variables live
                         ' outside the loop.
-                        If Not .IsDBNull(1) Then IdDispositivo = .GetInt64(1) Else IdDispositivo = Nothing
-                        If Not .IsDBNull(2) Then IndirizzoNodo = .GetInt64(2) Else IndirizzoNodo = Nothing
-                        If Not .IsDBNull(3) Then ProtocolloModbus = .GetString(3) Else ProtocolloModbus = Nothing
-                        If Not .IsDBNull(4) Then DescrizioneParametro = .GetString(4) Else DescrizioneParametro = Nothing
-                        If Not .IsDBNull(5) Then Tipo = .GetString(5) Else Tipo = Nothing
+                        If Not .IsDBNull(1) Then IndirizzoNodo = .GetInt64(1) Else IndirizzoNodo = Nothing
+                        If Not .IsDBNull(2) Then ProtocolloModbus = .GetInt64(2) Else ProtocolloModbus = Nothing
+                        If Not .IsDBNull(3) Then DescrizioneParametro = .GetString(3) Else DescrizioneParametro = Nothing
+                        If Not .IsDBNull(4) Then Tipo = .GetString(4) Else Tipo = Nothing
+                        If Not .IsDBNull(5) Then UM = .GetString(5) Else UM = Nothing
                         ' From here on, each index matches its column position in the SELECT.
                         ' Adding or moving a column above shifts every later read.
                         If Not .IsDBNull(6) Then FunzioneLettura = .GetInt16(6) Else FunzioneLettura = Nothing
@@ -277,7 +277,7 @@ Partial Public Class Model
                             Gruppo = selectMenuParametroByCodice(codiceMenu.Substring(0, 2)).Gruppo
                         End If
 
-                        _par = New Parameter(0, IdDispositivo, IndirizzoNodo, ProtocolloModbus, DescrizioneParametro, Tipo, FunzioneLettura, IndirizzoModbusParametro, IndirizzoAbilitazioneAreaMemoriaModem, ValoreAbilitazioneAreaMemoriaModem, IndirizzoSelezioneAreaMemoriaModem, ValoreSelezioneAreaMemoriaModem, IdParametro, CodiceParametro, IndirizzoModbus, Lunghezza, Formato, IdParametroEnumeratore, Scala, ValoreMin, ValoreMax, ValoreDefault, LivelloAccesso, Indirizzo, FunzioneScrittura, Mask, Gruppo, Nothing, Value, IdMenuParametroCkb, Psw)
+                        _par = New Parameter(0, IndirizzoNodo, ProtocolloModbus, DescrizioneParametro, Tipo, UM, FunzioneLettura, IndirizzoModbusParametro, IndirizzoAbilitazioneAreaMemoriaModem, ValoreAbilitazioneAreaMemoriaModem, IndirizzoSelezioneAreaMemoriaModem, ValoreSelezioneAreaMemoriaModem, IdParametro, CodiceParametro, IndirizzoModbus, Lunghezza, Formato, IdParametroEnumeratore, Scala, ValoreMin, ValoreMax, ValoreDefault, LivelloAccesso, Indirizzo, FunzioneScrittura, Mask, Gruppo, Nothing, Value, IdMenuParametroCkb, Psw)
 
                         result.Add(_par)
                     End With
