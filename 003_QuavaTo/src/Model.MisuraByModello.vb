@@ -22,30 +22,30 @@ Partial Public Class Model
         Dim cmd As SQLiteCommand = Nothing
         Dim reader As SQLiteDataReader = Nothing
 
+        Dim indirizzoNodo As Int64? = Nothing
+        Dim protocolloModbus As Int64? = Nothing
         Dim idIndirizzo As Int64? = Nothing
         Dim idMisura As Int64? = Nothing
         Dim idMisuraMin As Int64? = Nothing
         Dim idMisuraMax As Int64? = Nothing
         Dim idMisuraAvg As Int64? = Nothing
-        Dim indirizzoModbus As Int64? = Nothing
-        Dim lunghezza As Int64? = Nothing
-        Dim formato As Int16? = Nothing
+        Dim tipo As Int16? = Nothing
+        Dim indirizzoModbus As String = Nothing
+        Dim lunghezza As Int16? = Nothing
+        Dim formato As String = Nothing
         Dim accesso As String = Nothing
-        Dim scalabile As Int16? = Nothing
-        Dim scala As String = Nothing
-        Dim maskString As String = Nothing
-        Dim funzioneLettura As Byte = Nothing
-        Dim precisione As Int64? = Nothing
-        Dim descrizioneMisura As String = Nothing
-        Dim descrizioneMisuraBreve As String = Nothing
-        Dim um As String = Nothing
+        Dim scalabile As Byte = Nothing
+        Dim scala As Int64? = Nothing
+        Dim mask As String = Nothing
+        Dim indicatoreDefault As String = Nothing
+        Dim descrizione As String = Nothing
         Dim idMisuraEnumeratore As Int64? = Nothing
-        Dim precisioneA As Int16? = Nothing
-        Dim precisioneB As Int16? = Nothing
-        Dim indicatoreDefault As Int16? = Nothing
-        Dim idMenuMisura As Int64? = Nothing
-        Dim commento As String = Nothing
-        Dim fsIndicatore As String = Nothing
+        Dim funzioneLettura As Int16? = Nothing
+        Dim precisione As Int16? = Nothing
+        Dim idMenuMisura As Int16? = Nothing
+        Dim fsIndicatore As Int64? = Nothing
+        Dim descrizioneBreve As String = Nothing
+        Dim um As String = Nothing
         Dim misura As Measure = Nothing
 
         ' Each CASE falls back from MM1 (model) to MM2 (model code) to MM3 (family), column by
@@ -221,36 +221,36 @@ Partial Public Class Model
                 While (reader.Read())
                     With reader
 
-                        If Not .IsDBNull(1) Then idIndirizzo = .GetInt64(1) Else idIndirizzo = Nothing
-                        If Not .IsDBNull(2) Then idMisura = .GetInt64(2) Else idMisura = Nothing
-                        If Not .IsDBNull(3) Then idMisuraMin = .GetInt64(3) Else idMisuraMin = Nothing
-                        If Not .IsDBNull(4) Then idMisuraMax = .GetInt64(4) Else idMisuraMax = Nothing
-                        If Not .IsDBNull(5) Then idMisuraAvg = .GetInt64(5) Else idMisuraAvg = Nothing
-                        If Not .IsDBNull(6) Then indirizzoModbus = .GetInt64(6) Else indirizzoModbus = Nothing
-                        If Not .IsDBNull(7) Then lunghezza = .GetInt64(7) Else lunghezza = Nothing
-                        If Not .IsDBNull(8) Then accesso = .GetString(8) Else accesso = Nothing
-                        If Not .IsDBNull(9) Then scalabile = .GetInt16(9) Else scalabile = Nothing
-                        If Not .IsDBNull(10) Then scala = .GetString(10) Else scala = Nothing
-                        If Not .IsDBNull(11) Then maskString = .GetString(11) Else maskString = Nothing
+                        If Not .IsDBNull(1) Then indirizzoNodo = .GetInt64(1) Else indirizzoNodo = Nothing
+                        If Not .IsDBNull(2) Then protocolloModbus = .GetInt64(2) Else protocolloModbus = Nothing
+                        If Not .IsDBNull(3) Then idIndirizzo = .GetInt64(3) Else idIndirizzo = Nothing
+                        If Not .IsDBNull(4) Then idMisura = .GetInt64(4) Else idMisura = Nothing
+                        If Not .IsDBNull(5) Then idMisuraMin = .GetInt64(5) Else idMisuraMin = Nothing
+                        If Not .IsDBNull(6) Then idMisuraMax = .GetInt64(6) Else idMisuraMax = Nothing
+                        If Not .IsDBNull(7) Then idMisuraAvg = .GetInt64(7) Else idMisuraAvg = Nothing
+                        If Not .IsDBNull(8) Then indirizzoModbus = .GetString(8) Else indirizzoModbus = Nothing
+                        If Not .IsDBNull(9) Then lunghezza = .GetInt16(9) Else lunghezza = Nothing
+                        If Not .IsDBNull(10) Then formato = .GetString(10) Else formato = Nothing
+                        If Not .IsDBNull(11) Then accesso = .GetString(11) Else accesso = Nothing
                         ' The value at this ordinal is read without an IsDBNull check. A NULL
                         ' there makes GetByte throw, and the catch turns the whole result into
                         ' Nothing.
-                        funzioneLettura = .GetByte(12)
-                        If Not .IsDBNull(13) Then precisione = .GetInt64(13) Else precisione = Nothing
-                        If Not .IsDBNull(14) Then descrizioneMisura = .GetString(14) Else descrizioneMisura = Nothing
-                        If Not .IsDBNull(15) Then precisioneA = .GetInt16(15) Else precisioneA = Nothing
-                        If Not .IsDBNull(16) Then precisioneB = .GetInt16(16) Else precisioneB = Nothing
-                        If Not .IsDBNull(17) Then indicatoreDefault = .GetInt16(17) Else indicatoreDefault = Nothing
-                        If Not .IsDBNull(18) Then descrizioneMisuraBreve = .GetString(18) Else descrizioneMisuraBreve = Nothing
-                        If Not .IsDBNull(19) Then idMenuMisura = .GetInt64(19) Else idMenuMisura = Nothing
-                        If Not .IsDBNull(20) Then um = .GetString(20) Else um = Nothing
-                        If Not .IsDBNull(21) Then commento = .GetString(21) Else commento = Nothing
-                        If Not .IsDBNull(22) Then fsIndicatore = .GetString(22) Else fsIndicatore = Nothing
+                        scalabile = .GetByte(12)
+                        If Not .IsDBNull(13) Then scala = .GetInt64(13) Else scala = Nothing
+                        If Not .IsDBNull(14) Then mask = .GetString(14) Else mask = Nothing
+                        If Not .IsDBNull(15) Then funzioneLettura = .GetInt16(15) Else funzioneLettura = Nothing
+                        If Not .IsDBNull(16) Then precisione = .GetInt16(16) Else precisione = Nothing
+                        If Not .IsDBNull(17) Then idMenuMisura = .GetInt16(17) Else idMenuMisura = Nothing
+                        If Not .IsDBNull(18) Then indicatoreDefault = .GetString(18) Else indicatoreDefault = Nothing
+                        If Not .IsDBNull(19) Then fsIndicatore = .GetInt64(19) Else fsIndicatore = Nothing
+                        If Not .IsDBNull(20) Then descrizione = .GetString(20) Else descrizione = Nothing
+                        If Not .IsDBNull(21) Then descrizioneBreve = .GetString(21) Else descrizioneBreve = Nothing
+                        If Not .IsDBNull(22) Then um = .GetString(22) Else um = Nothing
                         If Not .IsDBNull(23) Then idMisuraEnumeratore = .GetInt64(23) Else idMisuraEnumeratore = Nothing
                     End With
                     ' A Measure is built only when a row was read. With no rows, misura stays
                     ' Nothing.
-                    misura = New Measure(idDispositivo, idIndirizzo, idMisura, idMisuraMin, idMisuraMax, idMisuraAvg, indirizzoModbus, lunghezza, accesso, scalabile, scala, maskString, precisione, funzioneLettura, descrizioneMisura, precisioneA, precisioneB, indicatoreDefault, descrizioneMisuraBreve, idMenuMisura, um, commento, fsIndicatore, idMisuraEnumeratore, formato)
+                    misura = New Measure(idDispositivo, indirizzoNodo, protocolloModbus, idIndirizzo, idMisura, idMisuraMin, idMisuraMax, idMisuraAvg, indirizzoModbus, lunghezza, formato, accesso, scala, scalabile, mask, funzioneLettura, precisione, idMenuMisura, indicatoreDefault, fsIndicatore, descrizione, descrizioneBreve, um, idMisuraEnumeratore, tipo)
                     Exit While
                 End While
             End If

@@ -192,23 +192,23 @@ Partial Public Class Model
                 dt = New ObservableCollection(Of Measure)
                 While dr.Read
                     With dr
-                        Dim idBaud As Nullable(Of Long)
+                        Dim indirizzoNodo As Nullable(Of Long)
                         If Not .IsDBNull(1) Then
-                            idBaud = .GetInt64(1)
+                            indirizzoNodo = .GetInt64(1)
                         Else
-                            idBaud = Nothing
+                            indirizzoNodo = Nothing
                         End If
-                        Dim idTipoCanale As Nullable(Of Long)
+                        Dim protocolloModbus As Nullable(Of Long)
                         If Not .IsDBNull(2) Then
-                            idTipoCanale = .GetInt64(2)
+                            protocolloModbus = .GetInt64(2)
                         Else
-                            idTipoCanale = Nothing
+                            protocolloModbus = Nothing
                         End If
-                        Dim indirizzo As Nullable(Of Long)
+                        Dim idIndirizzo As Nullable(Of Long)
                         If Not .IsDBNull(3) Then
-                            indirizzo = .GetInt64(3)
+                            idIndirizzo = .GetInt64(3)
                         Else
-                            indirizzo = Nothing
+                            idIndirizzo = Nothing
                         End If
                         Dim idMisura As Nullable(Of Long)
                         If Not .IsDBNull(4) Then
@@ -298,11 +298,11 @@ Partial Public Class Model
                         Else
                             indicatoreDefault = Nothing
                         End If
-                        Dim idMisuraEnumeratore As Nullable(Of Long)
+                        Dim fsIndicatore As Nullable(Of Long)
                         If Not .IsDBNull(19) Then
-                            idMisuraEnumeratore = .GetInt64(19)
+                            fsIndicatore = .GetInt64(19)
                         Else
-                            idMisuraEnumeratore = Nothing
+                            fsIndicatore = Nothing
                         End If
                         ' This is read before both descriptions because both of them get a suffix
                         ' based on it.
@@ -356,15 +356,15 @@ Partial Public Class Model
                         Else
                             um = Nothing
                         End If
-                        Dim idModello As Nullable(Of Long)
+                        Dim idMisuraEnumeratore As Nullable(Of Long)
                         If Not .IsDBNull(23) Then
-                            idModello = .GetInt64(23)
+                            idMisuraEnumeratore = .GetInt64(23)
                         Else
-                            idModello = Nothing
+                            idMisuraEnumeratore = Nothing
                         End If
                         ' idDispositivo is the method argument, not a column, so every Measure
                         ' carries the device that was asked for.
-                        Dim m As New Measure(idDispositivo, idBaud, idTipoCanale, indirizzo, idMisura, idMin, idMax, idAvg, indirizzoModbus, lunghezza, formato, accesso, scala, scalabile, maschera, funzioneLettura, precisione, idMenuMisura, indicatoreDefault, idMisuraEnumeratore, descrizione, descrizioneBreve, um, idModello, FsModelloMisuraOffline)
+                        Dim m As New Measure(idDispositivo, indirizzoNodo, protocolloModbus, idIndirizzo, idMisura, idMin, idMax, idAvg, indirizzoModbus, lunghezza, formato, accesso, scala, scalabile, maschera, funzioneLettura, precisione, idMenuMisura, indicatoreDefault, fsIndicatore, descrizione, descrizioneBreve, um, idMisuraEnumeratore, FsModelloMisuraOffline)
                         dt.Add(m)
                     End With
                 End While

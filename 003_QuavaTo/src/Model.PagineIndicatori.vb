@@ -15,32 +15,32 @@ Partial Public Class Model
     Public Shared Function SelectMisurePagina(ByVal idDispositivo As Long, ByVal idPagina As Integer, ByVal culture As String) As ObjectModel.ObservableCollection(Of Measure)
         Dim conn As SQLiteConnection = Nothing
         Dim cmd As SQLiteCommand = Nothing
-        Dim idMisura As Nullable(Of Long) = Nothing
+        Dim indirizzoNodo As Nullable(Of Long) = Nothing
+        Dim protocolloModbus As Nullable(Of Long) = Nothing
         Dim idIndirizzo As Nullable(Of Long) = Nothing
+        Dim idMisura As Nullable(Of Long) = Nothing
         Dim idMisuraMin As Nullable(Of Long) = Nothing
+        Dim idMisuraEnumeratore As Nullable(Of Long) = Nothing
         Dim idMisuraMax As Nullable(Of Long) = Nothing
         Dim idMisuraAvg As Nullable(Of Long) = Nothing
-        Dim idMisuraEnumeratore As Nullable(Of Long) = Nothing
-        Dim indirizzoModbus As Nullable(Of Long) = Nothing
-        Dim lunghezza As Nullable(Of Long) = Nothing
-        Dim descrizione As String = Nothing
-        Dim scala As Nullable(Of Short) = Nothing
-        Dim scalabile As String = Nothing
-        Dim maschera As String = Nothing
+        Dim indirizzoModbus As String = Nothing
+        Dim lunghezza As Nullable(Of Short) = Nothing
+        Dim formato As String = Nothing
         Dim accesso As String = Nothing
-        Dim formato As Byte = Nothing
-        Dim funzioneLettura As Nullable(Of Long) = Nothing
-        Dim um As String = Nothing
-        Dim indicatoreDefault As Nullable(Of Short) = Nothing
-        Dim fsIndicatore As Nullable(Of Short) = Nothing
-        Dim precisione As Nullable(Of Short) = Nothing
+        Dim mask As String = Nothing
+        Dim scalabile As Byte = Nothing
+        Dim scala As Nullable(Of Long) = Nothing
         Dim descrizioneBreve As String = Nothing
-        Dim typeName As String = Nothing
-        Dim testoAggiuntivo As String = Nothing
-        Dim scalaIndicatore As Nullable(Of Short) = Nothing
+        Dim funzioneLettura As Nullable(Of Short) = Nothing
+        Dim precisione As Nullable(Of Short) = Nothing
+        Dim idMenuMisura As Nullable(Of Short) = Nothing
+        Dim indicatoreDefault As String = Nothing
+        Dim descrizione As String = Nothing
+        Dim um As String = Nothing
+        Dim tipo As Nullable(Of Short) = Nothing
         Dim dt As SQLiteDataReader = Nothing
         Dim misura As Measure = Nothing
-        Dim idMenuMisura As Nullable(Of Long) = Nothing
+        Dim fsIndicatore As Nullable(Of Long) = Nothing
         Dim sql As String = String.Empty
         Dim misure As ObjectModel.ObservableCollection(Of Measure) = Nothing
         Try
@@ -251,35 +251,35 @@ Partial Public Class Model
                     With dt
                         ' Every field is reassigned on every row, with Nothing on DBNull, so a
                         ' NULL never inherits the previous row's value.
-                        If Not .IsDBNull(1) Then idMisura = .GetInt64(1) Else idMisura = Nothing
-                        If Not .IsDBNull(2) Then idIndirizzo = .GetInt64(2) Else idIndirizzo = Nothing
-                        If Not .IsDBNull(3) Then idMisuraMin = .GetInt64(3) Else idMisuraMin = Nothing
-                        If Not .IsDBNull(4) Then idMisuraMax = .GetInt64(4) Else idMisuraMax = Nothing
-                        If Not .IsDBNull(5) Then idMisuraAvg = .GetInt64(5) Else idMisuraAvg = Nothing
-                        If Not .IsDBNull(6) Then indirizzoModbus = .GetInt64(6) Else indirizzoModbus = Nothing
-                        If Not .IsDBNull(7) Then lunghezza = .GetInt64(7) Else lunghezza = Nothing
-                        If Not .IsDBNull(8) Then descrizione = .GetString(8) Else descrizione = Nothing
-                        If Not .IsDBNull(9) Then scala = .GetInt16(9) Else scala = Nothing
-                        If Not .IsDBNull(10) Then scalabile = .GetString(10) Else scalabile = Nothing
-                        If Not .IsDBNull(11) Then maschera = .GetString(11) Else maschera = Nothing
+                        If Not .IsDBNull(1) Then indirizzoNodo = .GetInt64(1) Else indirizzoNodo = Nothing
+                        If Not .IsDBNull(2) Then protocolloModbus = .GetInt64(2) Else protocolloModbus = Nothing
+                        If Not .IsDBNull(3) Then idIndirizzo = .GetInt64(3) Else idIndirizzo = Nothing
+                        If Not .IsDBNull(4) Then idMisura = .GetInt64(4) Else idMisura = Nothing
+                        If Not .IsDBNull(5) Then idMisuraMin = .GetInt64(5) Else idMisuraMin = Nothing
+                        If Not .IsDBNull(6) Then idMisuraMax = .GetInt64(6) Else idMisuraMax = Nothing
+                        If Not .IsDBNull(7) Then idMisuraAvg = .GetInt64(7) Else idMisuraAvg = Nothing
+                        If Not .IsDBNull(8) Then indirizzoModbus = .GetString(8) Else indirizzoModbus = Nothing
+                        If Not .IsDBNull(9) Then lunghezza = .GetInt16(9) Else lunghezza = Nothing
+                        If Not .IsDBNull(10) Then formato = .GetString(10) Else formato = Nothing
+                        If Not .IsDBNull(11) Then accesso = .GetString(11) Else accesso = Nothing
                         ' Unlike its neighbours, this column is read without a DBNull check; a
                         ' NULL here raises an exception, and the Catch then returns Nothing for
                         ' the whole page.
-                        formato = .GetByte(12)
-                        If Not .IsDBNull(13) Then funzioneLettura = .GetInt64(13) Else funzioneLettura = Nothing
-                        If Not .IsDBNull(14) Then accesso = .GetString(14) Else accesso = Nothing
-                        If Not .IsDBNull(15) Then indicatoreDefault = .GetInt16(15) Else indicatoreDefault = Nothing
-                        If Not .IsDBNull(16) Then fsIndicatore = .GetInt16(16) Else fsIndicatore = Nothing
-                        If Not .IsDBNull(17) Then precisione = .GetInt16(17) Else precisione = Nothing
-                        If Not .IsDBNull(18) Then descrizioneBreve = .GetString(18) Else descrizioneBreve = Nothing
-                        If Not .IsDBNull(19) Then idMenuMisura = .GetInt64(19) Else idMenuMisura = Nothing
-                        If Not .IsDBNull(20) Then typeName = .GetString(20) Else typeName = Nothing
-                        If Not .IsDBNull(21) Then um = .GetString(21) Else um = Nothing
-                        If Not .IsDBNull(22) Then testoAggiuntivo = .GetString(22) Else testoAggiuntivo = Nothing
+                        scalabile = .GetByte(12)
+                        If Not .IsDBNull(13) Then scala = .GetInt64(13) Else scala = Nothing
+                        If Not .IsDBNull(14) Then mask = .GetString(14) Else mask = Nothing
+                        If Not .IsDBNull(15) Then funzioneLettura = .GetInt16(15) Else funzioneLettura = Nothing
+                        If Not .IsDBNull(16) Then precisione = .GetInt16(16) Else precisione = Nothing
+                        If Not .IsDBNull(17) Then idMenuMisura = .GetInt16(17) Else idMenuMisura = Nothing
+                        If Not .IsDBNull(18) Then indicatoreDefault = .GetString(18) Else indicatoreDefault = Nothing
+                        If Not .IsDBNull(19) Then fsIndicatore = .GetInt64(19) Else fsIndicatore = Nothing
+                        If Not .IsDBNull(20) Then descrizione = .GetString(20) Else descrizione = Nothing
+                        If Not .IsDBNull(21) Then descrizioneBreve = .GetString(21) Else descrizioneBreve = Nothing
+                        If Not .IsDBNull(22) Then um = .GetString(22) Else um = Nothing
                         If Not .IsDBNull(23) Then idMisuraEnumeratore = .GetInt64(23) Else idMisuraEnumeratore = Nothing
                         ' A new Measure is built per row, so no instance is shared between entries
                         ' of the collection.
-                        misura = New Measure(idDispositivo, idMisura, idIndirizzo, idMisuraMin, idMisuraMax, idMisuraAvg, indirizzoModbus, lunghezza, descrizione, scala, scalabile, maschera, funzioneLettura, formato, accesso, indicatoreDefault, fsIndicatore, precisione, descrizioneBreve, idMenuMisura, typeName, um, testoAggiuntivo, idMisuraEnumeratore, scalaIndicatore)
+                        misura = New Measure(idDispositivo, indirizzoNodo, protocolloModbus, idIndirizzo, idMisura, idMisuraMin, idMisuraMax, idMisuraAvg, indirizzoModbus, lunghezza, formato, accesso, scala, scalabile, mask, funzioneLettura, precisione, idMenuMisura, indicatoreDefault, fsIndicatore, descrizione, descrizioneBreve, um, idMisuraEnumeratore, tipo)
                         misure.Add(misura)
                     End With
                 End While
