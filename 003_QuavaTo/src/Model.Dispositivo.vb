@@ -16,11 +16,11 @@ Partial Public Class Model
         Dim cn As SQLite.SQLiteConnection = Nothing
         Dim cmd As SQLite.SQLiteCommand = Nothing
         Dim dr As SQLite.SQLiteDataReader = Nothing
-        Dim idDevice As Nullable(Of Int64) = Nothing
-        Dim idProtTyp As Nullable(Of Int64) = Nothing
-        Dim descCom As String = Nothing
-        Dim addrMod As Nullable(Of Int64) = 0
-        Dim protMod As String = Nothing
+        Dim indirizzoNodo As Nullable(Of Int64) = Nothing
+        Dim protocolloModbus As Nullable(Of Int64) = Nothing
+        Dim indirizzoModbus As String = Nothing
+        Dim valore As Nullable(Of Int64) = 0
+        Dim descrizione As String = Nothing
         Dim val As Int64 = Nothing
         Dim psw As Int64 = 0
         Try
@@ -99,14 +99,14 @@ Partial Public Class Model
                 While dr.Read
                     With dr
                         If Not .IsDBNull(1) Then
-                            idDevice = .GetInt64(1)
+                            indirizzoNodo = .GetInt64(1)
                         Else
-                            idDevice = Nothing
+                            indirizzoNodo = Nothing
                         End If
                         If Not .IsDBNull(2) Then
-                            idProtTyp = .GetInt64(2)
+                            protocolloModbus = .GetInt64(2)
                         Else
-                            idProtTyp = Nothing
+                            protocolloModbus = Nothing
                         End If
                         If Not .IsDBNull(3) Then
                             ' idComando is ByVal and its value is already bound to the parameter,
@@ -116,19 +116,19 @@ Partial Public Class Model
                             idComando = Nothing
                         End If
                         If Not .IsDBNull(4) Then
-                            descCom = .GetString(4)
+                            indirizzoModbus = .GetString(4)
                         Else
-                            descCom = Nothing
+                            indirizzoModbus = Nothing
                         End If
                         If Not .IsDBNull(5) Then
-                            addrMod = .GetInt64(5)
+                            valore = .GetInt64(5)
                         Else
-                            addrMod = Nothing
+                            valore = Nothing
                         End If
                         If Not .IsDBNull(6) Then
-                            protMod = .GetString(6)
+                            descrizione = .GetString(6)
                         Else
-                            protMod = Nothing
+                            descrizione = Nothing
                         End If
                         ' Column 7 is not read. Psw is already 0 from the query's ELSE branch when
                         ' no scope sets it, and 0 is kept here as a second default.
@@ -139,7 +139,7 @@ Partial Public Class Model
                         End If
                         ' The Command gets the idDispositivo argument, not the value read from
                         ' column 0.
-                        result = New Command(idDispositivo, idDevice, idProtTyp, descCom, addrMod, protMod, psw)
+                        result = New Command(idDispositivo, indirizzoNodo, protocolloModbus, indirizzoModbus, valore, descrizione, psw)
                         Exit While
                     End With
                 End While
