@@ -46,10 +46,10 @@ Partial Public Class Model
         Dim defaultIndicator As String = Nothing
         Dim fsIndicator As Nullable(Of Long) = Nothing
         Dim description As String = Nothing
-        Dim abbrevation As String = Nothing
+        Dim abbreviation As String = Nothing
         Dim um As String = Nothing
         Dim enumerator As Nullable(Of Long) = Nothing
-        Dim psSize As Nullable(Of Short) = Nothing
+        Dim tipo As Nullable(Of Short) = Nothing
         ' ris stays Nothing until the query has executed, so an exception before that point also
         ' returns Nothing.
         Dim ris As ObservableCollection(Of Measure) = Nothing
@@ -360,9 +360,9 @@ Partial Public Class Model
                         End If
                         ' Descrizione Breve
                         If Not .IsDBNull(21) Then
-                            abbrevation = .GetString(21)
+                            abbreviation = .GetString(21)
                         Else
-                            abbrevation = Nothing
+                            abbreviation = Nothing
                         End If
                         ' Unita di Misura
                         If Not .IsDBNull(22) Then
@@ -398,10 +398,10 @@ Partial Public Class Model
                                         defaultIndicator,
                                         fsIndicator,
                                         description,
-                                        abbrevation,
+                                        abbreviation,
                                         um,
                                         enumerator,
-                                        psSize)
+                                        tipo)
                         ris.Add(m)
                     End With
                 End While
@@ -470,10 +470,10 @@ Partial Public Class Model
         Dim defaultIndicator As String = Nothing
         Dim fsIndicator As Nullable(Of Long) = Nothing
         Dim description As String = Nothing
-        Dim abbrevation As String = Nothing
+        Dim abbreviation As String = Nothing
         Dim um As String = Nothing
         Dim enumerator As Nullable(Of Long) = Nothing
-        Dim psSize As Nullable(Of Short) = Nothing
+        Dim tipo As Nullable(Of Short) = Nothing
         ' m stays Nothing unless a row is read, and that is what the method returns in that case.
         Dim m As Measure = Nothing
         Try
@@ -759,9 +759,9 @@ Partial Public Class Model
                         End If
                         ' Descrizione Breve
                         If Not .IsDBNull(21) Then
-                            abbrevation = .GetString(21)
+                            abbreviation = .GetString(21)
                         Else
-                            abbrevation = Nothing
+                            abbreviation = Nothing
                         End If
                         ' Unita di Misura
                         If Not .IsDBNull(22) Then
@@ -797,10 +797,10 @@ Partial Public Class Model
                                         defaultIndicator,
                                         fsIndicator,
                                         description,
-                                        abbrevation,
+                                        abbreviation,
                                         um,
                                         enumerator,
-                                        psSize)
+                                        tipo)
                         ' Only the first row is used. If a level holds more than one matching
                         ' Misura row, the joins return several rows, and ORDER BY Descrizione
                         ' decides which one is kept.
