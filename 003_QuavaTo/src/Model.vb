@@ -25,17 +25,17 @@ Partial Public Class Model
     Public Shared Function selectCanale() As ObservableCollection(Of ComboboxListValue)
         Dim result As ObservableCollection(Of ComboboxListValue) = Nothing
         Dim daCanale_CRUD_TableAdapter As Canale_CRUD_TableAdapter = Nothing
-        Dim salecanaleTable As Canale_CRUDDataTable = Nothing
+        Dim canaleTable As Canale_CRUDDataTable = Nothing
         Dim dataRow As Canale_CRUDRow = Nothing
         Try
             'find
             result = New ObservableCollection(Of ComboboxListValue)
             daCanale_CRUD_TableAdapter = New Canale_CRUD_TableAdapter()
-            salecanaleTable = daCanale_CRUD_TableAdapter.GetData()
+            canaleTable = daCanale_CRUD_TableAdapter.GetData()
             'populate collection
-            If salecanaleTable IsNot Nothing Then
-                If salecanaleTable.Count > 0 Then
-                    For Each dataRow In salecanaleTable.Rows()
+            If canaleTable IsNot Nothing Then
+                If canaleTable.Count > 0 Then
+                    For Each dataRow In canaleTable.Rows()
                         result.Add(New ComboboxListValue(dataRow.IdCanale.ToString(), dataRow.Descrizione))
                     Next
                 End If
@@ -46,10 +46,10 @@ Partial Public Class Model
         Finally
             ' The table and adapter are disposed on every path, including after an exception, and
             ' are cleared so nothing else holds them.
-            If salecanaleTable IsNot Nothing Then
-                salecanaleTable.Dispose()
+            If canaleTable IsNot Nothing Then
+                canaleTable.Dispose()
             End If
-            salecanaleTable = Nothing
+            canaleTable = Nothing
             If daCanale_CRUD_TableAdapter IsNot Nothing Then
                 daCanale_CRUD_TableAdapter.Dispose()
             End If
@@ -65,17 +65,17 @@ Partial Public Class Model
     Public Shared Function selectAllCanale() As ObservableCollection(Of Channel)
         Dim result As ObservableCollection(Of Channel) = Nothing
         Dim daCanale_CRUD_TableAdapter As Canale_CRUD_TableAdapter = Nothing
-        Dim salecanaleTable As Canale_CRUDDataTable = Nothing
+        Dim canaleTable As Canale_CRUDDataTable = Nothing
         Dim channel As Channel = Nothing
         Try
             'find
             result = New ObservableCollection(Of Channel)
             daCanale_CRUD_TableAdapter = New Canale_CRUD_TableAdapter()
-            salecanaleTable = daCanale_CRUD_TableAdapter.GetData()
+            canaleTable = daCanale_CRUD_TableAdapter.GetData()
             'populate collection
-            If salecanaleTable IsNot Nothing Then
-                If salecanaleTable.Count > 0 Then
-                    For Each dataRow As Canale_CRUDRow In salecanaleTable.Rows()
+            If canaleTable IsNot Nothing Then
+                If canaleTable.Count > 0 Then
+                    For Each dataRow As Canale_CRUDRow In canaleTable.Rows()
                         ' If getChannel fails on a row, it returns Nothing, and that row is
                         ' skipped rather than added to the collection.
                         channel = getChannel(dataRow)
@@ -89,10 +89,10 @@ Partial Public Class Model
             result = Nothing
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
-            If salecanaleTable IsNot Nothing Then
-                salecanaleTable.Dispose()
+            If canaleTable IsNot Nothing Then
+                canaleTable.Dispose()
             End If
-            salecanaleTable = Nothing
+            canaleTable = Nothing
             If daCanale_CRUD_TableAdapter IsNot Nothing Then
                 daCanale_CRUD_TableAdapter.Dispose()
             End If
@@ -107,25 +107,25 @@ Partial Public Class Model
     Public Shared Function selectCanaleByIdCanale(idCanale As Int64) As Channel
         Dim result As Channel = Nothing
         Dim daCanale_CRUD_TableAdapter As Canale_CRUD_TableAdapter = Nothing
-        Dim salecanaleTable As Canale_CRUDDataTable = Nothing
+        Dim canaleTable As Canale_CRUDDataTable = Nothing
         Try
             daCanale_CRUD_TableAdapter = New Canale_CRUD_TableAdapter()
-            salecanaleTable = daCanale_CRUD_TableAdapter.GetDataByIdCanale(idCanale)
+            canaleTable = daCanale_CRUD_TableAdapter.GetDataByIdCanale(idCanale)
             'populate collection
-            If salecanaleTable IsNot Nothing Then
-                If salecanaleTable.Count > 0 Then
+            If canaleTable IsNot Nothing Then
+                If canaleTable.Count > 0 Then
                     ' Indexing the table yields a typed row, as getChannel expects.
-                    result = getChannel(salecanaleTable(0))
+                    result = getChannel(canaleTable(0))
                 End If
             End If
         Catch ex As Exception
             result = Nothing
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbCrLf, ex.StackTrace))
         Finally
-            If salecanaleTable IsNot Nothing Then
-                salecanaleTable.Dispose()
+            If canaleTable IsNot Nothing Then
+                canaleTable.Dispose()
             End If
-            salecanaleTable = Nothing
+            canaleTable = Nothing
             If daCanale_CRUD_TableAdapter IsNot Nothing Then
                 daCanale_CRUD_TableAdapter.Dispose()
             End If
