@@ -167,13 +167,13 @@ Partial Public Class Model
     Public Shared Function selectImpostazioni() As Dictionary(Of Integer, Setting)
         Dim ds As DataSet.ImpostazioniDataTable = Nothing
         Dim dr As DataSet.ImpostazioniRow
-        Dim tAdapter As DataSetTableAdapters.Impostazioni_TableAdaper = Nothing
+        Dim tAdapter As DataSetTableAdapters.Impostazioni_TableAdapter = Nothing
         Dim settings As Dictionary(Of Integer, Setting) = Nothing
         Dim valoreInt As Nullable(Of Long)
         Dim valoreString As String
 
         Try
-            tAdapter = New DataSetTableAdapters.Impostazioni_TableAdaper
+            tAdapter = New DataSetTableAdapters.Impostazioni_TableAdapter
             ds = tAdapter.GetData
             If Not ds Is Nothing AndAlso ds.Count > 0 Then
                 settings = New Dictionary(Of Integer, Setting)
@@ -207,10 +207,10 @@ Partial Public Class Model
     ''' </summary>
     Public Shared Function saveImpostazione(impostazione As Setting) As Integer
         Dim lAffectedRows As Integer = -1
-        Dim tAdapter As DataSetTableAdapters.Impostazioni_TableAdaper = Nothing
+        Dim tAdapter As DataSetTableAdapters.Impostazioni_TableAdapter = Nothing
 
         Try
-            tAdapter = New DataSetTableAdapters.Impostazioni_TableAdaper
+            tAdapter = New DataSetTableAdapters.Impostazioni_TableAdapter
 
             With impostazione
                 ' Empty text is written back as Nothing, mirroring the read that turns NULL into

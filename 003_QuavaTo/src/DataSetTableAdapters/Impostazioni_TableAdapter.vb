@@ -6,7 +6,7 @@ Namespace DataSetTableAdapters
     ''' <summary>
     ''' The program settings (Impostazioni); the rows are there beforehand and only their values change.
     ''' </summary>
-    Public Class Impostazioni_TableAdaper
+    Public Class Impostazioni_TableAdapter
         Inherits SQLiteTableAdapter
 
         Protected Overrides Function CommandTexts() As String()
