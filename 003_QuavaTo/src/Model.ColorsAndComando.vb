@@ -15,160 +15,160 @@ Partial Public Class Model
         Try
             lista = New List(Of String)
 
-            lista.Add(New String("#F15A22"))
-            lista.Add(New String("#FF0000"))
-            lista.Add(New String("#00FF00"))
-            lista.Add(New String("#0000FF"))
-            lista.Add(New String("#FFFF00"))
-            lista.Add(New String("#00FFFF"))
-            lista.Add(New String("#FF00FF"))
-            lista.Add(New String("#C0C0C0")) 'silver
-            lista.Add(New String("#808080")) 'gray
-            lista.Add(New String("#800000")) 'maroon
-            lista.Add(New String("#808000")) 'olive
-            lista.Add(New String("#008000")) 'green
-            lista.Add(New String("#800080")) 'purple
-            lista.Add(New String("#008080")) 'teal
-            lista.Add(New String("#000080")) 'navy
-            lista.Add(New String("#800000")) 'maroon
-            lista.Add(New String("#8B0000")) 'DARK RED
-            lista.Add(New String("#A52A2A")) 'BROWN
-            lista.Add(New String("#B22222")) 'FIREBRICK
-            lista.Add(New String("#DC143C")) 'CRIMSON
-            lista.Add(New String("#FF0000"))
-            lista.Add(New String("#FF6347")) 'TOMATO 
-            lista.Add(New String("#FF7F50")) 'CORA
-            lista.Add(New String("#CD5C5C"))
-            lista.Add(New String("#F08080"))
-            lista.Add(New String("#E9967A")) 'DARK SALMON
-            lista.Add(New String("#FA8072")) 'SALMON
-            lista.Add(New String("#FFA07A"))
-            lista.Add(New String("#FF4500")) 'ORANGE RED 
-            lista.Add(New String("#FF8C00"))
-            lista.Add(New String("#FFA500")) 'ORANGE
-            lista.Add(New String("#FFD700")) 'GOLD
-            lista.Add(New String("#B8860B")) 'DARK GOLDENROD
-            lista.Add(New String("#DAA520"))
-            lista.Add(New String("#EEE8AA"))
-            lista.Add(New String("#BDB76B")) 'DARK KHAKI
-            lista.Add(New String("#F0E68C")) 'KHAKI
-            lista.Add(New String("#808000"))
-            lista.Add(New String("#FFFF00")) 'YELLOW
-            lista.Add(New String("#9ACD32")) 'Y GREEN
-            lista.Add(New String("#556B2F")) 'DARK OLIVE GREEN
-            lista.Add(New String("#6B8E23"))
-            lista.Add(New String("#7CFC00"))
-            lista.Add(New String("#7FFF00")) 'CHARTREUSE 
-            lista.Add(New String("#ADFF2F"))
-            lista.Add(New String("#006400")) 'DARK GREEN
-            lista.Add(New String("#008000"))
-            lista.Add(New String("#228B22")) 'FOREST GREEN
-            lista.Add(New String("#00FF00"))
-            lista.Add(New String("#32CD32"))
-            lista.Add(New String("#90EE90"))
-            lista.Add(New String("#98FB98")) 'PALE GREEN
-            lista.Add(New String("#8FBC8F")) 'DARK SEA GREEN
-            lista.Add(New String("#00FA9A")) 'MEDIUM SPRING GREEN 
-            lista.Add(New String("#00FF7F"))
-            lista.Add(New String("#2E8B57"))
-            lista.Add(New String("#66CDAA")) 'MEDIUM AQUAMARINE 
-            lista.Add(New String("#3CB371"))
-            lista.Add(New String("#20B2AA")) 'LIGHT SEA GREEN 
-            lista.Add(New String("#2F4F4F")) 'DARK SLATE GRAY 
-            lista.Add(New String("#008080"))
-            lista.Add(New String("#008B8B")) 'DARK CYAN
-            lista.Add(New String("#00FFFF"))
-            lista.Add(New String("#00FFFF"))
-            lista.Add(New String("#E0FFFF"))
-            lista.Add(New String("#00CED1")) 'DARK TURQUOISE
-            lista.Add(New String("#40E0D0"))
-            lista.Add(New String("#48D1CC"))
-            lista.Add(New String("#AFEEEE"))
-            lista.Add(New String("#7FFFD4"))
-            lista.Add(New String("#B0E0E6")) 'POWDER BLUE
-            lista.Add(New String("#5F9EA0")) 'CADET BLUE
-            lista.Add(New String("#4682B4"))
-            lista.Add(New String("#6495ED")) 'CORNFLOWER BLUE
-            lista.Add(New String("#00BFFF")) 'DEEP SKY BLUE 
-            lista.Add(New String("#1E90FF")) 'DODGER BLUE
-            lista.Add(New String("#ADD8E6")) 'LIGHT BLUE
-            lista.Add(New String("#87CEEB")) 'SKY BLUE
-            lista.Add(New String("#87CEFA")) 'LIGHT SKY BLUE 
-            lista.Add(New String("#191970")) 'MIDNIGHT BLUE
-            lista.Add(New String("#000080")) 'NAVY
-            lista.Add(New String("#00008B")) 'DARK BLUE
-            lista.Add(New String("#0000CD")) 'MEDIUM BLUE
-            lista.Add(New String("#0000FF"))
-            lista.Add(New String("#4169E1")) 'ROYAL BLUE
-            lista.Add(New String("#8A2BE2")) 'BLUE VIOLET 
-            lista.Add(New String("#4B0082")) 'INDIGO
-            lista.Add(New String("#483D8B")) 'DARK SLATE BLUE
-            lista.Add(New String("#6A5ACD")) 'SLATE BLUE
-            lista.Add(New String("#7B68EE")) 'MEDIUM SLATE BLUE 
-            lista.Add(New String("#9370DB")) 'MEDIUM PURPLE
-            lista.Add(New String("#8B008B")) 'DARK MAGENTA
-            lista.Add(New String("#9400D3")) 'DARK VIOLET 
-            lista.Add(New String("#9932CC")) 'DARK ORCHID
-            lista.Add(New String("#BA55D3")) 'MEDIUM ORCHID
-            lista.Add(New String("#800080"))
-            lista.Add(New String("#D8BFD8")) 'THISTLE
-            lista.Add(New String("#DDA0DD")) 'PLUM
-            lista.Add(New String("#EE82EE")) 'VIOLET
-            lista.Add(New String("#FF00FF"))
-            lista.Add(New String("#DA70D6")) 'ORCHID
-            lista.Add(New String("#C71585")) 'MEDIUM VIOLET RED 
-            lista.Add(New String("#DB7093")) 'PALE VIOLET RED 
-            lista.Add(New String("#FF1493")) 'DEEP PINK
-            lista.Add(New String("#FF69B4")) 'HOT PINK
-            lista.Add(New String("#FFB6C1")) 'LIGHT PINK
-            lista.Add(New String("#FFC0CB")) 'PINK
-            lista.Add(New String("#FAEBD7")) 'ANTIQUE WHITE
-            lista.Add(New String("#F5F5DC")) 'BEIGE
-            lista.Add(New String("#FFE4C4")) 'BISQUE
-            lista.Add(New String("#FFEBCD")) 'BLANCHED ALMOND
-            lista.Add(New String("#F5DEB3")) 'WHEAT
-            lista.Add(New String("#FFF8DC")) 'cornsilk
-            lista.Add(New String("#FFFACD")) 'LEMON CHIFFON
-            lista.Add(New String("#FAFAD2")) 'LIGHT GOLDENROD YELLOW 
-            lista.Add(New String("#FFFFE0")) 'LIGHT YELLOW
-            lista.Add(New String("#8B4513")) 'SADDLE BROWN
-            lista.Add(New String("#A0522D")) 'sienna
-            lista.Add(New String("#D2691E")) 'chocolate
-            lista.Add(New String("#CD853F")) 'PERU
-            lista.Add(New String("#F4A460")) 'SANDY BROWN
-            lista.Add(New String("#DEB887")) 'BURLYWOOD
-            lista.Add(New String("#D2B48C")) 'TAN
-            lista.Add(New String("#BC8F8F")) 'ROSY BROWN
-            lista.Add(New String("#FFE4B5")) 'MOCCASIN
-            lista.Add(New String("#FFDEAD")) 'NAVAJO WHITE
-            lista.Add(New String("#FFDAB9")) 'PEACH PUFF
-            lista.Add(New String("#FFE4E1")) 'MISTY ROSE
-            lista.Add(New String("#FFF0F5")) 'LAVENDER BLUSH
-            lista.Add(New String("#FAF0E6")) 'LINEN
-            lista.Add(New String("#FDF5E6")) 'OLD LACE
-            lista.Add(New String("#FFEFD5")) 'PAPAYA WHIP 
-            lista.Add(New String("#FFF5EE")) 'SEASHELL
-            lista.Add(New String("#F5FFFA")) 'MINT CREAM
-            lista.Add(New String("#708090")) 'SLATE GRAY
-            lista.Add(New String("#778899")) 'LIGHT SLATE GRAY
-            lista.Add(New String("#B0C4DE")) 'LIGHT STEEL BLUE
-            lista.Add(New String("#E6E6FA")) 'LAVENDER
-            lista.Add(New String("#FFFAF0")) 'FLORAL WHITE
-            lista.Add(New String("#F0F8FF")) 'ALICE BLUE 
-            lista.Add(New String("#F8F8FF")) 'GHOST WHITE
-            lista.Add(New String("#F0FFF0")) 'HONEYDEW
-            lista.Add(New String("#FFFFF0")) 'IVORY
-            lista.Add(New String("#F0FFFF")) 'AZURE
-            lista.Add(New String("#FFFAFA")) 'SNOW
-            lista.Add(New String("#000000")) 'BLACK
-            lista.Add(New String("#696969")) 'DIM GRAY 
-            lista.Add(New String("#808080")) 'GRAY
-            lista.Add(New String("#A9A9A9")) 'DARK GRAY
-            lista.Add(New String("#C0C0C0")) 'SILVER
-            lista.Add(New String("#D3D3D3")) 'LIGHT GREY
-            lista.Add(New String("#DCDCDC")) 'GAINSBORO
-            lista.Add(New String("#F5F5F5")) 'WHITE SMOKE
-            lista.Add(New String("#FFFFFF")) 'WHITE
+            lista.Add("#F15A22")
+            lista.Add("#FF0000")
+            lista.Add("#00FF00")
+            lista.Add("#0000FF")
+            lista.Add("#FFFF00")
+            lista.Add("#00FFFF")
+            lista.Add("#FF00FF")
+            lista.Add("#C0C0C0") 'silver
+            lista.Add("#808080") 'gray
+            lista.Add("#800000") 'maroon
+            lista.Add("#808000") 'olive
+            lista.Add("#008000") 'green
+            lista.Add("#800080") 'purple
+            lista.Add("#008080") 'teal
+            lista.Add("#000080") 'navy
+            lista.Add("#800000") 'maroon
+            lista.Add("#8B0000") 'DARK RED
+            lista.Add("#A52A2A") 'BROWN
+            lista.Add("#B22222") 'FIREBRICK
+            lista.Add("#DC143C") 'CRIMSON
+            lista.Add("#FF0000")
+            lista.Add("#FF6347") 'TOMATO 
+            lista.Add("#FF7F50") 'CORA
+            lista.Add("#CD5C5C")
+            lista.Add("#F08080")
+            lista.Add("#E9967A") 'DARK SALMON
+            lista.Add("#FA8072") 'SALMON
+            lista.Add("#FFA07A")
+            lista.Add("#FF4500") 'ORANGE RED 
+            lista.Add("#FF8C00")
+            lista.Add("#FFA500") 'ORANGE
+            lista.Add("#FFD700") 'GOLD
+            lista.Add("#B8860B") 'DARK GOLDENROD
+            lista.Add("#DAA520")
+            lista.Add("#EEE8AA")
+            lista.Add("#BDB76B") 'DARK KHAKI
+            lista.Add("#F0E68C") 'KHAKI
+            lista.Add("#808000")
+            lista.Add("#FFFF00") 'YELLOW
+            lista.Add("#9ACD32") 'Y GREEN
+            lista.Add("#556B2F") 'DARK OLIVE GREEN
+            lista.Add("#6B8E23")
+            lista.Add("#7CFC00")
+            lista.Add("#7FFF00") 'CHARTREUSE 
+            lista.Add("#ADFF2F")
+            lista.Add("#006400") 'DARK GREEN
+            lista.Add("#008000")
+            lista.Add("#228B22") 'FOREST GREEN
+            lista.Add("#00FF00")
+            lista.Add("#32CD32")
+            lista.Add("#90EE90")
+            lista.Add("#98FB98") 'PALE GREEN
+            lista.Add("#8FBC8F") 'DARK SEA GREEN
+            lista.Add("#00FA9A") 'MEDIUM SPRING GREEN 
+            lista.Add("#00FF7F")
+            lista.Add("#2E8B57")
+            lista.Add("#66CDAA") 'MEDIUM AQUAMARINE 
+            lista.Add("#3CB371")
+            lista.Add("#20B2AA") 'LIGHT SEA GREEN 
+            lista.Add("#2F4F4F") 'DARK SLATE GRAY 
+            lista.Add("#008080")
+            lista.Add("#008B8B") 'DARK CYAN
+            lista.Add("#00FFFF")
+            lista.Add("#00FFFF")
+            lista.Add("#E0FFFF")
+            lista.Add("#00CED1") 'DARK TURQUOISE
+            lista.Add("#40E0D0")
+            lista.Add("#48D1CC")
+            lista.Add("#AFEEEE")
+            lista.Add("#7FFFD4")
+            lista.Add("#B0E0E6") 'POWDER BLUE
+            lista.Add("#5F9EA0") 'CADET BLUE
+            lista.Add("#4682B4")
+            lista.Add("#6495ED") 'CORNFLOWER BLUE
+            lista.Add("#00BFFF") 'DEEP SKY BLUE 
+            lista.Add("#1E90FF") 'DODGER BLUE
+            lista.Add("#ADD8E6") 'LIGHT BLUE
+            lista.Add("#87CEEB") 'SKY BLUE
+            lista.Add("#87CEFA") 'LIGHT SKY BLUE 
+            lista.Add("#191970") 'MIDNIGHT BLUE
+            lista.Add("#000080") 'NAVY
+            lista.Add("#00008B") 'DARK BLUE
+            lista.Add("#0000CD") 'MEDIUM BLUE
+            lista.Add("#0000FF")
+            lista.Add("#4169E1") 'ROYAL BLUE
+            lista.Add("#8A2BE2") 'BLUE VIOLET 
+            lista.Add("#4B0082") 'INDIGO
+            lista.Add("#483D8B") 'DARK SLATE BLUE
+            lista.Add("#6A5ACD") 'SLATE BLUE
+            lista.Add("#7B68EE") 'MEDIUM SLATE BLUE 
+            lista.Add("#9370DB") 'MEDIUM PURPLE
+            lista.Add("#8B008B") 'DARK MAGENTA
+            lista.Add("#9400D3") 'DARK VIOLET 
+            lista.Add("#9932CC") 'DARK ORCHID
+            lista.Add("#BA55D3") 'MEDIUM ORCHID
+            lista.Add("#800080")
+            lista.Add("#D8BFD8") 'THISTLE
+            lista.Add("#DDA0DD") 'PLUM
+            lista.Add("#EE82EE") 'VIOLET
+            lista.Add("#FF00FF")
+            lista.Add("#DA70D6") 'ORCHID
+            lista.Add("#C71585") 'MEDIUM VIOLET RED 
+            lista.Add("#DB7093") 'PALE VIOLET RED 
+            lista.Add("#FF1493") 'DEEP PINK
+            lista.Add("#FF69B4") 'HOT PINK
+            lista.Add("#FFB6C1") 'LIGHT PINK
+            lista.Add("#FFC0CB") 'PINK
+            lista.Add("#FAEBD7") 'ANTIQUE WHITE
+            lista.Add("#F5F5DC") 'BEIGE
+            lista.Add("#FFE4C4") 'BISQUE
+            lista.Add("#FFEBCD") 'BLANCHED ALMOND
+            lista.Add("#F5DEB3") 'WHEAT
+            lista.Add("#FFF8DC") 'cornsilk
+            lista.Add("#FFFACD") 'LEMON CHIFFON
+            lista.Add("#FAFAD2") 'LIGHT GOLDENROD YELLOW 
+            lista.Add("#FFFFE0") 'LIGHT YELLOW
+            lista.Add("#8B4513") 'SADDLE BROWN
+            lista.Add("#A0522D") 'sienna
+            lista.Add("#D2691E") 'chocolate
+            lista.Add("#CD853F") 'PERU
+            lista.Add("#F4A460") 'SANDY BROWN
+            lista.Add("#DEB887") 'BURLYWOOD
+            lista.Add("#D2B48C") 'TAN
+            lista.Add("#BC8F8F") 'ROSY BROWN
+            lista.Add("#FFE4B5") 'MOCCASIN
+            lista.Add("#FFDEAD") 'NAVAJO WHITE
+            lista.Add("#FFDAB9") 'PEACH PUFF
+            lista.Add("#FFE4E1") 'MISTY ROSE
+            lista.Add("#FFF0F5") 'LAVENDER BLUSH
+            lista.Add("#FAF0E6") 'LINEN
+            lista.Add("#FDF5E6") 'OLD LACE
+            lista.Add("#FFEFD5") 'PAPAYA WHIP 
+            lista.Add("#FFF5EE") 'SEASHELL
+            lista.Add("#F5FFFA") 'MINT CREAM
+            lista.Add("#708090") 'SLATE GRAY
+            lista.Add("#778899") 'LIGHT SLATE GRAY
+            lista.Add("#B0C4DE") 'LIGHT STEEL BLUE
+            lista.Add("#E6E6FA") 'LAVENDER
+            lista.Add("#FFFAF0") 'FLORAL WHITE
+            lista.Add("#F0F8FF") 'ALICE BLUE 
+            lista.Add("#F8F8FF") 'GHOST WHITE
+            lista.Add("#F0FFF0") 'HONEYDEW
+            lista.Add("#FFFFF0") 'IVORY
+            lista.Add("#F0FFFF") 'AZURE
+            lista.Add("#FFFAFA") 'SNOW
+            lista.Add("#000000") 'BLACK
+            lista.Add("#696969") 'DIM GRAY 
+            lista.Add("#808080") 'GRAY
+            lista.Add("#A9A9A9") 'DARK GRAY
+            lista.Add("#C0C0C0") 'SILVER
+            lista.Add("#D3D3D3") 'LIGHT GREY
+            lista.Add("#DCDCDC") 'GAINSBORO
+            lista.Add("#F5F5F5") 'WHITE SMOKE
+            lista.Add("#FFFFFF") 'WHITE
 
         Catch ex As Exception
             ' On any failure the caller gets Nothing, not a partial list.
