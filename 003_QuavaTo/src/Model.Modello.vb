@@ -1,7 +1,7 @@
 Imports System.Collections.ObjectModel
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
-Imports HidLibrary2
+Imports HidLibrary
 Imports Microsoft.Win32
 Imports Ionic
 Imports OxyPlot
