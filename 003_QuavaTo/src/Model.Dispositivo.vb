@@ -21,7 +21,6 @@ Partial Public Class Model
         Dim indirizzoModbus As String = Nothing
         Dim valore As Nullable(Of Int64) = 0
         Dim descrizione As String = Nothing
-        Dim val As Int64 = Nothing
         Dim psw As Int64 = 0
         Try
             ' A fresh connection is opened on every call and released in Finally, so no connection

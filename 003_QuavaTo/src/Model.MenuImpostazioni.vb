@@ -460,10 +460,7 @@ Partial Public Class Model
         Dim menus As ObservableCollection(Of MenuParameter) = Nothing
         Dim codiceMenu As String = Nothing
         Dim descrizione As String = Nothing
-        Dim rawDescrizione As String = Nothing 'per multilingua
-        Dim descrizioneIngl As String = Nothing 'per multilingua
         Dim gruppo As Long = Nothing
-        Dim note As String = String.Empty
 
         Try
             cn = New SQLiteConnection(My.Settings.QuavaToConnectionString)
@@ -555,10 +552,7 @@ Partial Public Class Model
         Dim menus As ObservableCollection(Of MenuParameter) = Nothing
         Dim codiceMenu As String = Nothing
         Dim descrizione As String = Nothing
-        Dim rawDescrizione As String = Nothing 'per multilingua
-        Dim descrizioneIngl As String = Nothing 'per multilingua
         Dim gruppo As Long = Nothing
-        Dim note As String = String.Empty
 
         Try
             cn = New SQLiteConnection(My.Settings.QuavaToConnectionString)

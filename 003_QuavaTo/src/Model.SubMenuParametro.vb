@@ -26,13 +26,8 @@ Partial Public Class Model
         Dim command As SQLiteCommand = Nothing
         Dim result2 As SQLiteDataReader = Nothing
         Dim rowMenuParametro As MenuParameter = Nothing
-        Dim sql As String = String.Empty
         Dim descrizione As String = Nothing
-        Dim descrizioneBreve As String = Nothing
-        Dim um As String = Nothing
-        Dim codiceModello As String = Nothing
         Dim idMisuraEnumeratore As Long?
-        Dim code As String = String.Empty
         Try
             Connection = New SQLiteConnection(My.Settings.QuavaToConnectionString)
             Connection.Open()
@@ -157,13 +152,8 @@ Partial Public Class Model
         Dim command As SQLiteCommand = Nothing
         Dim result2 As SQLiteDataReader = Nothing
         Dim rowMenuParametro As MenuParameter = Nothing
-        Dim sql As String = String.Empty
         Dim descrizione As String = Nothing
-        Dim descrizioneBreve As String = Nothing
-        Dim um As String = Nothing
-        Dim codiceModello As String = Nothing
         Dim idMisuraEnumeratore As Long?
-        Dim code As String = String.Empty
         Try
             Connection = New SQLiteConnection(My.Settings.QuavaToConnectionString)
             Connection.Open()
