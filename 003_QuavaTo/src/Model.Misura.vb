@@ -34,15 +34,15 @@ Partial Public Class Model
         Dim length As Nullable(Of Short) = Nothing
         Dim mFormat As String = Nothing
         Dim access As String = Nothing
-        ' readFunction is a plain Byte, so it cannot hold a NULL. If the ordinal it is read from
+        ' allowScale is a plain Byte, so it cannot hold a NULL. If the ordinal it is read from
         ' is NULL, GetByte throws, and the whole call ends with Nothing instead of skipping the
         ' row.
-        Dim readFunction As Byte = 0
-        Dim precision As Nullable(Of Long) = Nothing
-        Dim allowScale As String = Nothing
-        Dim scale As Nullable(Of Short) = Nothing
-        Dim mask As Nullable(Of Short) = Nothing
-        Dim directory As Nullable(Of Short) = Nothing
+        Dim allowScale As Byte = 0
+        Dim scale As Nullable(Of Long) = Nothing
+        Dim mask As String = Nothing
+        Dim readFunction As Nullable(Of Short) = Nothing
+        Dim precision As Nullable(Of Short) = Nothing
+        Dim idMeasureMenu As Nullable(Of Short) = Nothing
         Dim defaultIndicator As String = Nothing
         Dim fsIndicator As Nullable(Of Long) = Nothing
         Dim description As String = Nothing
@@ -309,36 +309,36 @@ Partial Public Class Model
                             access = Nothing
                         End If
                         ' Scalabile (these five locals are not named after the columns they hold; each value goes to its Measure field)
-                        readFunction = .GetByte(12)
+                        allowScale = .GetByte(12)
                         ' Scala
                         If Not .IsDBNull(13) Then
-                            precision = .GetInt64(13)
-                        Else
-                            precision = Nothing
-                        End If
-                        ' Mask
-                        If Not .IsDBNull(14) Then
-                            allowScale = .GetString(14)
-                        Else
-                            allowScale = Nothing
-                        End If
-                        ' FunzioneLettura
-                        If Not .IsDBNull(15) Then
-                            scale = .GetInt16(15)
+                            scale = .GetInt64(13)
                         Else
                             scale = Nothing
                         End If
-                        ' Precisione
-                        If Not .IsDBNull(16) Then
-                            mask = .GetInt16(16)
+                        ' Mask
+                        If Not .IsDBNull(14) Then
+                            mask = .GetString(14)
                         Else
                             mask = Nothing
                         End If
+                        ' FunzioneLettura
+                        If Not .IsDBNull(15) Then
+                            readFunction = .GetInt16(15)
+                        Else
+                            readFunction = Nothing
+                        End If
+                        ' Precisione
+                        If Not .IsDBNull(16) Then
+                            precision = .GetInt16(16)
+                        Else
+                            precision = Nothing
+                        End If
                         ' IdMenuMisura
                         If Not .IsDBNull(17) Then
-                            directory = .GetInt16(17)
+                            idMeasureMenu = .GetInt16(17)
                         Else
-                            directory = Nothing
+                            idMeasureMenu = Nothing
                         End If
                         ' IndicatoreDefault
                         If Not .IsDBNull(18) Then
@@ -389,12 +389,12 @@ Partial Public Class Model
                                         length,
                                         mFormat,
                                         access,
-                                        precision,
-                                        readFunction,
-                                        allowScale,
                                         scale,
+                                        allowScale,
                                         mask,
-                                        directory,
+                                        readFunction,
+                                        precision,
+                                        idMeasureMenu,
                                         defaultIndicator,
                                         fsIndicator,
                                         description,
@@ -459,14 +459,14 @@ Partial Public Class Model
         Dim length As Nullable(Of Short) = Nothing
         Dim mFormat As String = Nothing
         Dim access As String = Nothing
-        ' readFunction is a plain Byte with no NULL state. A NULL at the ordinal it reads makes
+        ' allowScale is a plain Byte with no NULL state. A NULL at the ordinal it reads makes
         ' GetByte throw, and the call returns Nothing.
-        Dim readFunction As Byte = 0
-        Dim precision As Nullable(Of Long) = Nothing
-        Dim allowScale As String = Nothing
-        Dim scale As Nullable(Of Short) = Nothing
-        Dim mask As Nullable(Of Short) = Nothing
-        Dim directory As Nullable(Of Short) = Nothing
+        Dim allowScale As Byte = 0
+        Dim scale As Nullable(Of Long) = Nothing
+        Dim mask As String = Nothing
+        Dim readFunction As Nullable(Of Short) = Nothing
+        Dim precision As Nullable(Of Short) = Nothing
+        Dim idMeasureMenu As Nullable(Of Short) = Nothing
         Dim defaultIndicator As String = Nothing
         Dim fsIndicator As Nullable(Of Long) = Nothing
         Dim description As String = Nothing
@@ -708,36 +708,36 @@ Partial Public Class Model
                             access = Nothing
                         End If
                         ' Scalabile (these five locals are not named after the columns they hold; each value goes to its Measure field)
-                        readFunction = .GetByte(12)
+                        allowScale = .GetByte(12)
                         ' Scala
                         If Not .IsDBNull(13) Then
-                            precision = .GetInt64(13)
-                        Else
-                            precision = Nothing
-                        End If
-                        ' Mask
-                        If Not .IsDBNull(14) Then
-                            allowScale = .GetString(14)
-                        Else
-                            allowScale = Nothing
-                        End If
-                        ' FunzioneLettura
-                        If Not .IsDBNull(15) Then
-                            scale = .GetInt16(15)
+                            scale = .GetInt64(13)
                         Else
                             scale = Nothing
                         End If
-                        ' Precisione
-                        If Not .IsDBNull(16) Then
-                            mask = .GetInt16(16)
+                        ' Mask
+                        If Not .IsDBNull(14) Then
+                            mask = .GetString(14)
                         Else
                             mask = Nothing
                         End If
+                        ' FunzioneLettura
+                        If Not .IsDBNull(15) Then
+                            readFunction = .GetInt16(15)
+                        Else
+                            readFunction = Nothing
+                        End If
+                        ' Precisione
+                        If Not .IsDBNull(16) Then
+                            precision = .GetInt16(16)
+                        Else
+                            precision = Nothing
+                        End If
                         ' IdMenuMisura
                         If Not .IsDBNull(17) Then
-                            directory = .GetInt16(17)
+                            idMeasureMenu = .GetInt16(17)
                         Else
-                            directory = Nothing
+                            idMeasureMenu = Nothing
                         End If
                         ' IndicatoreDefault
                         If Not .IsDBNull(18) Then
@@ -788,12 +788,12 @@ Partial Public Class Model
                                         length,
                                         mFormat,
                                         access,
-                                        precision,
-                                        readFunction,
-                                        allowScale,
                                         scale,
+                                        allowScale,
                                         mask,
-                                        directory,
+                                        readFunction,
+                                        precision,
+                                        idMeasureMenu,
                                         defaultIndicator,
                                         fsIndicator,
                                         description,
