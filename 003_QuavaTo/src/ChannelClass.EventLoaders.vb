@@ -7,7 +7,7 @@ Imports Common.Entities
 Imports System.Reflection
 Imports OxyPlot
 Imports System.Windows.Threading
-Imports IOPorts
+Imports System.IO.Ports
 Imports QuavaTo.DeviceClass
 Imports System.Linq
 Imports System.Collections.ObjectModel
