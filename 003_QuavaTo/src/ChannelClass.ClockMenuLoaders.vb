@@ -293,10 +293,6 @@ Partial Public Class ChannelClass
 
     ''' <param name="item">Messaggio</param>
     Private Sub loadMenu(item As QueueItem)
-        Dim messageIn As Message = Nothing
-        Dim requestPIn As ProtocolModbus = Nothing
-        Dim measures As ObservableCollection(Of Measure) = Nothing
-
         Try
             ' Below 1000 the id selects one menu measure; from 1000 up, the whole page given
             ' by IdPageIndicators is loaded. This method sets no message type, interval or

@@ -115,8 +115,6 @@ Partial Public Class ChannelClass
 
                     _hidDevice = Nothing
                 ElseIf _channel.Type = Channel.CHANNEL_TYPE.MODEM Then
-                    Dim isOK As Boolean = False
-
                     Try
                         ' The modem branch opens the port itself from the channel settings when
                         ' none is open, because the hang-up needs a working port.

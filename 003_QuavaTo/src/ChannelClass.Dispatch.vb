@@ -40,9 +40,6 @@ Partial Public Class ChannelClass
     ''' dequeued and loading did not throw.
     ''' </summary>
     Private Function loadMessages() As Boolean
-        Dim message As ModbusProtocol.Message = Nothing
-        Dim _protocol As ModbusProtocol.ProtocolModbus = Nothing
-        Dim _measures As ObservableCollection(Of Measure) = Nothing
         Dim result As Boolean = False
 
         Try
@@ -194,9 +191,6 @@ Partial Public Class ChannelClass
         Dim _message As String = Nothing
         Dim _buffer As Byte() = Nothing
         Dim _messageCX01 As List(Of Byte()) = Nothing
-        Dim _messageRTU As MessageModbusRTU = Nothing
-        Dim _messageASCII As MessageModbusASCII = Nothing
-        Dim _messageTCP As MessageModbusTCP = Nothing
         Dim _protocol As ModbusProtocol.ProtocolModbus = Nothing
 
         Try

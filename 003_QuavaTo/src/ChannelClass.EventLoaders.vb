@@ -22,7 +22,6 @@ Partial Public Class ChannelClass
     Dim bBuffer As Byte() = New Byte(1023) {}
     Dim requestCarico As Byte() = Nothing
 
-    Dim bytesReadTotali As Integer
     Dim bytesReadPartial As Integer = 0
     Dim offsetBuffer As Integer = 0
     Dim bytesAttesi As Byte
@@ -321,7 +320,6 @@ Partial Public Class ChannelClass
   End Sub
 
   Private Sub loadKeepAlive(Optional ByVal isRecursive As Boolean = False)
-    Dim meas As ObservableCollection(Of Measure) = Nothing
     Dim msg As Message = Nothing
     Dim pm As ProtocolModbus = Nothing
 
@@ -362,7 +360,6 @@ Partial Public Class ChannelClass
   End Sub
 
   Private Sub loadKeepAliveToCheckModel()
-    Dim meas As ObservableCollection(Of Measure) = Nothing
     Dim msg As Message = Nothing
     Dim pm As ProtocolModbus = Nothing
 

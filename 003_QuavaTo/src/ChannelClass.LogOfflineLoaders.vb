@@ -131,7 +131,6 @@ Partial Public Class ChannelClass
 
     Private Sub loadLogOfflineSettingReading(queueItem As QueueItem)
         Dim message As Message = Nothing
-        Dim protocol As ProtocolModbus = Nothing
 
         Try
             _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")

@@ -179,7 +179,6 @@ Partial Public Class ChannelClass
     End Sub
 
     Private Sub loadLogoRead()
-        Dim lunghezza As Long = 0
         Try
             _log.Info(String.Format("{0}", Common.Utility.whoIAm(MethodInfo.GetCurrentMethod())))
 
@@ -397,8 +396,6 @@ Partial Public Class ChannelClass
     Private Sub loadModelRead(ByVal queueItem As QueueItem)
         Dim message As ModbusProtocol.Message = Nothing
         Dim messageP As ModbusProtocol.ProtocolModbus = Nothing
-
-        Dim measures As ObservableCollection(Of Measure) = Nothing
         Try
             _log.Info(String.Format("{0}", Common.Utility.whoIAm(MethodInfo.GetCurrentMethod())))
             _lastMessageType = QueueItem.ITEM_TYPE.MODEL_READ

@@ -11,8 +11,6 @@ Partial Public Class ChannelClass
 #Region "Load Request Messages"
 
     Private Sub loadParameterWrite(ByVal queueItem As QueueItem)
-        Dim parameters As ObservableCollection(Of Parameter) = Nothing
-
         Try
             _log.Info(String.Format("{0}", Common.Utility.whoIAm(Reflection.MethodBase.GetCurrentMethod)))
 

@@ -16,7 +16,6 @@ Partial Public Class ChannelClass
     Private Function receiveMessage(currentMessage As ModbusProtocol.Message) As Boolean
         Dim currentMoment As Long
 
-        Dim lenByteRead As Integer = 0
         Dim expectedLen As Integer
         Dim i As Integer
         Dim ansP As ModbusProtocol.ProtocolModbus = Nothing
