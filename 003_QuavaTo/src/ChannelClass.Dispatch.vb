@@ -205,17 +205,17 @@ Partial Public Class ChannelClass
                 _protocol = currentMessage.RequestP
                 ' 1 is RTU, 2 is ASCII and 3 is TCP. Any other value leaves _message and _buffer
                 ' as Nothing, so nothing is written, yet SENT is still returned.
-                If (_channelInfo.ProtocolloModbus = 1) Then
+                If (_channelInfo.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU) Then
                     If (_protocol IsNot Nothing) Then
                         _message = _protocol.MessageRTU
                         _buffer = _protocol.BufferRTU
                     End If
-                ElseIf (_channelInfo.ProtocolloModbus = 2) Then
+                ElseIf (_channelInfo.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII) Then
                     If (_protocol IsNot Nothing) Then
                         _message = _protocol.MessageASCII
                         _buffer = _protocol.BufferASCII
                     End If
-                ElseIf (_channelInfo.ProtocolloModbus = 3) Then
+                ElseIf (_channelInfo.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP) Then
                     If (_protocol IsNot Nothing) Then
                         ' Each TCP send takes a new transaction identifier, including a resend of
                         ' the same message. It must be set before MessageTCP and BufferTCP are

@@ -43,7 +43,7 @@ Partial Public Class ChannelClass
             ' ProtocolloModbus selects how the end of a reply is found: 1 by byte count, 2 by a
             ' trailing CR LF, 3 by the length in a 6-byte header. Any other value reads nothing
             ' and ends as "No answer".
-            If _channel.ProtocolloModbus = 1 Then
+            If _channel.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.RTU Then
 
 #Region "RECEIVE MODBUS_RTU_SERIAL - RECEIVE MODBUS_RTU_ETHERNET"
                 If _channel.Type = Channel.CHANNEL_TYPE.SERIAL Then
@@ -457,7 +457,7 @@ Partial Public Class ChannelClass
 #End Region
 
 #Region "RECEIVE MODBUS_TCP"
-            ElseIf _channel.ProtocolloModbus = 2 Then
+            ElseIf _channel.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII Then
 
 #Region "RECEIVE MODBUS_TCP_SERIAL - RECEVE MODBUS_TCP_ETHERNET"
                 If _channel.Type = Channel.CHANNEL_TYPE.SERIAL Or _channel.Type = Channel.CHANNEL_TYPE.MODEM Then
@@ -552,7 +552,7 @@ Partial Public Class ChannelClass
 
 #End Region
 
-            ElseIf _channel.ProtocolloModbus = 3 Then
+            ElseIf _channel.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.TCP Then
 
 #Region "RECEIVE MODBUS_TCP_ETHERNET"
                 If _channel.Type = Channel.CHANNEL_TYPE.ETHERNET_CLIENT Or _channel.Type = Channel.CHANNEL_TYPE.ETHERNET_SERVER Or _channel.Type = Channel.CHANNEL_TYPE.CX02 Then

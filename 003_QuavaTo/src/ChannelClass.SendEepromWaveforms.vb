@@ -110,7 +110,7 @@ Partial Public Class ChannelClass
     ''' </summary>
     Private Function getEepromRegistersPerMessage(ByVal isWrite As Boolean) As Integer
         Dim overhead As Integer = If(isWrite, 13, 9)
-        If _channel.ProtocolloModbus = 2 Then Return (Constants.MaxBufferLen - 2 * overhead) \ 4
+        If _channel.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII Then Return (Constants.MaxBufferLen - 2 * overhead) \ 4
         Return (Constants.MaxBufferLen - overhead) \ 2
     End Function
 
