@@ -456,10 +456,10 @@ Partial Public Class ChannelClass
                 End If
 #End Region
 
-#Region "RECEIVE MODBUS_TCP"
+#Region "RECEIVE MODBUS_ASCII"
             ElseIf _channel.ProtocolloModbus = ModbusProtocol.Constants.MODBUS_PROTOCOL.ASCII Then
 
-#Region "RECEIVE MODBUS_TCP_SERIAL - RECEVE MODBUS_TCP_ETHERNET"
+#Region "RECEIVE MODBUS_ASCII_SERIAL - RECEIVE MODBUS_ASCII_MODEM"
                 If _channel.Type = Channel.CHANNEL_TYPE.SERIAL Or _channel.Type = Channel.CHANNEL_TYPE.MODEM Then
                     packetReadFromSocket = 0
                     'Reset the buffer
