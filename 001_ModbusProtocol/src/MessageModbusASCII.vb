@@ -321,7 +321,7 @@ Public Class MessageModbusASCII
         Dim CrcAddress As Integer = address - 1
         Dim stringAddress As String = Right("0000" & Hex(CrcAddress), 4)
 
-        Return (Not (CInt(CInt(crc + node + modbusFunction + Val("&H" & Left(stringAddress, 2))) + Val("&H" & Right(stringAddress, 2))) + length)) + 1
+        Return (Not (CInt(crc + node + modbusFunction + Val("&H" & Left(stringAddress, 2)) + Val("&H" & Right(stringAddress, 2))) + length)) + 1
     End Function
 
     Public Function buildCRC(node As Integer, modbusFunction As Constants.MODBUS_FUNCTION) As Integer
