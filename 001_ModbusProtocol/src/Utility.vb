@@ -281,7 +281,7 @@ Public Class Utility
         'dal buffer ricevuto dal server la data è rappresentata in formato esadecimale e bisogna convertire 
         'per ogni coppia di byte in decimale
         For i As Integer = startIndex To startIndex + len - 2 Step 2
-            value = UInteger.Parse(CStr(Convert.ToString(buffer(i), 16)).PadLeft(2, "0").ToUpper() + CStr(Convert.ToString(buffer(i + 1), 16)).PadLeft(2, "0").ToUpper(), Globalization.NumberStyles.HexNumber).ToString()
+            value = UInteger.Parse(Convert.ToString(buffer(i), 16).PadLeft(2, "0").ToUpper() + Convert.ToString(buffer(i + 1), 16).PadLeft(2, "0").ToUpper(), Globalization.NumberStyles.HexNumber).ToString()
             If (i = startIndex) Then
                 str.Append(value.PadLeft(4, "0"))
             Else
