@@ -1,7 +1,6 @@
 Public Class Constants
     ''' <history>
-    ''' 80200 19/06/01 add new protocol TCP for modbus
-    ''' version 1.3.3301
+    ''' add new protocol TCP for modbus
     ''' </history>
     Public Enum MODBUS_PROTOCOL As Byte
         ''' <summary>
@@ -21,7 +20,7 @@ Public Class Constants
         PRESET_SINGLE_REGISTER = &H6
         READ_EXCEPTION = &H7
         PRESET_MULTIPLE_REGISTER = &H10
-        REPORT_SLAVE_ID = &H11  '80203
+        REPORT_SLAVE_ID = &H11
         READ_OR_WRITE_REGISTER = &H17
 
         ''' <summary>
@@ -66,10 +65,10 @@ Public Class Constants
     Public Const COS_TYPE As String = "COS"
     Public Const OFFLCOS_TYPE As String = "OFFLCOS"
 
-    '/*|  82300  03/05/21 gestione maschere, separatore maschera  |*/
+    '/*|  gestione maschere, separatore maschera  |*/
     Public Const MASK_SEP As String = ","
 
-    '51300  17/03/09 definizione algoritmo di decodifica parametro 
+    'definizione algoritmo di decodifica parametro 
     Public Enum PARAMETER_ALGORITHM As Byte
         ''' <summary>
         ''' Zero is UNKNOWN, so a field of this type left unset reads as UNKNOWN. Message starts

@@ -47,7 +47,7 @@ Public Class Message
     ''' Nothing means no precision was given, as opposed to a precision of 0.
     ''' </summary>
     Private _precision As Nullable(Of Short) = Nothing
-    '51300  17/03/09 definizione algoritmo di decodifica parametro 
+    'definizione algoritmo di decodifica parametro 
     Private _parameterAlgo As Constants.PARAMETER_ALGORITHM = Constants.PARAMETER_ALGORITHM.DIRECT
 
     ''' <summary>
@@ -73,7 +73,7 @@ Public Class Message
     'Proprieta relative all'uso della usb e non della messaggistica in report per il rilevamento
     Private _useUsbReadingOnReportForMessage As Boolean = False
 
-    '78100 serve al device per contenere un oggetto qualsiasi
+    'serve al device per contenere un oggetto qualsiasi
     Private _tag As Object = Nothing
     ''' <summary>
     ''' Defaults to NO, the zero member, so ordinary messages need not set it.
@@ -211,7 +211,7 @@ Public Class Message
         End Set
     End Property
 
-    '51300  17/03/09 definizione algoritmo di decodifica parametro 
+    'definizione algoritmo di decodifica parametro 
     Public Property ParameterAlgo As Constants.PARAMETER_ALGORITHM
         Get
             Return _parameterAlgo
