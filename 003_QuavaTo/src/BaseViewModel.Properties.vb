@@ -70,7 +70,7 @@ Partial Public Class BaseViewModel
     ''' The callback of DoEvents: running it at Background priority lets the dispatcher finish
     ''' its pending work first.
     ''' </summary>
-    Private Shared Sub dl()
+    Private Shared Sub doNothing()
     End Sub
 #End Region
 

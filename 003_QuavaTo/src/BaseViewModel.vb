@@ -524,7 +524,7 @@ Partial Public Class BaseViewModel
 
         ' Invoke at Background priority returns only after the dispatcher has run its pending
         ' higher-priority work, so bindings and input keep being processed during a blocking wait.
-        System.Windows.Application.Current.Dispatcher.Invoke(DispatcherPriority.Background, New Action(AddressOf dl))
+        System.Windows.Application.Current.Dispatcher.Invoke(DispatcherPriority.Background, New Action(AddressOf doNothing))
 
     End Sub
 
