@@ -189,7 +189,7 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
 
                 Next
 
-                Dim zer As String = String.Empty
+                Dim pixelBits As String = String.Empty
                 Dim ind_row As Integer = 0
                 Dim ind_col As Integer = 0
                 col = 0
@@ -201,16 +201,16 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
                     ' A device bit "0" becomes 1 (white in the BlackAndWhite palette) and "1"
                     ' becomes 0 (black). A cell left Nothing is not equal to "0", so it also
                     ' becomes black.
-                    zer = zer + IIf(image_string(ind_row, ind_col) = "0", "1", "0")
+                    pixelBits = pixelBits + IIf(image_string(ind_row, ind_col) = "0", "1", "0")
 
-                    If zer.Length = 8 Then
+                    If pixelBits.Length = 8 Then
 
                         ' Eight pixels are packed with the leftmost in the high bit, as the 1-bit
                         ' format expects: device bits 1,0,0,0,0,0,0,0 give "01111111" = 127. col
                         ' counts packed bytes within the current row, 0 to 15.
-                        bytestream(CInt((Math.Floor(row / Width) * bitmap_bytesforrow) + col)) = CByte(Convert.ToInt32(zer, 2))
+                        bytestream(CInt((Math.Floor(row / Width) * bitmap_bytesforrow) + col)) = CByte(Convert.ToInt32(pixelBits, 2))
                         col = col + 1
-                        zer = String.Empty
+                        pixelBits = String.Empty
 
                     End If
 

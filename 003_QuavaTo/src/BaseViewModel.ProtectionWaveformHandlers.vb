@@ -140,11 +140,11 @@ Partial Public Class BaseViewModel
                     'Salvataggio file Protections.pro
                     name = IO.Path.Combine(_projectFolder, "Protections.pro")
 
-                    Dim protes As New Protection
+                    Dim readProtection As New Protection
                     ' Loaded first so that Protection fields other than Row1 to Row4 come from the
                     ' existing file when it is saved again.
-                    protes.load(name)
-                    With protes
+                    readProtection.load(name)
+                    With readProtection
                         ' Four rows of 32 values, filled from the consecutive slices 0-31, 32-63,
                         ' 64-95 and 96-127.
                         ReDim .Row1(31)
@@ -160,9 +160,9 @@ Partial Public Class BaseViewModel
                         Array.ConstrainedCopy(iRawData, 96, .Row4, 0, 32)
                     End With
 
-                    protes.save(name)
+                    readProtection.save(name)
 
-                    ThermProtection = protes
+                    ThermProtection = readProtection
 
                 End If
             End If
@@ -307,7 +307,7 @@ Partial Public Class BaseViewModel
         Dim waveDataReaded As Date
         Dim iMessage As Integer
         Dim element As WaveForm = Nothing
-        Dim wfEls As WaveForms = Nothing
+        Dim currentWaveforms As WaveForms = Nothing
 
         Dim queueItemRead2 As QueueItem = Nothing
 
@@ -329,11 +329,11 @@ Partial Public Class BaseViewModel
                         End If
                     Next
 
-                    wfEls = _waveforms
+                    currentWaveforms = _waveforms
                     ' Clearing first makes the property take a different value, so a setter that
                     ' ignores an unchanged reference still raises its change.
                     Waveforms = Nothing 'workaround
-                    Waveforms = wfEls
+                    Waveforms = currentWaveforms
 
                     ' Only 255 goes on to read samples; any other count ends the chain here.
                     If currentItem.NumWaveFormToRead = 255 Then
