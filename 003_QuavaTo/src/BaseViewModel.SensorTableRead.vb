@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports System.Reflection
 Imports System.Windows
 Imports System.Windows.Threading
-Imports HidLibrary2
+Imports HidLibrary
 Imports System.IO
 Imports System.Data.SQLite
 Imports ModbusProtocol
