@@ -42,9 +42,6 @@ Partial Public Class BaseViewModel
         Dim codiceModel As String = String.Empty
         Dim revisione As Long
 
-        Dim codice As Long? = Nothing
-        Dim famiglia As Long? = Nothing
-
         Dim fc As Long? = Nothing
         Dim cc As Long? = Nothing
         Dim idModello As Long? = Nothing

@@ -65,21 +65,13 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
         Dim readBytes() As Byte = Nothing
         Dim offset As Integer = 0
         Dim pixels() As Byte = Nothing
-        Dim count, x As Integer
-        Dim itemP, itemP_copy As QueueItem
-        Dim bytes_per_pixel As Integer = 0
-        Dim myBitmap As Bitmap = Nothing, newBitmap As Bitmap = Nothing
-        Dim elencoBitMap As BitmapData = Nothing
-        Dim BmpDimensions As ArrayList = Nothing
+        Dim count As Integer
+        Dim itemP As QueueItem
         Dim byte_string As String = Nothing
         Dim image_string As String(,) = Nothing
         Dim imagePath As String = Nothing
-        Dim pixels_string As String = ""
         Dim column, i, raw As Integer
-        Dim cell_ As Integer = 0
-        Dim cell, width, height As Integer
-        Dim tempImagePath As String = String.Empty
-        Dim fileImage As IO.Stream = Nothing
+        Dim width, height As Integer
         Dim fs As FileStream
         Dim encoder As BmpBitmapEncoder = New BmpBitmapEncoder()
         Dim sourceRect As Int32Rect = New Int32Rect()
@@ -690,7 +682,6 @@ Partial Public Class BaseViewModel : Implements INotifyPropertyChanged
     End Sub
 
     Private Sub manageParameterWriteAll(ByVal requestQueueItem As QueueItem)
-        Dim item As QueueItem = Nothing
 
         Try
             _log.Info($"{Common.Utility.whoIAm(MethodBase.GetCurrentMethod())}")

@@ -87,7 +87,6 @@ Partial Public Class BaseViewModel
 
     Private Sub manageThermProtRead(currentItem As QueueItem)
         Dim rawData() As Byte = Nothing
-        Dim source As IO.Stream = Nothing
         Dim name As String
         Dim iPos As Integer = 0
         Dim iRawData() As Integer = Nothing
@@ -95,7 +94,6 @@ Partial Public Class BaseViewModel
         Dim innerLoopCount As Integer = 0
         Dim outerLoopCount As Integer = 0
 
-        Dim nextCheck() As Integer = Nothing
         Try
             _log.Info(String.Format("{0}", Common.Utility.whoIAm(MethodInfo.GetCurrentMethod)))
 

@@ -31,7 +31,6 @@ Partial Public Class BaseViewModel
         Dim messageIndex As Integer = 0
         Dim messageNameIndex As Integer = 0
 
-        Dim str As System.IO.Stream = Nothing
         Dim samplesfile As String
         Dim pointsindex As Integer = 0
 
