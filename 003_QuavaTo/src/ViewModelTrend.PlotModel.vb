@@ -167,7 +167,6 @@ Partial Public Class ViewModelTrend
                 _mDictScale = New Dictionary(Of String, List(Of String))
                 PlotModel.InvalidatePlot(True)
 
-                Dim visibility As Boolean = True
                 Dim yAxisName As String = "yAxis"
 
                 Dim lineSerieColor As Color
@@ -370,7 +369,6 @@ Partial Public Class ViewModelTrend
     Public Sub UpdatePlotModelData()
         Try
             Dim xValue2 As Double
-            Dim yAxisName As String = "yAxis"
             Dim lineSerie As LineSeries = Nothing
 
             If Not PlotModel.Series Is Nothing Then
