@@ -3,8 +3,8 @@ Imports System.Windows.Threading
 
 ''' <summary>
 ''' The measures the trend can plot, and the notice given when a measure is picked in a second
-''' slot: the setters leave that slot empty and queue one of these at ApplicationIdle, NotificationError
-''' for slots 1-3, DocumentsOpenForDeletion to DocumentsOpenForDeletion5 for slots 4-8.
+''' slot: the setters leave that slot empty and queue one of these at ApplicationIdle, notifyMeasureAlreadyShown1To3
+''' for slots 1-3, notifyMeasureAlreadyShown4 to notifyMeasureAlreadyShown8 for slots 4-8.
 ''' </summary>
 Partial Public Class ViewModelTrend
 
@@ -37,27 +37,27 @@ Partial Public Class ViewModelTrend
         MessageBox.Show(Application.InteractionLayer.getResource("20049"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Exclamation)
     End Sub
 
-    Private Sub NotificationError()
+    Private Sub notifyMeasureAlreadyShown1To3()
         notifyMeasureAlreadyShown(1, 2, 3)
     End Sub
 
-    Private Sub DocumentsOpenForDeletion()
+    Private Sub notifyMeasureAlreadyShown4()
         notifyMeasureAlreadyShown(4)
     End Sub
 
-    Private Sub DocumentsOpenForDeletion2()
+    Private Sub notifyMeasureAlreadyShown5()
         notifyMeasureAlreadyShown(5)
     End Sub
 
-    Private Sub DocumentsOpenForDeletion3()
+    Private Sub notifyMeasureAlreadyShown6()
         notifyMeasureAlreadyShown(6)
     End Sub
 
-    Private Sub DocumentsOpenForDeletion4()
+    Private Sub notifyMeasureAlreadyShown7()
         notifyMeasureAlreadyShown(7)
     End Sub
 
-    Private Sub DocumentsOpenForDeletion5()
+    Private Sub notifyMeasureAlreadyShown8()
         notifyMeasureAlreadyShown(8)
     End Sub
 

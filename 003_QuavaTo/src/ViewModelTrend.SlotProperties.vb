@@ -38,7 +38,7 @@ Partial Public Class ViewModelTrend
                 _trendingMeasure4Selected = Nothing
                 ' BeginInvoke at ApplicationIdle queues the slot's callback to run after the
                 ' current binding update has finished, not inside this setter.
-                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf DocumentsOpenForDeletion), Windows.Threading.DispatcherPriority.ApplicationIdle)
+                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown4), Windows.Threading.DispatcherPriority.ApplicationIdle)
                 Exit Property
             End If
             ' IdMisura -1 selects nothing: the measure is not added to TrendingMeasuresShown and
@@ -72,7 +72,7 @@ Partial Public Class ViewModelTrend
 
     ''' <summary>
     ''' Same rules as slot 4, with IdComboSelector 5, SelectedColor5, LineSerieVisibility5 and
-    ''' DocumentsOpenForDeletion2 for a duplicate pick.
+    ''' notifyMeasureAlreadyShown5 for a duplicate pick.
     ''' </summary>
     Public Property TrendingMeasure5Selected As Measure
         Get
@@ -88,7 +88,7 @@ Partial Public Class ViewModelTrend
             End If
             If (TrendingMeasuresShown.FirstOrDefault(Function(m) m.Equals(value)) IsNot Nothing) Then
                 _trendingMeasure5Selected = Nothing
-                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf DocumentsOpenForDeletion2), Windows.Threading.DispatcherPriority.ApplicationIdle)
+                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown5), Windows.Threading.DispatcherPriority.ApplicationIdle)
                 Exit Property
             End If
             If (value.IdMisura <> -1) Then
@@ -109,7 +109,7 @@ Partial Public Class ViewModelTrend
 
     ''' <summary>
     ''' Same rules as slot 4, with IdComboSelector 6, SelectedColor6, LineSerieVisibility6 and
-    ''' DocumentsOpenForDeletion3 for a duplicate pick.
+    ''' notifyMeasureAlreadyShown6 for a duplicate pick.
     ''' </summary>
     Public Property TrendingMeasure6Selected As Measure
         Get
@@ -125,7 +125,7 @@ Partial Public Class ViewModelTrend
             End If
             If (TrendingMeasuresShown.FirstOrDefault(Function(m) m.Equals(value)) IsNot Nothing) Then
                 _trendingMeasure6Selected = Nothing
-                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf DocumentsOpenForDeletion3), Windows.Threading.DispatcherPriority.ApplicationIdle)
+                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown6), Windows.Threading.DispatcherPriority.ApplicationIdle)
                 Exit Property
             End If
             If (value.IdMisura <> -1) Then
@@ -146,7 +146,7 @@ Partial Public Class ViewModelTrend
 
     ''' <summary>
     ''' Same rules as slot 4, with IdComboSelector 7, SelectedColor7, LineSerieVisibility7 and
-    ''' DocumentsOpenForDeletion4 for a duplicate pick.
+    ''' notifyMeasureAlreadyShown7 for a duplicate pick.
     ''' </summary>
     Public Property TrendingMeasure7Selected As Measure
         Get
@@ -162,7 +162,7 @@ Partial Public Class ViewModelTrend
             End If
             If (TrendingMeasuresShown.FirstOrDefault(Function(m) m.Equals(value)) IsNot Nothing) Then
                 _trendingMeasure7Selected = Nothing
-                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf DocumentsOpenForDeletion4), Windows.Threading.DispatcherPriority.ApplicationIdle)
+                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown7), Windows.Threading.DispatcherPriority.ApplicationIdle)
                 Exit Property
             End If
             If (value.IdMisura <> -1) Then
@@ -183,7 +183,7 @@ Partial Public Class ViewModelTrend
 
     ''' <summary>
     ''' Same rules as slot 4, with IdComboSelector 8, SelectedColor8, LineSerieVisibility8 and
-    ''' DocumentsOpenForDeletion5 for a duplicate pick.
+    ''' notifyMeasureAlreadyShown8 for a duplicate pick.
     ''' </summary>
     Public Property TrendingMeasure8Selected As Measure
         Get
@@ -199,7 +199,7 @@ Partial Public Class ViewModelTrend
             End If
             If (TrendingMeasuresShown.FirstOrDefault(Function(m) m.Equals(value)) IsNot Nothing) Then
                 _trendingMeasure8Selected = Nothing
-                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf DocumentsOpenForDeletion5), Windows.Threading.DispatcherPriority.ApplicationIdle)
+                System.Windows.Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown8), Windows.Threading.DispatcherPriority.ApplicationIdle)
                 Exit Property
             End If
             If (value.IdMisura <> -1) Then

@@ -579,7 +579,7 @@ Partial Public Class ViewModelTrend
                 ' The notice is queued at ApplicationIdle, so it runs after the current binding
                 ' update. This path returns before the change notifications at the end of the
                 ' setter.
-                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf NotificationError), DispatcherPriority.ApplicationIdle)
+                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown1To3), DispatcherPriority.ApplicationIdle)
                 Return
             End If
             ' An IdMisura of -1 marks an entry that plots nothing. It is never added to
@@ -618,7 +618,7 @@ Partial Public Class ViewModelTrend
             If TrendingMeasuresShown.Contains(_trendingMeasure2Selected) Then TrendingMeasuresShown.Remove(_trendingMeasure2Selected)
             If TrendingMeasuresShown.FirstOrDefault(Function(M As Measure) M.IdMisura = value.IdMisura) IsNot Nothing Then
                 _trendingMeasure2Selected = Nothing
-                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf NotificationError), DispatcherPriority.ApplicationIdle)
+                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown1To3), DispatcherPriority.ApplicationIdle)
                 Return
             End If
 
@@ -649,7 +649,7 @@ Partial Public Class ViewModelTrend
             If TrendingMeasuresShown.Contains(_trendingMeasure3Selected) Then TrendingMeasuresShown.Remove(_trendingMeasure3Selected)
             If TrendingMeasuresShown.FirstOrDefault(Function(M As Measure) M.IdMisura = value.IdMisura) IsNot Nothing Then
                 _trendingMeasure3Selected = Nothing
-                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf NotificationError), DispatcherPriority.ApplicationIdle)
+                Application.Current.Dispatcher.BeginInvoke(New Action(AddressOf notifyMeasureAlreadyShown1To3), DispatcherPriority.ApplicationIdle)
                 Return
             End If
             If value.IdMisura <> -1 Then
