@@ -220,7 +220,7 @@ Partial Public Class ViewModelTrend
                 connect(ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)
 
                 ' The readable measures are loaded before the combo selections are restored.
-                GetExetendedObservableMeasures()
+                GetExtendedObservableMeasures()
 
 
                 LoadComboBoxSelectedValues()
@@ -361,7 +361,7 @@ Partial Public Class ViewModelTrend
                     ' to another device. Only the first item is checked.
                     If _trendingMeasuresFullToShow Is Nothing OrElse _trendingMeasuresFullToShow.Count = 0 OrElse (_trendingMeasuresFullToShow.Count > 0 AndAlso _trendingMeasuresFullToShow.FirstOrDefault.IdDispositivo <> _device.IdDispositivo) Then
                         'Ricarica le misure leggibili se si è passano ad un dispositivo diverso.
-                        GetExetendedObservableMeasures()
+                        GetExtendedObservableMeasures()
                     End If
 
                     connect(ChannelClass.CX01_CONNECTION_SETTING.DEFAULT_CONNECTION, True)

@@ -12,7 +12,7 @@ Partial Public Class ViewModelTrend
     ''' The device's readable measures (those with a Modbus address) and their units for the unit
     ''' pickers, "Select unit" first; a measure without a unit is listed under NO_UM.
     ''' </summary>
-    Private Sub GetExetendedObservableMeasures()
+    Private Sub GetExtendedObservableMeasures()
         Try
             _trendingMeasuresFullToShow = New ObservableCollection(Of Measure)(Model.selectMisuraAll(_device.IdDispositivo, _user.Culture).Where(Function(m) Not String.IsNullOrEmpty(m.IndirizzoModbus)))
             For Each m As Measure In _trendingMeasuresFullToShow
