@@ -225,7 +225,7 @@ Public Class Parameter
 
     Public Property PreviousValue As Double?
     Public Property PreviousValueStr As String
-    Public ReadOnly Property BackroundColor As SolidColorBrush
+    Public ReadOnly Property BackgroundColor As SolidColorBrush
         Get
             ' A light background marks a value whose IsChanged flag is set.
             If _isChanged Then
