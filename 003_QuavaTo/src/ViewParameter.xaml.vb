@@ -118,13 +118,13 @@ Public Class ViewParameter
 
 #End Region
 
-#Region "-- TreevViewMenu --"
+#Region "-- TreeViewMenu --"
 
     ''' <summary>
     ''' Event triggered when the selection change in the Menu TreeView.
     ''' It hands the chosen menu to the ViewModel, which shows or reads its parameters
     ''' </summary>
-    Private Sub TreevViewMenu_SelectedItemChanged(sender As Object, e As RoutedPropertyChangedEventArgs(Of Object))
+    Private Sub TreeViewMenu_SelectedItemChanged(sender As Object, e As RoutedPropertyChangedEventArgs(Of Object))
         If e.NewValue IsNot Nothing Then
             ' A cleared selection (Nothing) leaves the menu and the flag unchanged.
             _viewModel.MenuSelected = CType(e.NewValue, MenuParameter)
