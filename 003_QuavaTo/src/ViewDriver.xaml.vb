@@ -14,7 +14,7 @@ Public Class ViewDriver
         Dim viewModelDriver As ViewModelDriver
 
         Dim stringValidationRule As StringValidationRule = Nothing
-        Dim emailValidatioRule As EmailValidatioRule = Nothing
+        Dim emailValidationRule As EmailValidationRule = Nothing
         Dim comboBoxValidationRule As ComboBoxValidationRule = Nothing
         Try
             viewModelDriver = New ViewModelDriver

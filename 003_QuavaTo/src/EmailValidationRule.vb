@@ -7,7 +7,7 @@ Imports System.Windows.Controls
 ''' Checks run in three stages (conversion, blank/length, pattern), and the first failing stage
 ''' decides the message.
 ''' </summary>
-Public Class EmailValidatioRule
+Public Class EmailValidationRule
     Inherits ValidationRule
 
     Public Property ControlName As String = String.Empty
