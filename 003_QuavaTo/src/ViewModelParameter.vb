@@ -1295,7 +1295,7 @@ Partial Public Class ViewModelParameter
         Dim currentSWRev As String
         Dim parameterList As ObservableCollection(Of Parameter) = Nothing
         Dim parameterTempSubMenu As ObservableCollection(Of Parameter) = Nothing
-        Dim ParamtersInternal As Hashtable = Nothing
+        Dim parametersInternal As Hashtable = Nothing
         Dim currentParamRev As Parameter = Nothing
 
         currentSWRev = String.Empty
@@ -1320,7 +1320,7 @@ Partial Public Class ViewModelParameter
                 End If
             Next
 
-            ParamtersInternal = New Hashtable
+            parametersInternal = New Hashtable
 
             ' Groups are built by watching for a change of key, so parameterList must keep each
             ' group's codes next to each other. If a key comes back later in the list,
@@ -1334,7 +1334,7 @@ Partial Public Class ViewModelParameter
                     ' The empty-key test skips the first pass, when no group has been collected
                     ' yet.
                     If currentSWRev <> String.Empty And Not parameterTempSubMenu Is Nothing Then
-                        ParamtersInternal.Add(currentSWRev, parameterTempSubMenu)
+                        parametersInternal.Add(currentSWRev, parameterTempSubMenu)
                     End If
                     currentSWRev = currentParamRev.CodiceParametro.Substring(1, currentParamRev.CodiceParametro.Length - 4)
                     parameterTempSubMenu = New ObservableCollection(Of Parameter)
@@ -1346,9 +1346,9 @@ Partial Public Class ViewModelParameter
             Next
             ' The loop only stores a group when the key changes, so the last group is added here.
             ' With an empty list this stores one entry with an empty key and a Nothing value.
-            ParamtersInternal.Add(currentSWRev, parameterTempSubMenu)
+            parametersInternal.Add(currentSWRev, parameterTempSubMenu)
 
-            ParametersAll = ParamtersInternal
+            ParametersAll = parametersInternal
 
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm([MethodBase].GetCurrentMethod), ex.Message, vbNewLine, ex.StackTrace))
@@ -1376,7 +1376,7 @@ Partial Public Class ViewModelParameter
         Dim currentSWRev As String
         Dim parameterList As ObservableCollection(Of Parameter) = Nothing
         Dim parameterTempSubMenu As ObservableCollection(Of Parameter) = Nothing
-        Dim ParamtersInternal As Hashtable = Nothing
+        Dim parametersInternal As Hashtable = Nothing
         Dim currentParamRev As Parameter = Nothing
         Dim appMenuParameter As ObservableCollection(Of MenuParameter)
 
@@ -1402,12 +1402,12 @@ Partial Public Class ViewModelParameter
                 End If
             Next
 
-            ParamtersInternal = New Hashtable
+            parametersInternal = New Hashtable
             'Costruisco il parametro da visualizzare sullo schermo corrente
             For Each currentParamRev In parameterList
                 If currentSWRev <> currentParamRev.CodiceParametro.Substring(1, currentParamRev.CodiceParametro.Length - 4) Then
                     If currentSWRev <> String.Empty And Not parameterTempSubMenu Is Nothing Then
-                        ParamtersInternal.Add(currentSWRev, parameterTempSubMenu)
+                        parametersInternal.Add(currentSWRev, parameterTempSubMenu)
                     End If
                     currentSWRev = currentParamRev.CodiceParametro.Substring(1, currentParamRev.CodiceParametro.Length - 4)
                     parameterTempSubMenu = New ObservableCollection(Of Parameter)
@@ -1417,9 +1417,9 @@ Partial Public Class ViewModelParameter
                 End If
 
             Next
-            ParamtersInternal.Add(currentSWRev, parameterTempSubMenu)
+            parametersInternal.Add(currentSWRev, parameterTempSubMenu)
 
-            ParametersAll = ParamtersInternal
+            ParametersAll = parametersInternal
 
             ' MenusParameters(0) throws when no menus are loaded, and the outer handler logs it.
             MenusParameters(0).IsSelected = True

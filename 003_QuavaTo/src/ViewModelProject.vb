@@ -963,9 +963,9 @@ Public Class ViewModelProject
                 protectionsfileName = _projectFilesDevice((2))
             End If
 
-            Dim protetcionsPath As String = System.IO.Path.Combine(_projectFolder, protectionsfileName)
+            Dim protectionsPath As String = System.IO.Path.Combine(_projectFolder, protectionsfileName)
             newProtection = New Protection
-            newProtection.load(protetcionsPath)
+            newProtection.load(protectionsPath)
             ThermProtection = newProtection
 
         Catch ex As Exception
