@@ -72,23 +72,23 @@ Public Class ValidationItemMultipleValues
 
     Private Function validate_onlyOneTrue() As Boolean
         Try
-            ' filoo records that one True has been seen. A second True fails at once. For example,
+            ' trueFound records that one True has been seen. A second True fails at once. For example,
             ' {False, True, False} passes, {True, True} fails, and all False or an empty array
             ' fails.
-            Dim filoo As Boolean = False
+            Dim trueFound As Boolean = False
             For Each item In valuesToValidate
                 ' Each item goes through VB Boolean conversion, where Nothing becomes False. An
                 ' item that cannot convert throws and the catch reports failure.
                 Dim b As Boolean = item
                 If b Then
-                    If filoo Then
+                    If trueFound Then
                         Return False
                     Else
-                        filoo = True
+                        trueFound = True
                     End If
                 End If
             Next
-            Return filoo
+            Return trueFound
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))
             Return False

@@ -128,15 +128,15 @@ Public Class ViewProject
         ' take focus.
         If btn IsNot Nothing AndAlso btn.Name.StartsWith("ButtonInter") Then
             Dim StackPnl = CType(btn.Parent, StackPanel)
-            Dim NotMeaningTextBox As TextBox = Nothing
+            Dim rowTextBox As TextBox = Nothing
             If StackPnl IsNot Nothing AndAlso StackPnl.Children.Count > 0 Then
                 For Each elm In StackPnl.Children
                     If TypeOf (elm) Is TextBox Then
-                        NotMeaningTextBox = CType(elm, TextBox)
+                        rowTextBox = CType(elm, TextBox)
                         ' Boxes named "Label..." hold the description and are skipped. A value
                         ' above zero marks the row in light green.
-                        If Not NotMeaningTextBox.Name.StartsWith("Label") AndAlso IsNumeric(NotMeaningTextBox.Text) AndAlso CInt(NotMeaningTextBox.Text) > 0 Then
-                            NotMeaningTextBox.Background = Brushes.LightGreen
+                        If Not rowTextBox.Name.StartsWith("Label") AndAlso IsNumeric(rowTextBox.Text) AndAlso CInt(rowTextBox.Text) > 0 Then
+                            rowTextBox.Background = Brushes.LightGreen
                         End If
                     End If
                 Next
@@ -156,13 +156,13 @@ Public Class ViewProject
             ' Each row's text boxes and buttons share one StackPanel, so the parent panel is the
             ' row.
             Dim StackPnl = CType(btn.Parent, StackPanel)
-            Dim NotMeaningTextBox As TextBox = Nothing
+            Dim rowTextBox As TextBox = Nothing
             If StackPnl IsNot Nothing AndAlso StackPnl.Children.Count > 0 Then
                 For Each elm In StackPnl.Children
                     If TypeOf (elm) Is TextBox Then
-                        NotMeaningTextBox = CType(elm, TextBox)
-                        If Not NotMeaningTextBox.Name.StartsWith("Label") Then
-                            NotMeaningTextBox.Background = System.Windows.Media.Brushes.White
+                        rowTextBox = CType(elm, TextBox)
+                        If Not rowTextBox.Name.StartsWith("Label") Then
+                            rowTextBox.Background = System.Windows.Media.Brushes.White
                         End If
                     End If
                 Next
