@@ -1082,7 +1082,7 @@ Public Class Device
     ''' <summary>
     ''' Ottiene la descrizione senza spazi
     ''' </summary>
-    Public ReadOnly Property DescrizioneUnentify As String
+    Public ReadOnly Property DescrizioneNormalizzata As String
         Get
             ' Spaces become underscores and lowercase accented vowels lose their accent. Uppercase
             ' accented letters and all other characters pass through unchanged. For example,
