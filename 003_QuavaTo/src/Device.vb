@@ -33,7 +33,7 @@ Public Class Device
     Private _esitoUltimaLettura As Common.Constants.COMMUNICATION_STATUS = Common.Constants.COMMUNICATION_STATUS.UNDETERMINED
     Private _isChannelOpen As Boolean = False
     Private _numeroRevisione As Long = -1
-    Private _numeroSeriale As Long = -1 '#518  
+    Private _numeroSeriale As Long = -1
     Private _isDeviceRecognized As Boolean = True
     Private _isResetDeviceModel As Boolean = False
 
