@@ -2,7 +2,7 @@ Imports System.Collections.ObjectModel
 Imports QuavaTo
 
 ''' <summary>
-''' The Model functions that build Measure and MeasureOffline lists (issue 8), on a copy of the
+''' The Model functions that build Measure and MeasureOffline lists, on a copy of the
 ''' shipped database with a device whose measures stand at the model level (101) and at the
 ''' family level (102), each field with its own value.
 ''' </summary>

@@ -5,7 +5,7 @@ Imports QuavaTo
 
 ''' <summary>
 ''' The database paths of the jobs through Model's functions as the program calls them, on a copy
-''' of the shipped main database (issues 5 and 7).
+''' of the shipped main database.
 ''' </summary>
 <Collection("Database")>
 Public Class ModelDatabaseTests
@@ -280,7 +280,7 @@ Public Class ModelDatabaseTests
 
 End Class
 
-''' <summary>Start-up's Model calls on the shipped main database as it ships (issue 6).</summary>
+''' <summary>Start-up's Model calls on the shipped main database as it ships.</summary>
 <Collection("Database")>
 Public Class ShippedDatabaseTests
     Implements IClassFixture(Of ShippedDatabase)
