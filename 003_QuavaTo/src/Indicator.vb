@@ -38,7 +38,7 @@ Public Class Indicator
     Public Property DescriptionToggle As String = String.Empty
     Public Property FontSize As Integer?
     Public Property ForegroundColor As String = String.Empty
-    Public Property Height As Integer? = 220
+    Public Property Height As Integer? = Constants.INDICATOR_PANEL_HEIGHT_DEFAULT
     Public Property ImageUrl As String = String.Empty
     Public Property Interval As Integer?
     Public Property IsInductive As Boolean = False
@@ -97,7 +97,7 @@ Public Class Indicator
     Public Property StrValue9 As String = String.Empty
     Public Property StrValue10 As String = String.Empty
     Public Property X As Integer?
-    Public Property Width As Integer? = 220
+    Public Property Width As Integer? = Constants.INDICATOR_PANEL_WIDTH_DEFAULT
     Public Property Y As Integer?
     Public Property Zoom As Byte = 16
     Public Property Z_order As Integer? = 0
