@@ -266,7 +266,6 @@ Public Class ValidationItemSingleValue
     Private Function validate_emailAddress() As Boolean
         Try
             'Check if value contains a email address
-            Dim data As String = Nothing
             Return System.Text.RegularExpressions.Regex.IsMatch(Me.valueToValidate, "^[\w-\.]+@([\w-]+\.)+[\w-]{2,}$")
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod()), ex.Message, vbNewLine, ex.StackTrace))

@@ -13,9 +13,6 @@ Public Class ViewDriver
     Private Sub ViewDriver_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
         Dim viewModelDriver As ViewModelDriver
 
-        Dim stringValidationRule As StringValidationRule = Nothing
-        Dim emailValidationRule As EmailValidationRule = Nothing
-        Dim comboBoxValidationRule As ComboBoxValidationRule = Nothing
         Try
             viewModelDriver = New ViewModelDriver
             DataContext = viewModelDriver

@@ -220,7 +220,6 @@ Public Class ViewLog
 
     Private Sub cmbUm_Click(sender As Object, e As SelectionChangedEventArgs)
         Dim cmb As ComboBox = Nothing
-        Dim newUm As String = String.Empty
         Dim mo As MeasureOffline = Nothing
         Try
             ' Creating the header combo with SelectedIndex already set raises SelectionChanged
@@ -248,7 +247,6 @@ Public Class ViewLog
 
     Public Sub DoDatalogColumnConversion(unit As String, columnName As String)
         Dim dr As DataRow
-        Dim dg As DataGridRow = Nothing
         Dim dt As DataTable = Nothing
         Try
             ' Clear the grid's sort state so the rebuilt view shows no stale sort arrows.

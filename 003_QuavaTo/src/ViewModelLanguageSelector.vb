@@ -181,7 +181,6 @@ Partial Public Class ViewModelLanguageSelector
     End Function
 
     Public Sub Ok_Execute()
-        Dim oDeviceLanguages As DeviceLanguages = Nothing
         Try
             Dim language_selected As Integer = DeviceLanguages.SelectedLanguages.Count
             ' The count must equal the maximum exactly, not just stay under it. For example, with

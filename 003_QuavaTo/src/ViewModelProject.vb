@@ -978,7 +978,6 @@ Public Class ViewModelProject
     End Sub
 
     Private Sub saveThermProtectionsFile(protectionfilePath As String, Optional showMessage As Boolean = True)
-        Dim newProtection As Protection = Nothing
         Try
             IsBusy = True
 
@@ -1262,7 +1261,6 @@ Public Class ViewModelProject
     End Function
 
     Public Sub OpenFolder_Execute()
-        Dim readItem As QueueItem = Nothing
         Try
             If _device IsNot Nothing Then
                 ' Starting a folder path opens it in the system shell.

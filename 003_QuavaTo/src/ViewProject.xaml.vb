@@ -312,7 +312,6 @@ Public Class ViewProject
     Private Sub GridLangText_LoadingRow(ByVal sender As Object, ByVal e As DataGridRowEventArgs)
         Dim row As DataGridRow = Nothing
         Dim dataRow As DataRowView = Nothing
-        Dim cell As DataGridCell = Nothing
         Dim listOfSpecialChar As List(Of String) = Nothing
         Try
             row = e.Row
