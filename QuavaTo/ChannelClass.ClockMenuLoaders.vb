@@ -496,19 +496,19 @@ Partial Public Class ChannelClass
                             _numAttempts = 1
                         End If
 
-                    msg.RequestP = requestP
-                    msg.IdDevice = _device.IdDispositivo
-                    msg.MeasureId = param.IdParametro
-                    If param.Scala IsNot Nothing Then
-                        msg.ScaleFactor = param.Scala
-                    End If
-                    msg.Format = param.Formato
-                    msg.Tag = param
-                    If param.Mask IsNot Nothing AndAlso param.Mask <> String.Empty Then
-                        msg.MaskBegin = Short.Parse(param.Mask.Split(","c)(0))
-                        msg.MaskEnd = Short.Parse(param.Mask.Split(","c)(1))
-                    End If
-                    _messages.Add(msg)
+                        msg.RequestP = requestP
+                        msg.IdDevice = _device.IdDispositivo
+                        msg.MeasureId = param.IdParametro
+                        If param.Scala IsNot Nothing Then
+                            msg.ScaleFactor = param.Scala
+                        End If
+                        msg.Format = param.Formato
+                        msg.Tag = param
+                        If param.Mask IsNot Nothing AndAlso param.Mask <> String.Empty Then
+                            msg.MaskBegin = Short.Parse(param.Mask.Split(","c)(0))
+                            msg.MaskEnd = Short.Parse(param.Mask.Split(","c)(1))
+                        End If
+                        _messages.Add(msg)
                     End If
                 Next
             End If
