@@ -15,7 +15,6 @@ Public Class Application
 
   Private Shared _log As ILog = LogManager.GetLogger(MethodInfo.GetCurrentMethod().DeclaringType)
   Private Shared _interactionLayer As InteractionLayer
-  Private Shared _alreadyRunning As Boolean
 
   Public Shared ReadOnly Property InteractionLayer As InteractionLayer
     Get
@@ -56,8 +55,7 @@ Public Class Application
       ' The single-instance check is skipped when "/Restart" is passed, because the process that
       ' launched the restart may still be alive and would otherwise match.
       If check Then    'check variables assignament, effective start application only if not restart after change PalcType
-        IsAppAlreadyRunning()
-        If _alreadyRunning Then
+        If IsAppAlreadyRunning() Then
           Return
         End If
       End If
@@ -217,7 +215,7 @@ Public Class Application
     End Try
   End Sub
 
-  Private Shared Sub IsAppAlreadyRunning()
+  Private Shared Function IsAppAlreadyRunning() As Boolean
     Dim process1 As Process = Process.GetCurrentProcess
     ' Matching is by exact process name, so a copy run from another folder counts, but one with
     ' a different executable name does not.
@@ -231,15 +229,15 @@ Public Class Application
       ' maximized (3 is SW_SHOWMAXIMIZED). A missing or zero window handle only lands in the
       ' empty catch.
       Application.Current.Shutdown()
-      _alreadyRunning = True
       Try
         ShowWindow(other.MainWindowHandle, 3)
       Catch ex As Exception
 
       End Try
-
+      Return True
     End If
-  End Sub
+    Return False
+  End Function
 
 #End Region
 
