@@ -104,8 +104,8 @@ Partial Public Class Model
 
     ''' <summary>
     ''' Rows are inserted one by one inside a single transaction. If one insert fails, none of the
-    ''' rows are kept and the error is only logged. A Nothing collection fails at the For Each and
-    ''' is only logged.
+    ''' rows are kept and the error is logged and passed on, so the caller can tell the chart's
+    ''' measures were not saved. A Nothing collection fails at the For Each in the same way.
     ''' </summary>
     Public Shared Sub insertGraficoMisura(ByVal idGrafico As Long, ByVal chartMeasures As ObservableCollection(Of ChartMeasure))
         Dim tAdapter As DataSetTableAdapters.GraficoMisura_CRUD_TableAdapter = Nothing
@@ -125,6 +125,7 @@ Partial Public Class Model
             tr.Commit()
         Catch ex As Exception
             _log.Error(String.Format("{0} {1}{2}{3}", Utility.whoIAm(MethodBase.GetCurrentMethod), ex.Message, vbCrLf, ex.StackTrace))
+            Throw
         Finally
             ' Disposing an uncommitted transaction rolls back the rows inserted by this call.
             If Not tr Is Nothing Then

@@ -136,12 +136,13 @@ Public Class ViewModelChart
                     ' rather than diffed.
                     Model.deleteGraficoMisura(Chart.IdGrafico)
                     Model.insertGraficoMisura(Chart.IdGrafico, ChartMeasures)
-                    ' Only reached when the save succeeds. An exception leaves the window open and
-                    ' is only logged.
+                    ' Only reached when the save succeeds. An exception leaves the window open, with
+                    ' the measures still listed so the save can be repeated, and is shown to the user.
                     Application.InteractionLayer.closeWindows(GetType(ViewChart))
                 End If
             Catch ex As Exception
                 _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{vbCrLf}{ex.StackTrace}")
+                MessageBox.Show(Application.InteractionLayer.getResource("952"), Application.InteractionLayer.ApplicationTitle, MessageBoxButton.OK, MessageBoxImage.Error)
             End Try
         End If
     End Sub

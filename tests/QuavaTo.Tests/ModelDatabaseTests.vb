@@ -172,7 +172,7 @@ Public Class ModelDatabaseTests
         Assert.Empty(Model.selectAllGrafico())
     End Sub
 
-    ''' <summary>A measure that fails to insert leaves none of the chart's measures stored, not those before it.</summary>
+    ''' <summary>A measure that fails to insert leaves none of the chart's measures stored, not those before it, and the save is reported as failed.</summary>
     <Fact>
     Public Sub Chart_MeasureInsertFails_NoneOfItsMeasuresKept()
         addModelAndChannel()
@@ -180,9 +180,9 @@ Public Class ModelDatabaseTests
             "INSERT INTO Misura (IdModelloMisura, IdModello, IdMisura, en, UM) VALUES (1, 1, 101, 'Voltage', 'V')",
             "CREATE TRIGGER Refuse102 BEFORE INSERT ON GraficoMisura WHEN NEW.IdMisura = 102 BEGIN SELECT RAISE(ABORT, 'refused'); END")
         Try
-            Model.insertGraficoMisura(1, New ObservableCollection(Of ChartMeasure) From {
+            Assert.ThrowsAny(Of Exception)(Sub() Model.insertGraficoMisura(1, New ObservableCollection(Of ChartMeasure) From {
                 New ChartMeasure(1, 3, 101, 0, 500, 1, "#FF0000", Nothing, Nothing),
-                New ChartMeasure(1, 3, 102, 0, 50, 2, "#0000FF", Nothing, Nothing)})
+                New ChartMeasure(1, 3, 102, 0, 50, 2, "#0000FF", Nothing, Nothing)}))
             Assert.Empty(Model.selectGraficoMisuraByIdGrafico(1, 3, "en"))
         Finally
             ShippedDatabase.Exec(_db.MainPath, "DROP TRIGGER Refuse102", "DELETE FROM GraficoMisura")
