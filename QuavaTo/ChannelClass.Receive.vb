@@ -293,6 +293,8 @@ Partial Public Class ChannelClass
                                                 ReDim Preserve buffer(packetReadFromSocket - 1)
                                             End If
                                         Next
+                                        ' A reply that stopped short of its length is incomplete.
+                                        If packetReadFromSocket <> expectedLen Then bytesRead = -2
                                         'End copy the packet on the buffer
                                     End If
                                 End If
