@@ -286,6 +286,10 @@ Label1:
                                     qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.TENTATIVE_FAILURE
                                     Me._answerQueue.enqueue(qi)
 
+                                    ' As in the catch below, so the next call dials again.
+                                    _serialPort.Close()
+                                    _serialPort = Nothing
+
                                     Exit For
                                 End If
                             Next
@@ -473,13 +477,17 @@ Label1:
                             qi.CommunicationStatus = Constants.COMMUNICATION_STATUS.TENTATIVE_FAILURE
                             Me._answerQueue.enqueue(qi)
                             esito = False
+                            ' Closed and marked as not connected, so the result stays False and the
+                            ' next call opens the adapter again.
+                            _hidDevice.IsHIDConnected = False
+                            _hidDevice.CloseDevice()
 
                             _log.Error($"{Common.Utility.whoIAm(System.Reflection.MethodBase.GetCurrentMethod())} {ex.Message}{ vbNewLine}{ex.StackTrace}")
                         End Try
                     End If
 Lab0:
                     ' The result here depends only on IsHIDConnected. It replaces any esito value
-                    ' set earlier in this branch, including the False from the catch above.
+                    ' set earlier in this branch.
                     If _hidDevice IsNot Nothing AndAlso _hidDevice.IsHIDConnected Then esito = True
 
                 Catch ex As Exception
