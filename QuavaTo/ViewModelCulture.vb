@@ -186,6 +186,9 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                         _backgroundWorker.ReportProgress(5)
                         sqliteConnection = New System.Data.SQLite.SQLiteConnection(My.Settings.QuavaToConnectionString)
                         sqliteConnection.Open()
+                        ' The new columns are added together or not at all, so an import that
+                        ' fails midway can be run again.
+                        Dim schemaTransaction As SQLiteTransaction = sqliteConnection.BeginTransaction()
 
                         ' This ALTER also decides the path. If it throws, for example because
                         ' SQLite rejects a duplicate column name, the schema changes are skipped;
@@ -203,8 +206,8 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                         Dim offered As Boolean = Model.selectElenco("en", "Cultura").Any(Function(c) c.Value = culture)
 
                         ' From here a failing statement reaches the outer Catch and the import
-                        ' ends as failed. No transaction wraps these statements, so columns and
-                        ' rows already written remain.
+                        ' ends as failed. Columns added so far are undone when the connection
+                        ' closes uncommitted; rows already written remain.
                         If flag Then
                             sqliteCommand.CommandText = String.Format(sql, "Dizionario2", culture)
                             sqliteCommand.ExecuteNonQuery()
@@ -234,6 +237,7 @@ Public Class ViewModelCulture : Inherits BaseViewModel
                             sqliteCommand.CommandText = String.Format(sql, "ParametroEnumeratore", culture)
                             sqliteCommand.ExecuteNonQuery()
                         End If
+                        schemaTransaction.Commit()
                         If flag OrElse Not offered Then
                             dataSetTableAdapterElenco = New DataSetTableAdapters.Elenco_TableAdapter
                             dataSetTableAdapterElenco.Delete1(culture, "Cultura")
