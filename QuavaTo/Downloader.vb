@@ -176,6 +176,7 @@ Public Class Downloader
 
         Try
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+                If File.Exists(fileName) Then File.Delete(fileName)
 
                 wb = New ExcelPackage(New System.IO.FileInfo(fileName))
                 w = wb.Workbook.Worksheets.Add(Application.InteractionLayer.getResource("161"))
@@ -280,6 +281,7 @@ Public Class Downloader
                 ' Definition sheet. The header lookup is by description and does not depend on
                 ' it.
                 mos = measuresOffline.OrderBy(Function(k) k.IndiceMisura).ToList()
+                If File.Exists(fileName) Then File.Delete(fileName)
 
                 wb = New ExcelPackage(New System.IO.FileInfo(fileName))
                 w = wb.Workbook.Worksheets.Add(Application.InteractionLayer.getResource("161"))
