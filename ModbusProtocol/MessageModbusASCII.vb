@@ -128,8 +128,8 @@ Public Class MessageModbusASCII
                     _message += Convert.ToString(node, 16).PadLeft(2, "0").ToUpper
                     _message += Convert.ToString(modbusFunction, 16).PadLeft(2, "0").ToUpper
                     _message += Convert.ToString(address - 1, 16).PadLeft(4, "0").ToUpper
-                    ' Data is written as hex, padded to at least four digits.
-                    _message += Convert.ToString(data, 16).PadLeft(4, "0").ToUpper
+                    ' Data is written as four hex digits, its low 16 bits: -2 is sent as FFFE.
+                    _message += Convert.ToString(data And &HFFFFL, 16).PadLeft(4, "0").ToUpper
             End Select
 
             _crc = buildCRC(node, modbusFunction, address, CInt((data >> 8 And 255) + (data And 255)))
@@ -174,7 +174,10 @@ Public Class MessageModbusASCII
                     _message += Convert.ToString(length * 2, 16).PadLeft(2, "0").ToUpper
 
                     asciiData = Utility.getAsciiString(_dataType, data.PadRight(length * 2, Space(1)))
-                    _message += asciiData
+                    ' Each character goes into the frame as two hex digits, as in the single-register case.
+                    For Each c As Char In asciiData
+                        _message += Hex(Utility.getAsc(c)).PadLeft(2, "0")
+                    Next
             End Select
 
             ' A single-register frame has no quantity or byte count: address and data feed the sum.

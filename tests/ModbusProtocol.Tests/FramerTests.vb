@@ -45,6 +45,16 @@ Public Class FramerTests
     End Sub
 
     <Fact>
+    Public Sub Ascii_06NegativeValue_SendsItsLow16Bits()
+        Assert.Equal(":01060001FFFEFB" & vbCrLf, New MessageModbusASCII(1, F06, 2, 1, -2L, "SI").Message)
+    End Sub
+
+    <Fact>
+    Public Sub Ascii_16StringFrame_CarriesTheDataAsHex()
+        Assert.Equal(":01100001000102414268" & vbCrLf, New MessageModbusASCII(1, Constants.MODBUS_FUNCTION.PRESET_MULTIPLE_REGISTER, 2, 1, "AB", "STR").Message)
+    End Sub
+
+    <Fact>
     Public Sub Ascii_StrReply_ReadsTheData()
         Assert.Equal("ABC", New MessageModbusASCII(A("0103044142432012"), "STR").StrData)
     End Sub
